@@ -1,0 +1,49 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 通信履歴ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 変更設定履歴ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents エコデータ取得ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSplitButton4 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents CH毎比較グラフToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSplitButton2 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents 親機時刻設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 空調機制御ONOFF設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 季節別制御設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 季節別制御設定簡易版ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 警報制御ONOFF設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 警報制御率設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 警報条件設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 順序制御設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 季節帯設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 季節別時間帯設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 季節別時間帯設定簡易版ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 子機設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 曜日制御実行設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 曜日制御データ設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents 子機数設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 通信選択ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents COM設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TCPIP設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents メール基本設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents メール宛先設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 通信基本設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 表示基本設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents マスタデータ登録ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ロケーションマスタ登録ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents グループマスタ登録ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CHマスタ登録ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents マルチＧＲＰ設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ライセンス登録ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 各種子機ＣＨ数設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 親機各種設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 親機設定の初期化ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 親機ログクリアToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents パルス定数設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents メンテナンス用設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDISPCALENDER As System.Windows.Forms.Button
+End Class
