@@ -6,9 +6,9 @@ Public Class FrmZIPOpe
 
     ''' <summary>
     ''' The passphrase is compared with the switch value after it has been uppercased, so only an
-    ''' all-uppercase constant can ever match.
+    ''' all-uppercase constant can ever match. It is the word 004 (ModZIP.DoZIP_EcoData) passes.
     ''' </summary>
-    Private Const C_NINSHOU_WORD As String = "AUTH_WORD_PLACEHOLDER"
+    Private Const C_NINSHOU_WORD As String = "YOUR_ZIP_PASSWORD2021"
 
     Private Loc_ParCount As Integer = 0
 
@@ -99,6 +99,7 @@ Public Class FrmZIPOpe
                 If j = jfirst Then
                     ' Runs once, before any file is added. A failure abandons the run.
                     If DoARC_AddBlankDIR2ZIP(DoRetEcoFolderFullpathInZIP(iyyyy, jlast)) < 0 Then
+                        DoARC_CloseZIP()
                         Exit Sub
                     End If
                 End If
@@ -124,21 +125,7 @@ Public Class FrmZIPOpe
                             Loc_Cnt_Done += 1
                         End If
 
-                        Dim iPercent As Integer
-
-                        iPercent = 0
-                        If i >= idaysofmonth Then
-                            iPercent = 100
-                        Else
-                            ' For example, day 10 of 30 gives 1000 / 30, about 33. The last day is
-                            ' forced to exactly 100.
-                            iPercent = Val((i * 100) / idaysofmonth)
-                            If iPercent > 100 Then
-                                iPercent = 100
-                            End If
-                        End If
-
-                        DoSetNewCount(C_SELECT_BAR2, iPercent)
+                        DoSetNewCount(C_SELECT_BAR2, i)
                         Me.Refresh()
 
                     End If
@@ -158,6 +145,7 @@ Public Class FrmZIPOpe
             If KSPFileIsExist(sDMDFullName) = 0 Then
                 If DoARC_AddFile2ZIP(sDMDFullNameInZIP, sDMDFullName) < 0 Then
                     Loc_DMDCnt_Done = 0
+                    DoARC_CloseZIP()
                     Exit Sub
                 Else
                     Loc_DMDCnt_Done = 1
@@ -232,8 +220,8 @@ Public Class FrmZIPOpe
             If KSD_Cmd(i).Length < 3 Then
                 Continue For
             End If
-            ' Every switch value is uppercased, including paths.
-            sParValue = KSD_Cmd(i).Substring(2, KSD_Cmd(i).Length - 2).ToUpper
+            ' File paths (-A, -F, -Z) keep their case; the passphrase is compared uppercased.
+            sParValue = KSD_Cmd(i).Substring(2, KSD_Cmd(i).Length - 2)
 
             '最初の文字のチェック
             sFirstChar = KSD_Cmd(i).Substring(0, 1)
@@ -253,7 +241,7 @@ Public Class FrmZIPOpe
                 Case "F"
                     Loc_Farg = sParValue
                 Case "P"
-                    If sParValue <> C_NINSHOU_WORD Then
+                    If sParValue.ToUpper <> C_NINSHOU_WORD Then
                         ' A wrong passphrase does not clear a match from an earlier -P.
                         Continue For
                     Else
@@ -372,6 +360,7 @@ Public Class FrmZIPOpe
         tmrOneTime.Enabled = False
         DoProcEcoDataZIP()
         If Loc_ParMSGBOX = 0 Then
+            G_IF_Msg = G_ResultDisp
             Dim fr As FrmMessageBox = New FrmMessageBox
             fr.ShowDialog()
             fr.Dispose()

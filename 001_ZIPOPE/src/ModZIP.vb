@@ -163,6 +163,7 @@ Module ModZIP
         Catch ex As Exception
             G_ZIPErrMsg = ex.Message
             Ret_val = (-1)
+            DoARC_CloseZIP()
         End Try
         Return (Ret_val)
     End Function

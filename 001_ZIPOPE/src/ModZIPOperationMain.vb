@@ -23,6 +23,13 @@ Module ModZIPOperationMain
     'For Global Objects
     Public G_IF_ConfirmAuto As Integer = 0
 
+    'For FrmMessageBox
+    Public G_MSGBOX_Type As Integer = 1     '1:OK 2:OK or NO
+    Public G_IF_Msg As String = ""
+    Public G_IF_SUBFORMRESULT As Integer = 0
+    Public G_MyIcon As Icon
+    Public G_Language As Integer = 0        '0:日本語 1:英語
+
     Public G_ResultDisp As String = ""
 
     Public G_ProcMsg As String = ""
@@ -65,5 +72,8 @@ Module ModZIPOperationMain
 
     End Sub
 
+    Public Sub DoCenterForm(ByRef Fm As Form)
+        KSPCenterForm(Fm)
+    End Sub
 
 End Module

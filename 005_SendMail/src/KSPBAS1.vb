@@ -1083,7 +1083,8 @@ LABEL_NEXT_TAB:
 
         intWrk = 0
         Try
-            If System.IO.File.Exists(sFullPath) = False Then
+            ' The full path lets Mono map "\" separators (MONO_IOMAP) in a relative path too.
+            If System.IO.File.Exists(System.IO.Path.GetFullPath(sFullPath)) = False Then
                 intWrk = -1
             End If
         Catch ex As Exception
@@ -1674,6 +1675,7 @@ L1:
     End Sub
 
     Public Sub KSPDoEvents()
+        System.Windows.Forms.Application.DoEvents()
     End Sub
 
     ''' <summary>
@@ -1684,8 +1686,8 @@ L1:
     End Sub
 
     ''' <summary>
-    ''' Busy-waits on Environment.TickCount. KSPDoEvents has an empty body, so the thread stays
-    ''' occupied for the whole wait. Zero or negative returns at once.
+    ''' Waits on Environment.TickCount, pumping window messages through KSPDoEvents. Zero or
+    ''' negative returns at once.
     ''' </summary>
     Public Sub KSPDelayMSEC(ByVal intMSec As Integer)
         Dim lngWaitStart As Long
