@@ -66,11 +66,11 @@ Public Class FrmSendMailMain
 
         Call DoInitScreen()
 
-        ' The first argument must be exactly "JAVASYS2017", otherwise the process ends. An empty
-        ' first argument also ends the process.
+        ' The first argument must be exactly "YOUR_SMTP_PASSWORD2017", as GalvoRo passes it,
+        ' otherwise the process ends. An empty first argument also ends the process.
         sProcess = KSD_Cmd(1)
         If sProcess.Length > 0 Then
-            If sProcess <> "JAVASYS2017" Then   'プロセス①チェック
+            If sProcess <> "YOUR_SMTP_PASSWORD2017" Then   'プロセス①チェック
                 End
             End If
         Else

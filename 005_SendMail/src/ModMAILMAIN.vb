@@ -51,12 +51,11 @@ Module ModMAILMAIN
         G_UseDEF_Flag = 0
         G_Verbose = 0
 
-        cnt = -1
+        cnt = 0
 
-        ' The first element is the program path, which lands in KSD_Cmd(0) when it doesn't start
-        ' with - or /. For "SendMail.exe a b -BCC", KSD_Cmd(1)="a", KSD_Cmd(2)="b" and the result
-        ' is 2.
-        For Each Param In Environment.GetCommandLineArgs
+        ' The first element is the program path and is skipped. For "SendMail.exe a b -BCC",
+        ' KSD_Cmd(1)="a", KSD_Cmd(2)="b" and the result is 2.
+        For Each Param In Environment.GetCommandLineArgs.Skip(1)
             ' パラメータ Param を処理します。
             If Param.Length >= 2 AndAlso (Param.Substring(0, 1) = "-" Or Param.Substring(0, 1) = "/") Then
                 Select Case Param.Substring(1, 1).ToUpper

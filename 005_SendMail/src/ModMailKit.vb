@@ -33,6 +33,10 @@ Module ModMailKit
     Public G_BCC_Flag As Integer = 0
     Public G_UseDEF_Flag As Integer = 0
     Public G_Verbose As Integer = 0
+    Public G_MailProcErrMsg As String = ""
+    Public G_SelectMailNo As Integer = 0
+    Public G_SendFrPOP As String = ""
+    Public G_SendFrPOPPORT As Integer = 0
 
     '================================================================================
     ' MailKit通信経路情報（この情報は、EXEの実行時カレントに置く）

@@ -1,0 +1,162 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports Xunit
+Imports SendMail
+Imports Tests.Common
+
+Namespace SendMailTests
+    ''' <summary>The SMTP stand-in (stubs/smtp/smtpd.py) on a free loopback port, for the tests of SendMail.</summary>
+    Public Class SmtpStandIn
+        Implements IDisposable
+        Public ReadOnly Port As Integer = FreePort()
+        Public ReadOnly MailDir As String = Path.Combine(Path.GetTempPath(), "galvoro-tests", Guid.NewGuid().ToString("N"))
+        Private ReadOnly prc As Process
+
+        Public Sub New()
+            Dim sPy = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "stubs", "smtp", "smtpd.py")
+            Dim psi As New ProcessStartInfo("/usr/bin/python3", $"""{sPy}"" {Port} ""{MailDir}""")
+            psi.UseShellExecute = False
+            psi.RedirectStandardOutput = True
+            prc = Process.Start(psi)
+            prc.StandardOutput.ReadLine()   ' "ready"
+        End Sub
+
+        Public Shared Function FreePort() As Integer
+            Dim l As New TcpListener(IPAddress.Loopback, 0)
+            l.Start()
+            FreePort = CType(l.LocalEndpoint, IPEndPoint).Port
+            l.Stop()
+        End Function
+
+        ''' <summary>The messages stored since the last call, with LF line ends.</summary>
+        Public Function Take() As String()
+            Dim files = Directory.GetFiles(Path.Combine(MailDir, "new"))
+            Dim s = files.Select(Function(f) File.ReadAllText(f).Replace(vbCr, "")).ToArray()
+            For Each f In files : File.Delete(f) : Next
+            Return s
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            prc.Kill()
+            Directory.Delete(MailDir, True)
+        End Sub
+    End Class
+
+    ''' <summary>SendMail started as its callers start it, from a copy in a scratch folder (its INI files live beside the exe).</summary>
+    Public Class SendMailTests
+        Implements IClassFixture(Of SmtpStandIn)
+        Private Const C_TOKEN As String = "YOUR_SMTP_PASSWORD2017"
+        Private ReadOnly smtp As SmtpStandIn
+        Private ReadOnly sApp As String
+
+        Public Sub New(fx As SmtpStandIn)
+            smtp = fx
+            smtp.Take()
+            sApp = Path.Combine(EnterTempDir(), "app")
+            Directory.CreateDirectory(sApp)
+            Dim sBin = AppDomain.CurrentDomain.BaseDirectory
+            For Each f In {"SendMail.exe", "SendMail.exe.config", "libkernel32.so"}
+                File.Copy(Path.Combine(sBin, f), Path.Combine(sApp, f))
+            Next
+            Environment.SetEnvironmentVariable("MONO_PATH", sBin)   ' MailKit and the other libraries
+            MailInf("MAILINF.INI", "sender@mail.example", smtp.Port)
+            MailInf("MAILINF_DEF.INI", "def@mail.example", smtp.Port)
+        End Sub
+
+        Private Sub MailInf(sName As String, sFrom As String, iPort As Integer)
+            File.WriteAllText(Path.Combine(sApp, sName), $"[MAIL]{vbLf}MailAdr={sFrom}{vbLf}User={sFrom}{vbLf}PassWord=pw{vbLf}SMTPServer=127.0.0.1{vbLf}SMTPPort={iPort}{vbLf}")
+        End Sub
+
+        Private Function Run(sArgs As String) As String
+            Return RunProgram(Path.Combine(sApp, "SendMail.exe"), sArgs, 60000)
+        End Function
+
+        Private Function Res() As String
+            Dim s = Path.Combine(sApp, "RES.INI")
+            Return If(File.Exists(s), File.ReadAllText(s), "")
+        End Function
+
+        <Fact>
+        Public Sub Arguments_SendOneMessageToTheList_WithBodyLinesAttachmentAndBcc()
+            File.WriteAllText("att.csv", "1,2")
+            Assert.Equal("0000", Run($"-A{Path.GetFullPath("att.csv")} -BCC {C_TOKEN} ""a@x.example,b@x.example"" ""Subj,line1,line2"""))
+            Assert.Contains("RES=0000", Res())
+            Dim m = Assert.Single(smtp.Take())
+            Assert.Contains("Subject: Subj" & vbLf, m)
+            Assert.Contains(vbLf & "line1" & vbLf & "line2" & vbLf, m)
+            Assert.Contains("filename=att.csv", m)
+            Assert.Contains("X-RcptTo: a@x.example, b@x.example, sender@mail.example" & vbLf, m)
+        End Sub
+
+        <Fact>
+        Public Sub ParameterIni_SendsItsRecipientSubjectBodyLinesAndAttachment()
+            File.WriteAllText("att.csv", "1,2")
+            File.WriteAllText(Path.Combine(sApp, "job.INI"), $"[SENDMAIL]{vbLf}SENDTO=c@x.example{vbLf}SUBJECT=IniSubj{vbLf}BODY01=first{vbLf}BODY03=third{vbLf}ATTACH={Path.GetFullPath("att.csv")}{vbLf}")
+            Assert.Equal("0000", Run(C_TOKEN & " job.INI"))
+            Dim m = Assert.Single(smtp.Take())
+            Assert.Contains("Subject: IniSubj" & vbLf, m)
+            Assert.Contains(vbLf & "first" & vbLf & "third" & vbLf, m)
+            Assert.Contains("filename=att.csv", m)
+            Assert.Contains("X-RcptTo: c@x.example" & vbLf, m)
+        End Sub
+
+        <Fact>
+        Public Sub MissingSender_IsAnError_UnlessDTakesTheDefaultsWithBcc()
+            File.WriteAllText(Path.Combine(sApp, "MAILINF.INI"), "[MAIL]" & vbLf)
+            Assert.Equal("ERR:送信元の情報なし", Run($"{C_TOKEN} a@x.example ""S,b"""))
+            Assert.Equal("0000", Run($"-D {C_TOKEN} a@x.example ""S,b"""))
+            Dim m = Assert.Single(smtp.Take())
+            Assert.Contains("X-MailFrom: def@mail.example" & vbLf, m)
+            Assert.Contains("X-RcptTo: a@x.example, def@mail.example" & vbLf, m)
+        End Sub
+
+        <Fact>
+        Public Sub TokenAlone_ShowsTheTestScreen_WhoseButtonSendsAndShowsRet0()
+            Dim prc As Process = Nothing
+            Assert.Null(RunProgram(Path.Combine(sApp, "SendMail.exe"), C_TOKEN, 5000, prc))   ' the screen stays open
+            prc.Kill()
+            ' the screen's button, in this process: settings as the screen's Load reads them
+            G_MyPath = sApp
+            DoMailInit()
+            Dim sShown As String = Nothing
+            Using fr As New FrmSendMailMain, tm As New System.Windows.Forms.Timer With {.Interval = 300}
+                AddHandler tm.Tick, Sub()
+                                        For Each f In Application.OpenForms.Cast(Of Form).ToArray()
+                                            If f IsNot fr Then
+                                                sShown = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                                                f.Close()
+                                            End If
+                                        Next
+                                    End Sub
+                tm.Start()
+                GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(fr.btnTest, {EventArgs.Empty})
+            End Using
+            Assert.Equal("RET=0", sShown)
+            Assert.Contains("Subject: TESTTITLE" & vbLf, Assert.Single(smtp.Take()))
+        End Sub
+
+        <Fact>
+        Public Sub UnreachableServer_GivesErr_AndAWrongTokenEndsSilently()
+            MailInf("MAILINF.INI", "sender@mail.example", SmtpStandIn.FreePort())
+            Dim sOut = Run($"{C_TOKEN} a@x.example ""S,b""")
+            Assert.StartsWith("ERR:", sOut)
+            Assert.Contains("RES=" & sOut, Res())
+            MailInf("MAILINF.INI", "sender@mail.example", smtp.Port)
+            File.Delete(Path.Combine(sApp, "RES.INI"))
+            Assert.Equal("", Run($"WRONG2017 a@x.example ""S,b"""))
+            Assert.Equal("", Res())
+            Assert.Empty(smtp.Take())
+        End Sub
+
+        <Fact>
+        Public Sub NoSubject_OrAParameterFileNotNamedIni_EndSilently()
+            Assert.Equal("", Run($"{C_TOKEN} a@x.example "",b"""))
+            File.WriteAllText(Path.Combine(sApp, "job.txt"), $"[SENDMAIL]{vbLf}SENDTO=c@x.example{vbLf}SUBJECT=S{vbLf}")
+            Assert.Equal("", Run(C_TOKEN & " job.txt"))
+            Assert.Equal("", Res())
+            Assert.Empty(smtp.Take())
+        End Sub
+    End Class
+End Namespace
