@@ -72,7 +72,7 @@ Public Class FrmDataSepalate
                 ' Rows with fewer than six fields, including short comment lines, are skipped.
                 If Tmp.Length >= 6 Then
                     DayWk = Tmp(0).ToString                         '1列目(日付)
-                    DayNo = Val(DayNo)
+                    DayNo = Val(DayWk)
                     If DayWk.length > 0 Then
                         If DayWk.Substring(0, 1) = "#" Then
                             Continue Do

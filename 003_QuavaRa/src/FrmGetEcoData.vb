@@ -9,6 +9,7 @@ Public Class FrmGetEcoData
         Loc_BaseTitle = Me.Text
 
         Call DoInitComSetting()
+        Call DoReadProtocolComSetting()
         Call DoInit()
 
         Call DoSwitchingLanguage()          '言語切替

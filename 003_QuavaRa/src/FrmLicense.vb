@@ -176,7 +176,7 @@ Public Class FrmLicense
 
         Dim Local_ret As String
 
-        Local_ret = KSPShowSaveDialog(Local_DIR, Local_FNAME, Local_EXT, Local_FILTER)
+        Local_ret = DoShowSaveDialog(Local_DIR, Local_FNAME, Local_EXT, Local_FILTER)
         If Local_ret = "" Then
             Exit Sub
         End If

@@ -258,6 +258,10 @@ Partial Public Class FrmVelmelinEcoDataViewer
         If (G_SYS_MENUOPT = C_MENUOPTIONS_USE) Then
             GraphToolStripMenuItem.Visible = True
             ViewListToolStripMenuItem.Visible = True
+            データ取得ToolStripMenuItem.Visible = True
+            通信選択ToolStripMenuItem.Visible = True
+            ComSettingToolStripMenuItem.Visible = True
+            LAN設定ToolStripMenuItem1.Visible = True
         Else
             GraphToolStripMenuItem.Visible = False
             ViewListToolStripMenuItem.Visible = False
@@ -265,6 +269,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
 
         If (G_DebugFlag = C_OPTION_ENABLE) Then
             MenteToolStripMenuItem.Visible = True
+            OneDayDataToUpCsvToolStripMenuItem.Visible = True
         Else
             MenteToolStripMenuItem.Visible = False
         End If
@@ -409,7 +414,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
         iRet = DoCheckReadHaita()
         If (iRet >= 0) Then
             G_ReadOKFlag = C_FLAG_ON
-            FrmPrintEcoFrm = New FrmPrintEcoExcel
+            FrmPrintEcoFrm = FrmPrintEcoExcel
             FrmPrintEcoFrm.ShowDialog()
             ' A form shown with ShowDialog is hidden, not disposed, when it closes, so it is
             ' disposed here explicitly.
@@ -580,7 +585,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
         If (iRet >= 0) Then
 
             G_ReadOKFlag = C_FLAG_ON
-            FrmComSetting.ShowDialog()
+            FrmCOMMPORTSet.ShowDialog()
             DoDispTitle()
             G_ReadOKFlag = C_FLAG_OFF
         End If
@@ -595,6 +600,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
 
             G_ReadOKFlag = C_FLAG_ON
             FrmCommSelect.ShowDialog()
+            G_TCP = G_IF_TCP
             DoDispTitle()
             G_ReadOKFlag = C_FLAG_OFF
         End If
@@ -639,6 +645,33 @@ Partial Public Class FrmVelmelinEcoDataViewer
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' After a location change: data root, masters, offsets and tree of the new G_CurrentGRPNo.
+    ''' </summary>
+    Private Sub DoMainInitEco_Sub()
+        G_EcoDirName = DoRetECOParentFolder()
+        G_MyIniPath = DoRetECOIniname()
+        DoEcDataInit()
+        DoEcFileDataInit()
+        DoInitMasClient()
+        DoInitMasGroup()
+        DoInitMasCh()
+        DoInitMasBunrui()
+        DoInitInv()
+        DoInitColSetting()
+        DoReadSeigyoTimeADJUST()
+        G_ReadY = ""
+        DoInitTreeView()
+    End Sub
+
+    Private Sub OneDayDataToUpCsvToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles OneDayDataToUpCsvToolStripMenuItem.Click
+        FrmOutputCsv2.ShowDialog()
+    End Sub
+
+    Private Sub Excelへ出力デマンドデータToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles Excelへ出力デマンドデータToolStripMenuItem.Click
+        FrmPrintDmdExcel.ShowDialog()
     End Sub
 
     Private Sub MakeCSVFileToolStripMenuItem_Click(sender As Object, e As System.EventArgs)
@@ -695,7 +728,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
         If (iRet >= 0) Then
 
             G_ReadOKFlag = C_FLAG_ON
-            FrmGetEco = New FrmGetEcoData
+            FrmGetEco = FrmGetEcoData
             FrmGetEco.ShowDialog()
             FrmGetEco.Dispose()
             DateTimePicker1.Value = DoGetMyDate()

@@ -161,6 +161,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
     Private Sub DoCOM_Init()
         ' The flag starts at 0, so the first TCP send connects.
         ModBeOne.G_TCPOpenFlag = 0
+        DoReadProtocolComSetting()
         ModBeOne.G_SendIP = ModVelmeLin.G_TCP_IPADR
         ModBeOne.G_SendPortNo = ModVelmeLin.G_TCP_PORTNO
         ' The receive side is polled every 500 ms.

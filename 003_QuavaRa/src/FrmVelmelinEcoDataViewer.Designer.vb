@@ -25,6 +25,7 @@ Partial Class FrmVelmelinEcoDataViewer
         Me.OutPutExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.OutExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.Excelへ出力温度データToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.Excelへ出力デマンドデータToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MasMenuToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MasClientToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MasGroupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -236,7 +237,7 @@ Partial Class FrmVelmelinEcoDataViewer
         '
         'OutPutExcelToolStripMenuItem
         '
-        Me.OutPutExcelToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OutExcelToolStripMenuItem, Me.Excelへ出力温度データToolStripMenuItem})
+        Me.OutPutExcelToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OutExcelToolStripMenuItem, Me.Excelへ出力温度データToolStripMenuItem, Me.Excelへ出力デマンドデータToolStripMenuItem})
         Me.OutPutExcelToolStripMenuItem.Name = "OutPutExcelToolStripMenuItem"
         Me.OutPutExcelToolStripMenuItem.Size = New System.Drawing.Size(69, 23)
         Me.OutPutExcelToolStripMenuItem.Text = "データ出力"
@@ -252,6 +253,12 @@ Partial Class FrmVelmelinEcoDataViewer
         Me.Excelへ出力温度データToolStripMenuItem.Name = "Excelへ出力温度データToolStripMenuItem"
         Me.Excelへ出力温度データToolStripMenuItem.Size = New System.Drawing.Size(193, 22)
         Me.Excelへ出力温度データToolStripMenuItem.Text = "Excelへ出力(温度データ)"
+        '
+        'Excelへ出力デマンドデータToolStripMenuItem
+        '
+        Me.Excelへ出力デマンドデータToolStripMenuItem.Name = "Excelへ出力デマンドデータToolStripMenuItem"
+        Me.Excelへ出力デマンドデータToolStripMenuItem.Size = New System.Drawing.Size(193, 22)
+        Me.Excelへ出力デマンドデータToolStripMenuItem.Text = "Excelへ出力(デマンドデータ)"
         '
         'MasMenuToolStripMenuItem
         '

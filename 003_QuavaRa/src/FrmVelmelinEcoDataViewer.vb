@@ -46,6 +46,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
     Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents txtEventReadTime As System.Windows.Forms.TextBox
     Friend WithEvents Excelへ出力温度データToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Excelへ出力デマンドデータToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents txtWAIT As System.Windows.Forms.TextBox
     Friend WithEvents btnNext As System.Windows.Forms.Button
     Friend WithEvents btnFormer As System.Windows.Forms.Button

@@ -1,5 +1,34 @@
 Module ModADJVALvb
     ''' <summary>
+    ''' Control-time offset in seconds per channel (1..99, -1800..1800), kept in the location's
+    ''' Eco.ini [SEIGYOTIMEADJUST] CHnn.
+    ''' </summary>
+    Public G_EcoSeigyoTimeADJUST(99) As Integer
+    Private Const C_ADJUST_SECTION As String = "SEIGYOTIMEADJUST"
+
+    Public Sub DoSaveSeigyoTimeADJUST()
+        For i As Integer = 1 To 99
+            KSPBAS1.KSPDoSetIniString(C_ADJUST_SECTION, "CH" & i.ToString("00"), G_EcoSeigyoTimeADJUST(i).ToString, G_MyIniPath)
+        Next
+    End Sub
+
+    Public Sub DoReadSeigyoTimeADJUST()
+        For i As Integer = 1 To 99
+            G_EcoSeigyoTimeADJUST(i) = CInt(Val(KSPBAS1.KSPDoGetIniString2(C_ADJUST_SECTION, "CH" & i.ToString("00"), "0", G_MyIniPath)))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' "1" when any channel has an offset, else "0".
+    ''' </summary>
+    Public Function DoRetSeigyoTimeADJFLAG() As String
+        For i As Integer = 1 To 99
+            If G_EcoSeigyoTimeADJUST(i) <> 0 Then Return "1"
+        Next
+        Return "0"
+    End Function
+
+    ''' <summary>
     ''' Readings under 100 are zeroed first, so the offset only moves control times of 100 or more.
     ''' Example: control 600, stop 300 and offset +120 give usage 900, control 720 and stop
     ''' 1800-720-900 = 180.

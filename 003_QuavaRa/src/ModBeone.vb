@@ -46,6 +46,15 @@ Module ModBeOne
 
     Public Const GC_MDDDATA_LEN As Integer = 17
     Public G_DataGetFlag As Long
+    ''' <summary>
+    ''' Results of DoWaitUntilFlagChange, and of a month of requests (C_ERR_*).
+    ''' </summary>
+    Public Const C_RTN_OK As Integer = 0
+    Public Const C_RTN_TIMEOUT As Integer = -1
+    Public Const C_ERR_NO As Integer = 0
+    Public Const C_ERR_TIMEOUT As Integer = -1
+    Public Const C_ERR_ETC As Integer = -2
+    Public Const C_ERR_OTHER_FILE As Integer = -3
 
     Public G_TCPOpenFlag As Integer = 0
 

@@ -30,5 +30,7 @@ Module ModIF
     Public G_IF_MACADR As String = "" '//  流用　プロダクトNO と MACアドレス、得意先IP-PORTセットファイル名時同じ
     Public G_IF_KEY As String = ""
     Public G_IF_LIC As String = ""
+    Public G_IF_SUBFORMRESULT As Integer = 0 '// 1=OK 0=CANCEL of a settings form
+    Public G_IF_TCP As Boolean = False '// FrmCommSelect: True=TCP/IP False=RS-232C
 
 End Module

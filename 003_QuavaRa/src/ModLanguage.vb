@@ -5,6 +5,10 @@ Module ModLanguage
     ''' Other code only tests for 0, so any non-zero value behaves as English.
     ''' </summary>
     Public G_Language As Integer = 0 '0:JP 1:EN
+    Public Enum E_LANG
+        JAPANESE = 0
+        ENGLISH = 1
+    End Enum
     Public G_LanguageEnglishLicence As Integer = 0
 
     Public Sub DoInitLanguage()

@@ -13,6 +13,7 @@ Module ModLicense
     Private Const C_CRYPT_PROCESS As String = "CryptDeCrypt32.exe"
     Private Const C_CRYPT_PROCESS_New As String = "Crypt.exe"
 
+    Public Const C_LIC_OK As Integer = 0
     Public G_HaveLicense As Integer = 0
     Public G_HaveMailLicense As Integer = 0
     Public GC_NOLICENSE_MSG As String = "試用期限が過ぎているため実行できません。"

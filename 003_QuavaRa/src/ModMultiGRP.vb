@@ -162,7 +162,8 @@ Module ModMultiGRP
             sECOPARENT = C_MUILTIGRP_PARENT & G_CurrentGRPNo.ToString("00") & C_DM_Dir   '$"C:\GRPMULTI\01(0y_GRPNo)"
         End If
 
-        Return sECOPARENT
+        ' As a full path: Mono maps the "\" of a relative path in opens only, not in Exists.
+        Return System.IO.Path.GetFullPath(sECOPARENT)
     End Function
     Public Function DoRetECOParentFolder() As String
         Dim sECOPARENT As String

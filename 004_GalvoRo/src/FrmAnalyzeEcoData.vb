@@ -711,7 +711,7 @@ Public Class FrmAnalyzeEcoData
         ' An analysis always adds far more than two lines, so fewer than three means no result is
         ' shown.
         If ListBox1.Items.Count < 3 Then
-            MsgBox("分析結果がありません。", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+            MsgBox("分析結果がありません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
             Return
         End If
         ' 　ListBoxから値を取得して一覧ファイル出力処理を呼び出し
@@ -739,21 +739,21 @@ Public Class FrmAnalyzeEcoData
         '最低これだけは情報がないとNG
         iListCnt = ListBox1.Items.Count
         If iListCnt < 3 Then
-            MsgBox("メール送信する内容はありません。", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+            MsgBox("メール送信する内容はありません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
             Return
         End If
 
         sMailSendTo = DoRetMailSendTo4Disp()
 
         If sMailSendTo.Length < 1 Then
-            MsgBox("メール送信する宛先を登録しておいてください。", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Me.Text)
+            MsgBox("メール送信する宛先を登録しておいてください。", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
             Return
         End If
 
         strYESNO = "アナライズ内容を下記宛先へ送信しますが、" & vbCrLf _
         & "よろしいでしょうか。" & vbCrLf
         strYESNO = strYESNO & sMailSendTo
-        iRet = MsgBox(strYESNO, MsgBoxStyle.OkCancel + MsgBoxStyle.Information, Me.Text)
+        iRet = MsgBox(strYESNO, MsgBoxStyle.OkCancel Or MsgBoxStyle.Information, Me.Text)
         If iRet <> MsgBoxResult.Ok Then
             Exit Sub
         End If

@@ -45,6 +45,23 @@ Partial Public Class FrmMain
         End Try
     End Function
 
+    ''' <summary>
+    ''' Bytes from the serial port go to the reply parser one by one (runs on the port's thread).
+    ''' </summary>
+    Private Sub SerialPortVelmeLin_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs)
+        Try
+            Dim n As Integer = SerialPortVelmeLin.BytesToRead
+            Dim ReadBin(n - 1) As Byte
+            n = SerialPortVelmeLin.Read(ReadBin, 0, n)
+            Loc_PILOT_Receiving = 1
+            For i As Integer = 0 To n - 1
+                Call DoAnalyzeRcv1Proc(ReadBin(i))
+            Next
+        Catch ex As Exception
+            KSPWrite_Logging(G_MyLOGLevelNow, 2, "ERR:frmMain.SerialPortVelmeLin_DataReceived:" & ex.Message)
+        End Try
+    End Sub
+
     Private Function DoRsClose() As Integer
         Dim sMsg As String
         If SerialPortVelmeLin.IsOpen = True Then
@@ -238,6 +255,206 @@ Partial Public Class FrmMain
 
     End Function
 
+#Region "通信エンジン"
+    Private Loc_DMWatchRecvCntLast As Integer = 0
+    Private Loc_RecvSeqCntLast As Integer = 0
+
+    ''' <summary>
+    ''' Sends one command on the open link, framed STX ... ETX; its replies are awaited from now.
+    ''' </summary>
+    Private Sub DoSendVelmeLinCMD(ByVal sCMD As String)
+        Dim sFrame As String = DoMakeVelmeLinSendFrame(sCMD)
+        If G_TCP = True Then
+            DoSendTCP(sFrame)
+        Else
+            DoSendRS232C(sFrame)
+        End If
+        DoDispSendRecvText("SND:" & sFrame)
+    End Sub
+
+    ''' <summary>
+    ''' After the one-shot start: the link timers run from here on; the link opens when
+    ''' [BASEINF] AUTOCONNECT asks for it.
+    ''' </summary>
+    Private Sub DoStartLinkTimers()
+        tmrTCP.Interval = 100
+        tmrVelmeLinSEND.Interval = 100
+        tmrVelmeLinRECV.Interval = 500
+        tmrBlink.Interval = 500
+        tmrSystem.Interval = 1000
+        tmrVelmeLinSEND.Enabled = True
+        tmrVelmeLinRECV.Enabled = True
+        tmrBlink.Enabled = True
+        tmrSystem.Enabled = True
+        If G_AutoConnect <> 0 Then DoBtnRSOpen_Click()
+    End Sub
+
+    Private Sub tmrTCP_Tick(sender As System.Object, e As System.EventArgs) Handles tmrTCP.Tick
+        If txtEventTCP.Text <> C_EVENT Then txtEventTCP.Text = C_EVENT
+    End Sub
+
+    Private Sub txtEventTCP_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventTCP.TextChanged
+        If txtEventTCP.Text <> C_EVENT Then Exit Sub
+        DoTCP_DataReceive()
+        txtEventTCP.Text = ""
+    End Sub
+
+    Private Sub tmrVelmeLinSEND_Tick(sender As System.Object, e As System.EventArgs) Handles tmrVelmeLinSEND.Tick
+        If txtEventVelmeLinSND.Text <> C_EVENT Then txtEventVelmeLinSND.Text = C_EVENT
+    End Sub
+
+    ''' <summary>
+    ''' The send loop: the next queued command goes out once the last one is answered (or its time is
+    ''' up). While the screens leave the link to it (G_SendRoutineEnableFlag), every
+    ''' C_TMRVelmeLinSEND_RTNCNT ticks it queues the status pages 1..Loc_VelmeLinReqPageMax.
+    ''' </summary>
+    Private Sub txtEventVelmeLinSND_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventVelmeLinSND.TextChanged
+        If txtEventVelmeLinSND.Text <> C_EVENT Then Exit Sub
+        txtEventVelmeLinSND.Text = ""
+        If Not IsOpen() Then Exit Sub
+        If G_ProtocolResult.DoGetReceived1SeqCnt() <> Loc_RecvSeqCntLast Then
+            Loc_RecvSeqCntLast = G_ProtocolResult.DoGetReceived1SeqCnt()
+            DoDispText2("RCV:" & G_ProtocolResult.DoGetLastFrame())
+        End If
+        If DoRetQueueCntVelmeLinCMDREQ() > 0 Then
+            If G_ProtocolResult.DoIsVelmeLinReplyPending() Then Exit Sub
+            Loc_RecvSeqCntLast = 0
+            DoSendVelmeLinCMD(DoGetQueueVelmeLinCMDREQ())
+            Exit Sub
+        End If
+        If G_SendRoutineEnableFlag = 0 Then Exit Sub
+        Loc_VelmeLinSendTimerCNT += 1
+        If Loc_VelmeLinSendTimerCNT < C_TMRVelmeLinSEND_RTNCNT Then Exit Sub
+        Loc_VelmeLinSendTimerCNT = 0
+        Loc_VelmeLinSendCycleCnt += 1
+        For Loc_VelmeLinReqPage = 1 To Loc_VelmeLinReqPageMax
+            DoSetQueueVelmeLinCMDREQ_OnlyOne(DoMakeCMD_DMW(Loc_VelmeLinReqPage))
+        Next
+    End Sub
+
+    Private Sub tmrVelmeLinRECV_Tick(sender As System.Object, e As System.EventArgs) Handles tmrVelmeLinRECV.Tick
+        If txtEventVelmeLinRCV.Text <> C_EVENT Then txtEventVelmeLinRCV.Text = C_EVENT
+    End Sub
+
+    ''' <summary>
+    ''' A new status record of the unit refreshes the main window (txtDataUpdate).
+    ''' </summary>
+    Private Sub txtEventVelmeLinRCV_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventVelmeLinRCV.TextChanged
+        If txtEventVelmeLinRCV.Text <> C_EVENT Then Exit Sub
+        txtEventVelmeLinRCV.Text = ""
+        If G_DMWatchRecvCnt = Loc_DMWatchRecvCntLast Then Exit Sub
+        Loc_DMWatchRecvCntLast = G_DMWatchRecvCnt
+        LoctmrVelmeLinRECVCnt += 1
+        txtDataUpdate.Text = C_EVENT
+    End Sub
+
+    ''' <summary>
+    ''' Shows the last status of the unit: figures, graph, alarm lamps, slave states; alarm mail.
+    ''' In the alarm test (chkALARMMAILTEST) the prediction is the one set with +/-.
+    ''' </summary>
+    Private Sub txtDataUpdate_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtDataUpdate.TextChanged
+        If txtDataUpdate.Text <> C_EVENT Then Exit Sub
+        txtDataUpdate.Text = ""
+        G_VelmeLinConnectFlag = 1
+        DoDispConnectSTS(1)
+        DoSetMaxDemandVal()
+        DoDmDisp()
+        DoCHECKAndDispALARM()
+        DoDispKOKISTs()
+        DoAlarmMailProc(CInt(Val(G_DMWatch.strALF)), G_DMDisp.DmVal, If(G_DBG_ALARMDBGMode, G_DBG_YSVal, G_DMDisp.YsVal))
+    End Sub
+
+    ''' <summary>
+    ''' Blinks the alarm lamp of Loc_BlinkSelect (1 注意, 2 警戒, 3 限界), lights the SND/RCV pilots
+    ''' after traffic and colours the connection box.
+    ''' </summary>
+    Private Sub tmrBlink_Tick(sender As System.Object, e As System.EventArgs) Handles tmrBlink.Tick
+        Dim lblAlm() As Label = {lblAlm1, lblAlm2, lblAlm3}
+        For i As Integer = 1 To 3
+            Dim colAlarm As Color = If(i = 3, Loc_ALARMCOL_BACKALARM_GK, Loc_ALARMCOL_BACKALARM)
+            If i = Loc_BlinkSelect AndAlso (Loc_BlinkSelectLast <> Loc_BlinkSelect OrElse lblAlm(i - 1).BackColor <> colAlarm) Then
+                lblAlm(i - 1).BackColor = colAlarm
+            Else
+                lblAlm(i - 1).BackColor = Loc_ALARMCOL_BACKNORMAL
+            End If
+        Next
+        Loc_BlinkSelectLast = Loc_BlinkSelect
+
+        If Loc_PILOT_Sending <> 0 Then Loc_PILOT_SND_BLINKCNT = C_PILOT_SNDRCV_DEFCNT
+        If Loc_PILOT_Receiving <> 0 Then Loc_PILOT_RCV_BLINKCNT = C_PILOT_SNDRCV_DEFCNT
+        ToolStripStatusLblSND.ForeColor = If(Loc_PILOT_SND_BLINKCNT > 0, Loc_PILOT_COLOR_SND_ON, Loc_PILOT_COLOR_SND_OF)
+        ToolStripStatusLblRCV.ForeColor = If(Loc_PILOT_RCV_BLINKCNT > 0, Loc_PILOT_COLOR_RCV_ON, Loc_PILOT_COLOR_RCV_OF)
+        If Loc_PILOT_Sending = 0 AndAlso Loc_PILOT_SND_BLINKCNT > 0 Then Loc_PILOT_SND_BLINKCNT -= 1
+        If Loc_PILOT_Receiving = 0 AndAlso Loc_PILOT_RCV_BLINKCNT > 0 Then Loc_PILOT_RCV_BLINKCNT -= 1
+        Loc_PILOT_Sending = 0
+        Loc_PILOT_Receiving = 0
+
+        If Not IsOpen() Then
+            txtCONNECTSTS.BackColor = Loc_CONNECTCOL_BACKOF
+            txtCONNECTSTS.ForeColor = Loc_CONNECTCOL_FOREOF
+        ElseIf G_VelmeLinConnectFlag = 0 Then
+            txtCONNECTSTS.BackColor = Loc_CONNECTCOL_BACKON
+            txtCONNECTSTS.ForeColor = Loc_CONNECTCOL_FOREON
+        Else
+            txtCONNECTSTS.BackColor = Loc_CONNECTCOL_BACKNORMAL
+            txtCONNECTSTS.ForeColor = Loc_CONNECTCOL_FORENORMAL
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Every second: the scheduled jobs and the scheduled connect/disconnect, the reopen of a TCP
+    ''' link C_TCPOPENREQ_CNT seconds after an error, the connection status.
+    ''' </summary>
+    Private Sub tmrSystem_Tick(sender As System.Object, e As System.EventArgs) Handles tmrSystem.Tick
+        Loc_SystemCnt += 1
+        txtEventSystem.Text = C_EVENT
+        txtEVENTCheckConDiscon.Text = C_EVENT
+        If Loc_TCPOPEN_REQUESTFlag > 0 Then
+            Loc_TCPOPEN_REQUESTFlag -= 1
+            If Loc_TCPOPEN_REQUESTFlag = 0 AndAlso G_TCP = True AndAlso Not IsOpen() Then
+                Call DoDispText("TCP Reopen")
+                DoBtnRSOpen_Click()
+            End If
+        End If
+        DoDispConnectStatus()
+    End Sub
+
+    ''' <summary>
+    ''' The daily read of yesterday's data at [BASEINF] LASTDAYREADHOUR:LASTDAYREADMINUTE, once a day.
+    ''' </summary>
+    Private Sub txtEventSystem_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventSystem.TextChanged
+        If txtEventSystem.Text <> C_EVENT Then Exit Sub
+        txtEventSystem.Text = ""
+        If G_LastDayAutoRecv <> 1 Then Exit Sub
+        If Now.Hour <> G_LastDayAutoHOUR OrElse Now.Minute <> G_LastDayAutoMINU Then Exit Sub
+        If G_LastDayExecYYYYMMDD = CInt(KSPToday2()) Then Exit Sub
+        DoSaveEventInf1_LastDay()
+        DoConfirmAutoDataRead_DailyDemand()
+        DoConfirmAutoDataRead_DailyEco()
+    End Sub
+
+    ''' <summary>
+    ''' At [BASEINF] AUTODISCONNHOUR:MINU the link closes; at AUTOCONNECTHOUR:MINU it opens again
+    ''' when AUTOCONNECT is set or the schedule closed it. Each runs once in its minute.
+    ''' </summary>
+    Private Sub txtEVENTCheckConDiscon_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEVENTCheckConDiscon.TextChanged
+        Static intLastMinute As Integer = -1
+        If txtEVENTCheckConDiscon.Text <> C_EVENT Then Exit Sub
+        txtEVENTCheckConDiscon.Text = ""
+        Dim intMinute As Integer = Now.Hour * 100 + Now.Minute
+        If intMinute = intLastMinute Then Exit Sub
+        intLastMinute = intMinute
+        If intMinute = G_AutoDisConnHOUR * 100 + G_AutoDisConnMINU AndAlso IsOpen() Then
+            BtnRSClose_Click(BtnRSClose, EventArgs.Empty)
+            Loc_SystemAutoConDisConCnt = 1
+        End If
+        If intMinute = G_AutoConnectHOUR * 100 + G_AutoConnectMINU AndAlso (G_AutoConnect <> 0 OrElse Loc_SystemAutoConDisConCnt <> 0) AndAlso Not IsOpen() Then
+            Loc_SystemAutoConDisConCnt = 0
+            BtnRSOpen_Click(BtnRSOpen, EventArgs.Empty)
+        End If
+    End Sub
+#End Region
+
     Private Sub DoDispDemandAlarmLimit()
         Me.txtLimitCHUUI.Text = G_CHUUIKW & " kW"
         Me.txtLimitKEIKAI.Text = G_KEIKAIKW & " kW"
@@ -257,7 +474,7 @@ Partial Public Class FrmMain
     ''' A closed port forces G_VelmeLinConnectFlag to 0. An open port with flag 0 shows "Connecting".
     ''' </summary>
     Private Sub DoDispConnectStatus()
-        If IsPortOpenCommon() = 0 Then
+        If IsOpen() = 0 Then
             Me.lblStsRight.Text = "NotConnect"
             G_VelmeLinConnectFlag = 0
             Call DoDispConnectSTS(G_VelmeLinConnectFlag)

@@ -190,7 +190,7 @@ Partial Public Class FrmMain
         ' These helpers run before the form texts are assigned, so anything set below overrides
         ' what they set on the same controls.
         Call DoLanguageWORD_FrmMain()
-        Call DoMakeCNTableEN()
+        Call DoMakeCNTable_English()
 
         'ボタン類はまとめて表示
         BtnRSOpen.Font = pf9

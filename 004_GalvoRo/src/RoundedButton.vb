@@ -260,7 +260,7 @@ Public Class RoundedButton
     ''' <param name="radius">角の半径</param>
     ''' <returns>角が丸いフレーム</returns>
     ''' <remarks></remarks>
-    Private Overloads Function GetRoundedPath(ByVal rect As Rectangle, ByVal radius As Integer) As GraphicsPath
+    Friend Shared Function GetRoundedPath(ByVal rect As Rectangle, ByVal radius As Integer) As GraphicsPath
         ' The caller owns the returned path and must dispose it.
         Dim path As New GraphicsPath()
         Dim dia As Integer = radius * 2

@@ -285,10 +285,11 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Index 0 selects TCP, and any other index, including no selection (-1), selects serial.
+    ''' Index 1 ("TCP/IP", as DoInitScreen fills the list) selects TCP; any other index, including
+    ''' no selection (-1), selects serial.
     ''' </summary>
     Private Sub DoSelectTCPRS232C()
-        If cmbTCPRS232C.SelectedIndex = 0 Then
+        If cmbTCPRS232C.SelectedIndex = 1 Then
             G_TCP = True
         Else
             G_TCP = False
@@ -989,6 +990,96 @@ Partial Public Class FrmMain
     Private Sub BtnRSOpen_Click(sender As System.Object, e As System.EventArgs) Handles BtnRSOpen.Click
         DoBtnRSOpen_Click()
         cmbTCPRS232C.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Opens the link chosen (TCP or RS-232C); on success only 切断 stays available.
+    ''' </summary>
+    Private Sub DoBtnRSOpen_Click()
+        If G_TCP = True Then
+            DoTCPOpen()
+        Else
+            DoRsOpen()
+        End If
+        If IsOpen() Then
+            BtnRSOpen.Enabled = False
+            BtnRSClose.Enabled = True
+            G_SendRoutineEnableFlag = 1
+            ' the first status request goes out on the next tick of the send loop
+            Loc_VelmeLinSendTimerCNT = C_TMRVelmeLinSEND_RTNCNT
+            DoDispConnectSTS(1)
+        ElseIf G_TCP = True Then
+            ' tried again by tmrSystem until 切断
+            Loc_TCPOPEN_REQUESTFlag = C_TCPOPENREQ_CNT
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 切断: closes the link; the link type may be chosen again.
+    ''' </summary>
+    Private Sub BtnRSClose_Click(sender As System.Object, e As System.EventArgs) Handles BtnRSClose.Click
+        DoCloseProc()
+        BtnRSOpen.Enabled = True
+        BtnRSClose.Enabled = False
+        cmbTCPRS232C.Enabled = True
+        DoDispConnectSTS(0)
+    End Sub
+
+    ''' <summary>
+    ''' The debug panel's send box: the command typed is queued like any other and sent framed.
+    ''' </summary>
+    Private Sub BtnSend_Click(sender As System.Object, e As System.EventArgs) Handles BtnSend.Click
+        If txtSend.Text.Trim.Length = 0 Then Exit Sub
+        DoSetQueueVelmeLinCMDREQ_CheckMax(txtSend.Text.Trim)
+    End Sub
+
+    Private Sub cmbTCPRS232C_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbTCPRS232C.SelectedIndexChanged
+        DoSelectTCPRS232C()
+    End Sub
+
+    Private Sub btnDISPCALENDER_Click(sender As System.Object, e As System.EventArgs) Handles btnDISPCALENDER.Click
+        Dim bShow As Boolean = (btnDISPCALENDER.Text = "+")
+        btnDISPCALENDER.Text = If(bShow, "-", "+")
+        DoLocateAndDispCALENDAR(bShow)
+    End Sub
+
+    ''' <summary>
+    ''' Alarm test: the prediction the alarm check takes starts from the one shown, then moves by
+    ''' C_UPDOWN with + and -.
+    ''' </summary>
+    Private Sub chkALARMMAILTEST_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkALARMMAILTEST.CheckedChanged
+        G_DBG_ALARMDBGMode = chkALARMMAILTEST.Checked
+        G_DBG_YSVal = G_DMDisp.YsVal
+    End Sub
+
+    Private Sub btnTESTPLUS_Click(sender As System.Object, e As System.EventArgs) Handles btnTESTPLUS.Click
+        G_DBG_YSVal += C_UPDOWN
+    End Sub
+
+    Private Sub btnTESTMINUS_Click(sender As System.Object, e As System.EventArgs) Handles btnTESTMINUS.Click
+        G_DBG_YSVal -= C_UPDOWN
+    End Sub
+
+    Private Sub BtnExit_Click(sender As System.Object, e As System.EventArgs) Handles BtnExit.Click
+        DoExit()
+    End Sub
+
+    ''' <summary>
+    ''' Once, one second after Load: shows and enables the toolbar and panels, the background
+    ''' picture, the calendar, today's maximum demand and the graph; the right-click menu of the
+    ''' form holds the maintenance settings.
+    ''' </summary>
+    Private Sub tmrOneTime_Tick(sender As System.Object, e As System.EventArgs) Handles tmrOneTime.Tick
+        tmrOneTime.Enabled = False
+        DoVisibleOnonSTART()
+        DoControlEnableDisable(True)
+        DoDispBACKPICandCompanyEtc()
+        DoLocateAndDispCALENDAR(True)
+        DoReadTodayMaxDemand()
+        DoSetMaxDemandVal_Init()
+        DoInitGraph()
+        Me.ContextMenuStrip = ContextMenuStrip1
+        DoStartLinkTimers()
     End Sub
 
 End Class

@@ -36,6 +36,8 @@ Namespace My
             ' Lets the splash screen repaint before the heavier set-up steps.
             DoDoEvents()
             DoMainInitEco(My.Resources.icoEcoNew)    '初期設定
+            DoInitMasBunrui()
+            DoReadSeigyoTimeADJUST()
 
             DoECReadNowData()    'データの読み込み
 
