@@ -70,7 +70,7 @@ Public Class FrmGetDmdData
         nMaxDD = KSPRetNumberOfDate(lGetY, lGetM)
 
         '当月の場合１．最大値を当日までとする
-        If lGetM = nNowMM Then
+        If lGetM = nNowMM And lGetY = Val(strNowY) Then
             If nMaxDD > nNowDD Then
                 nMaxDD = nNowDD
             End If
@@ -272,10 +272,9 @@ ExitSub:
         '正常終了
         Select Case nRet
             Case 0
-                ' The year and month were already advanced past the last fetched month before the
-                ' range check ended the loop.
-                G_SelectY = Format$(lGetY, "0000") 'タイトル表示用
-                G_SelectM = Format$(lGetM, "00") 'タイトル表示用
+                ' The last fetched month is the end of the range.
+                G_SelectY = Mid$(strGetTo, 1, 4) 'タイトル表示用
+                G_SelectM = Mid$(strGetTo, 5, 2) 'タイトル表示用
 
                 DoDMRead() '終わったら１回読み込み
 

@@ -187,7 +187,6 @@ Module ModVelmeLin
     Public G_TCP_PORTNO As Integer = 50000
 
     Public G_EcoDirType As Integer = 1
-    Public G_EcoDirName As String = ""
 
     'デマンドトップメニュー表示用の通信
     Public G_DmdDyspMaxDemandVal As String = ""
@@ -308,9 +307,6 @@ Module ModVelmeLin
         '2010/04/14 追加
         clGlaph = New ClsGlaphView
 
-        'マイイニシャルファイルのパスを固定する
-        DoMakeMyIniPath()
-
         G_EcoDirType = 1
 
         If G_EcoDirType = 1 Then
@@ -318,6 +314,9 @@ Module ModVelmeLin
         Else
             G_EcoDirName = "C:\GRP1"
         End If
+
+        'マイイニシャルファイルのパスを固定する
+        DoMakeMyIniPath()
 
         '省エネ用テンポラリ初期化
         DoEcDataInit()
@@ -570,7 +569,7 @@ Module ModVelmeLin
         rgbR = Val(DoGetIniString("Coloer", "ForeColor_R", Format(G_bForeColor.R, "0"), FilePath))
         rgbG = Val(DoGetIniString("Coloer", "ForeColor_G", Format(G_bForeColor.G, "0"), FilePath))
         rgbB = Val(DoGetIniString("Coloer", "ForeColor_B", Format(G_bForeColor.B, "0"), FilePath))
-        G_bForeColor = Color.FromArgb(0, 200, 200)
+        G_bForeColor = Color.FromArgb(rgbR, rgbG, rgbB)
 
         ' グラフバック色
         rgbR = Val(DoGetIniString("Coloer", "GlaphBackColoer_R", Format(G_bGlaphBackColoer.R, "0"), FilePath))
@@ -716,9 +715,9 @@ Module ModVelmeLin
     Public Function DoGetEcoDataDirYear(ByVal Grp As Integer, ByVal year As String) As String
 
         If G_EcoDirType = 1 Then
-            DoGetEcoDataDirYear = "C:\GRP" + Format(Grp, "00") & "\EC1\Y" & year
+            DoGetEcoDataDirYear = System.IO.Path.GetFullPath("C:\GRP" + Format(Grp, "00") & "\EC1\Y" & year)
         Else
-            DoGetEcoDataDirYear = "C:\GRP" + Format(Grp, "0") & "\EC1\Y" & year
+            DoGetEcoDataDirYear = System.IO.Path.GetFullPath("C:\GRP" + Format(Grp, "0") & "\EC1\Y" & year)
         End If
     End Function
 
@@ -736,7 +735,7 @@ Module ModVelmeLin
     End Function
 
     Public Function DoGetEcoDataDir3(ByVal RootDir As String, ByVal year As String, ByVal ch As Integer) As String
-        DoGetEcoDataDir3 = RootDir & "\EC1\Y" & year & "\DAY\CH" & Format(ch, "00")
+        DoGetEcoDataDir3 = System.IO.Path.GetFullPath(RootDir & "\EC1\Y" & year & "\DAY\CH" & Format(ch, "00"))
     End Function
 
     Public Sub DoMakeEcoDataDir(ByVal Grp As Integer, ByVal year As String, ByVal ch As Integer)
@@ -753,31 +752,31 @@ Module ModVelmeLin
         '「GRP*」フォルダー
         wStr = "C:\GRP" + Format(Grp, "00")
         If System.IO.Directory.Exists(wStr) = False Then
-            System.IO.Directory.CreateDirectory(wStr)
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetFullPath(wStr))
         End If
 
         '「EC1」フォルダー
         wStr = "C:\GRP" + Format(Grp, "00") & "\EC1"
         If System.IO.Directory.Exists(wStr) = False Then
-            System.IO.Directory.CreateDirectory(wStr)
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetFullPath(wStr))
         End If
 
         '「Y****」フォルダー
         wStr = "C:\GRP" + Format(Grp, "00") & "\EC1\Y" & year
         If System.IO.Directory.Exists(wStr) = False Then
-            System.IO.Directory.CreateDirectory(wStr)
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetFullPath(wStr))
         End If
 
         '「DAY」フォルダー
         wStr = "C:\GRP" + Format(Grp, "00") & "\EC1\Y" & year & "\DAY"
         If System.IO.Directory.Exists(wStr) = False Then
-            System.IO.Directory.CreateDirectory(wStr)
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetFullPath(wStr))
         End If
 
         '「CH**」フォルダー
         wStr = "C:\GRP" + Format(Grp, "00") & "\EC1\Y" & year & "\DAY\CH" & Format(ch, "00")
         If System.IO.Directory.Exists(wStr) = False Then
-            System.IO.Directory.CreateDirectory(wStr)
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetFullPath(wStr))
         End If
 
     End Sub
@@ -1622,7 +1621,7 @@ Exitprc:
                     wDataFolder = DoGetEcoTempDir(G_SelectY, wCh)
 
                     If System.IO.Directory.Exists(wDataFolder) = True Then
-                        Fname = wDataFolder & "\m" & Format(Mi, "00") & "d" & Format(Di, "00") & "t" & ".TXT"
+                        Fname = wDataFolder & "\m" & Format(Mi, "00") & "d" & Format(Di, "00") & ".TXT"
                         If (System.IO.File.Exists(Fname)) Then
                             My.Application.DoEvents()
                             ReadEcoTempText(wCh, Fname, Mi)
@@ -1638,7 +1637,7 @@ Exitprc:
 
     Public Function DoGetEcoTempDir(ByVal year As String, ByVal ch As Integer) As String
 
-        DoGetEcoTempDir = "C:\ECDAT\TEMP\Y" & year & "\DAY\CH" & Format(ch, "00")
+        DoGetEcoTempDir = System.IO.Path.GetFullPath("C:\ECDAT\TEMP\Y" & year & "\DAY\CH" & Format(ch, "00"))
 
     End Function
 
@@ -2259,8 +2258,6 @@ Exitprc:
 
                             w1d = w1d & wHi & ":" & wHi2 & vbTab
 
-                            w1d = w1d & vbTab
-
                             wLs = wp * 32
                             w1d = w1d & wdt.Substring(wLs, 4) & vbTab
                             w1d = w1d & wdt.Substring(wLs + 4, 4) & vbTab
@@ -2446,8 +2443,6 @@ Exitprc:
                             End If
 
                             w1d = w1d & wHi & ":" & wHi2 & vbTab
-
-                            w1d = w1d & vbTab
 
                             wLs = wp * 32
                             w1d = w1d & wdt.Substring(wLs, 4) & vbTab
@@ -2878,6 +2873,7 @@ L1:
         End If
     End Sub
 
+#If Not QUAVARA Then ' 003 (QuavaRa) builds these from its ModVelmeLinCALC
     ''' <summary>
     ''' 秒から時間に変換
     ''' </summary>
@@ -2896,8 +2892,10 @@ L1:
         End If
     End Function
 
+#End If
 #Region "計算処理集"
 
+#If Not QUAVARA Then ' 003 (QuavaRa) builds these from its ModVelmeLinCALC
     ''' <summary>
     ''' 制御電力量の計算
     ''' </summary>
@@ -2997,6 +2995,7 @@ L1:
             DoGetTimeFormatForSec = Format(wH, "0") & ":" & Format(wM, "00") & ":" & Format(wS, "00")
         End If
     End Function
+#End If
 
     ''' <summary>
     ''' デマンドトップメニュー表示用データの作成

@@ -480,7 +480,8 @@ Module KSPBAS1
         KSPDoSplitFileName(sFileFullPath, sPath, sFile, sExt)
 
         Try
-            System.IO.Directory.CreateDirectory(sPath)
+            ' The full path lets Mono map "\" separators (MONO_IOMAP) in a relative path too.
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetFullPath(sPath))
         Catch ex As Exception
             intRetCode = -3
         End Try
