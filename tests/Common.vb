@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
 Imports Xunit
 
 ' Every test changes the process-wide current directory or starts programs: run them one at a time.
@@ -40,4 +42,41 @@ Namespace Common
             Return tOut.Result
         End Function
     End Module
+
+    ''' <summary>The SMTP stand-in (stubs/smtp/smtpd.py) on a free loopback port, for the tests of SendMail and GalvoRo.</summary>
+    Public Class SmtpStandIn
+        Implements IDisposable
+        Public ReadOnly Port As Integer = FreePort()
+        Public ReadOnly MailDir As String = Path.Combine(Path.GetTempPath(), "galvoro-tests", Guid.NewGuid().ToString("N"))
+        Private ReadOnly prc As Process
+
+        Public Sub New()
+            Dim sPy = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "stubs", "smtp", "smtpd.py")
+            Dim psi As New ProcessStartInfo("/usr/bin/python3", $"""{sPy}"" {Port} ""{MailDir}""")
+            psi.UseShellExecute = False
+            psi.RedirectStandardOutput = True
+            prc = Process.Start(psi)
+            prc.StandardOutput.ReadLine()   ' "ready"
+        End Sub
+
+        Public Shared Function FreePort() As Integer
+            Dim l As New TcpListener(IPAddress.Loopback, 0)
+            l.Start()
+            FreePort = CType(l.LocalEndpoint, IPEndPoint).Port
+            l.Stop()
+        End Function
+
+        ''' <summary>The messages stored since the last call, with LF line ends.</summary>
+        Public Function Take() As String()
+            Dim files = Directory.GetFiles(Path.Combine(MailDir, "new"))
+            Dim s = files.Select(Function(f) File.ReadAllText(f).Replace(vbCr, "")).ToArray()
+            For Each f In files : File.Delete(f) : Next
+            Return s
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            prc.Kill()
+            Directory.Delete(MailDir, True)
+        End Sub
+    End Class
 End Namespace

@@ -133,20 +133,29 @@ Public Class Frm93Print
         '印刷ドキュメント設定
         印刷プレビューダイアログ.Document = pd
         '印刷ボタン変更
-        ts = CType(印刷プレビューダイアログ.Controls(1), ToolStrip)
-        img = ts.Items(0).Image
-        tsBtn = New ToolStripButton()
-        tsBtn.DisplayStyle = ToolStripItemDisplayStyle.Image
-        tsBtn.Image = img
-        tsBtn.ImageTransparentColor = Color.Magenta
-        tsBtn.Name = "ToolStripButton1"
-        tsBtn.Size = New System.Drawing.Size(23, 22)
-        tsBtn.Text = "プリンタ選択"
-        ' The built-in print button sends the job straight to the printer. It is replaced by a
-        ' button with the same image that opens the printer choice first.
-        ts.Items.RemoveAt(0)
-        ts.Items.Insert(0, tsBtn)
-        AddHandler tsBtn.Click, AddressOf print_start
+        ts = 印刷プレビューダイアログ.Controls.OfType(Of ToolStrip)().FirstOrDefault()
+        If ts IsNot Nothing Then
+            img = ts.Items(0).Image
+            tsBtn = New ToolStripButton()
+            tsBtn.DisplayStyle = ToolStripItemDisplayStyle.Image
+            tsBtn.Image = img
+            tsBtn.ImageTransparentColor = Color.Magenta
+            tsBtn.Name = "ToolStripButton1"
+            tsBtn.Size = New System.Drawing.Size(23, 22)
+            tsBtn.Text = "プリンタ選択"
+            ' The built-in print button sends the job straight to the printer. It is replaced by a
+            ' button with the same image that opens the printer choice first.
+            ts.Items.RemoveAt(0)
+            ts.Items.Insert(0, tsBtn)
+            AddHandler tsBtn.Click, AddressOf print_start
+        Else
+            ' Mono's preview has a ToolBar, whose first button (print) prints nothing: it opens the
+            ' printer choice here.
+            Dim tb As ToolBar = 印刷プレビューダイアログ.Controls.OfType(Of ToolBar)().First()
+            AddHandler tb.ButtonClick, Sub(s As Object, ev As ToolBarButtonClickEventArgs)
+                                           If tb.Buttons.IndexOf(ev.Button) = 0 Then print_start(s, ev)
+                                       End Sub
+        End If
 
 
         With prtDialog
@@ -167,6 +176,8 @@ Public Class Frm93Print
     Private Sub print_start(sender As System.Object, e As System.EventArgs)
         ' Cancelling leaves the preview open and prints nothing.
         If prtDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' Mono's preview leaves its own controller on the document: print to the printer.
+            pd.PrintController = New StandardPrintController
             pd.Print()
         End If
     End Sub

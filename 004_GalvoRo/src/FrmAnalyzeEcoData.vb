@@ -1007,7 +1007,7 @@ Public Class FrmAnalyzeEcoData
         If iLicenseOK = 0 Then
             MyRetMsg = "メール送信はオプションです。"
         Else
-            MyRetMsg = DoSendMailProcedure(sMailSendTo, sSubject, sAttachFile, "")
+            MyRetMsg = DoSendMailProcedure(sMailSendTo, sSubject, sMailBody, sAttachFile)
         End If
 
         Return MyRetMsg

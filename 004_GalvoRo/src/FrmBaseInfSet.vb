@@ -284,6 +284,7 @@ Public Class FrmBaseInfSet
         Call DoSaveRIKIRITU()
         ' その他設定項目保存
         DoSaveEtcBaseInf()
+        DoSaveEtcBaseInf2()
         ' 月次メール「送信」にした時の処理
         If (Loc_MonthlyMail = 0) And (G_MonthlyMail = 1) Then
             ' 前月データを取得した瞬間(20XXXYY1;0000)の

@@ -390,8 +390,7 @@ Public Class FrmKEIHOUControlPercent
 
         ToolStripStatusLblMsg.Text = Loc_MSG_02 & Loc_WritPageNo.ToString
 
-        ' Only the first page of a write uses DoMakeCMD_E101ACW; the timer sends later pages with
-        ' DoMakeCMD_CNW. Reads follow the same pattern with DoMakeCMD_E101ACR and DoMakeCMD_CNR.
+        ' The timer sends the later pages the same way; reads use DoMakeCMD_E101ACR.
         strSendCMD = DoMakeCMD_E101ACW(Loc_WritPageNo, G_KEIHOUCTLPERCENT(Loc_WritPageNo))
 
         Call DoSetQueueVelmeLinCMDREQ_OnlyOne(strSendCMD)
@@ -558,7 +557,7 @@ Public Class FrmKEIHOUControlPercent
                 txtBlinkMsg.Text = ""
             Else
                 ToolStripStatusLblMsg.Text = Loc_MSG_01 & Loc_ReadPageNo.ToString
-                strSendCMD = DoMakeCMD_CNR(Loc_ReadPageNo)
+                strSendCMD = DoMakeCMD_E101ACR(Loc_ReadPageNo)
                 Call DoSetQueueVelmeLinCMDREQ_OnlyOne(strSendCMD)
                 Loc_WaitRcvorTimeoutCNT = C_WAITRCVORTIMEOUTCNT
                 tmrWaitTimeOut.Interval = C_WAITRCVORTIMEOUT_INTERVAL
@@ -573,7 +572,7 @@ Public Class FrmKEIHOUControlPercent
                 txtBlinkMsg.Text = ""
             Else
                 ToolStripStatusLblMsg.Text = Loc_MSG_02 & Loc_WritPageNo.ToString
-                strSendCMD = DoMakeCMD_CNW(Loc_WritPageNo, G_KEIHOUCTLPERCENT(Loc_WritPageNo))
+                strSendCMD = DoMakeCMD_E101ACW(Loc_WritPageNo, G_KEIHOUCTLPERCENT(Loc_WritPageNo))
                 Call DoSetQueueVelmeLinCMDREQ_OnlyOne(strSendCMD)
                 Loc_WaitRcvorTimeoutCNT = C_WAITRCVORTIMEOUTCNT
                 tmrWaitTimeOut.Interval = C_WAITRCVORTIMEOUT_INTERVAL

@@ -509,8 +509,8 @@ Public Class FrmKUUCHOUKIONOF
 
         If Loc_ReadPageNo > 0 Then
 
-            ' The reply for this page is taken from G_JUNJOCTL at the same index.
-            Loc_KUUCHOUKICTL(Loc_ReadPageNo) = G_JUNJOCTL(Loc_ReadPageNo)
+            ' The reply for this page is taken from G_KUUCHOUKICTL at the same index.
+            Loc_KUUCHOUKICTL(Loc_ReadPageNo) = G_KUUCHOUKICTL(Loc_ReadPageNo)
 
             Loc_ReadPageNo = Loc_ReadPageNo + 1   'リード対象をインクリ
             If Loc_ReadPageNo > Loc_MyPageCNT Then

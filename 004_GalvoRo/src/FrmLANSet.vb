@@ -91,6 +91,9 @@ Public Class FrmLANSet
 
         G_IP00 = Loc_IP
         G_PORT00 = Loc_PortNo
+        ' DoSaveLANSet saves the address under 003's names
+        G_SendIP = G_IP00
+        G_SendPortNo = G_PORT00
 
         DoSaveLANSet()
 

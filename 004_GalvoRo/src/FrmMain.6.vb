@@ -286,7 +286,9 @@ Partial Public Class FrmMain
         tmrVelmeLinRECV.Enabled = True
         tmrBlink.Enabled = True
         tmrSystem.Enabled = True
-        If G_AutoConnect <> 0 Then DoBtnRSOpen_Click()
+        tmrFTPStart.Interval = 1000
+        tmrFTPStart.Enabled = True
+        If G_AutoConnect <> 0 Then BtnRSOpen_Click(BtnRSOpen, EventArgs.Empty)
     End Sub
 
     Private Sub tmrTCP_Tick(sender As System.Object, e As System.EventArgs) Handles tmrTCP.Tick
@@ -438,20 +440,39 @@ Partial Public Class FrmMain
     ''' when AUTOCONNECT is set or the schedule closed it. Each runs once in its minute.
     ''' </summary>
     Private Sub txtEVENTCheckConDiscon_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEVENTCheckConDiscon.TextChanged
-        Static intLastMinute As Integer = -1
+        Static intDisConnDone As Integer = -1
+        Static intConnectDone As Integer = -1
         If txtEVENTCheckConDiscon.Text <> C_EVENT Then Exit Sub
         txtEVENTCheckConDiscon.Text = ""
         Dim intMinute As Integer = Now.Hour * 100 + Now.Minute
-        If intMinute = intLastMinute Then Exit Sub
-        intLastMinute = intMinute
-        If intMinute = G_AutoDisConnHOUR * 100 + G_AutoDisConnMINU AndAlso IsOpen() Then
+        If intMinute = G_AutoDisConnHOUR * 100 + G_AutoDisConnMINU AndAlso intMinute <> intDisConnDone AndAlso IsOpen() Then
+            intDisConnDone = intMinute
             BtnRSClose_Click(BtnRSClose, EventArgs.Empty)
             Loc_SystemAutoConDisConCnt = 1
         End If
-        If intMinute = G_AutoConnectHOUR * 100 + G_AutoConnectMINU AndAlso (G_AutoConnect <> 0 OrElse Loc_SystemAutoConDisConCnt <> 0) AndAlso Not IsOpen() Then
+        If intMinute = G_AutoConnectHOUR * 100 + G_AutoConnectMINU AndAlso intMinute <> intConnectDone AndAlso (G_AutoConnect <> 0 OrElse Loc_SystemAutoConDisConCnt <> 0) AndAlso Not IsOpen() Then
+            intConnectDone = intMinute
             Loc_SystemAutoConDisConCnt = 0
             BtnRSOpen_Click(BtnRSOpen, EventArgs.Empty)
         End If
+    End Sub
+
+    Private Sub tmrFTPStart_Tick(sender As System.Object, e As System.EventArgs) Handles tmrFTPStart.Tick
+        txtEventFTPStart.Text = C_EVENT
+    End Sub
+
+    ''' <summary>
+    ''' At the FTP time ([FTP] HOUR:MINUTE), once a day, yesterday's collected data go to the FTP
+    ''' server when one is set.
+    ''' </summary>
+    Private Sub txtEventFTPStart_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventFTPStart.TextChanged
+        Static intDoneYYYYMMDD As Integer = 0
+        If txtEventFTPStart.Text <> C_EVENT Then Exit Sub
+        txtEventFTPStart.Text = ""
+        If G_FTPHost = "" OrElse Now.Hour <> G_FTPHour OrElse Now.Minute <> G_FTPMinute Then Exit Sub
+        If intDoneYYYYMMDD = CInt(KSPToday2()) Then Exit Sub
+        intDoneYYYYMMDD = CInt(KSPToday2())
+        Call DoDispText("FTP:" & DoFTPUploadCollectedData(Today.AddDays(-1)))
     End Sub
 #End Region
 
@@ -1065,7 +1086,7 @@ Partial Public Class FrmMain
 
                 If G_PCALARMMAILONOFF > 0 And G_HaveMailLicense > 0 Then
 
-                    sRET = DoSendMail_ByAlarm(iAl1, dblVDM, dblVYS)
+                    sRET = DoSendMail_ByAlarm(iRetFlag, dblVDM, dblVYS)
 
                     If sRET = "0000" Then
                         Me.lblStsLeft.Text = DoRetAlarmTypeFromNo(iAl1) & "【PC】警報メールを送信しました。"

@@ -12,7 +12,7 @@ Public Class FrmSendTestMail
         txtTo.ReadOnly = True
         DoAddOKCancel(Me, 1, Sub()
                                  Dim sRet As String = DoSendMailProcedure(DoRetMailSendTo(), "テストメール", "テストメールです。")
-                                 MsgBox(If(sRet = "", "送信しました。", sRet), MsgBoxStyle.Information, Me.Text)
+                                 MsgBox(If(sRet = "0000", "送信しました。", "送信できませんでした。" & vbCrLf & sRet), MsgBoxStyle.Information, Me.Text)
                              End Sub, "送信")
     End Sub
 End Class

@@ -77,7 +77,7 @@ Module ModChart
     '--------------------------------------------------------------------------------
     Public Sub DoChartSetData(ByVal csvFileName As String)
         Dim FilePath As String
-        Dim ParentPath As String = System.Windows.Forms.Application.StartupPath
+        Dim ParentPath As String = G_MyPath
         FilePath = System.IO.Path.Combine(ParentPath, csvFileName)
         ' Clear drops only the rows and Tables.Clear drops the tables. After both, an empty or
         ' unreadable file leaves the data set with no table at all.

@@ -61,16 +61,11 @@ Module ModDemandWatch
     Public G_AlarmMail As Integer = 0
     Public G_MailSendOption As Integer = 0
     Public G_SendFrSMTP As String = ""
+    Public G_SendFrSMTPPort As Integer = 587
     Public G_FromUser As String = ""
     Public G_FromPassword As String = ""
     Public G_FromMailAdr As String = ""
     Private Const C_MAILINF_INIFILE As String = "MAILINF.INI"
-
-    'FTP
-    Public G_FTPHost As String = ""
-    Public G_FTPUser As String = ""
-    Public G_FTPPassword As String = ""
-    Public G_FTPDir As String = ""
 
     ''' <summary>
     ''' 003's screens read G_Debug: here it is [DEBUG] DEBUG (G_Debug1).
@@ -377,6 +372,8 @@ Module ModDemandWatch
         G_DMDataCount = 0
         G_DMWatch = New ClsDmWatch
         DoReadMailBaseInf()
+        DoInitALARMOPTIONDefault()
+        DoReadEventInf1()
         For i As Integer = 1 To GC_KOKISTS_MAX
             G_KokiSts(i) = 0
             G_KokiStsSTR2(i) = ""
@@ -393,30 +390,11 @@ Module ModDemandWatch
     End Sub
 
     ''' <summary>
-    ''' FTP settings (DemandWatch.ini [FTP]).
-    ''' </summary>
-    Public Sub DoInitFTP()
-        Dim sFILE As String = G_MyPath & "" & GC_INIFILE
-        G_FTPHost = KSPDoGetIniString2("FTP", "HOST", G_FTPHost, sFILE)
-        G_FTPUser = KSPDoGetIniString2("FTP", "USER", G_FTPUser, sFILE)
-        G_FTPPassword = KSPDoGetIniString2("FTP", "PASSWORD", G_FTPPassword, sFILE)
-        G_FTPDir = KSPDoGetIniString2("FTP", "DIR", G_FTPDir, sFILE)
-    End Sub
-
-    Public Sub DoSaveFTP()
-        Dim sFILE As String = G_MyPath & "" & GC_INIFILE
-        KSPDoSetIniString("FTP", "HOST", G_FTPHost, sFILE)
-        KSPDoSetIniString("FTP", "USER", G_FTPUser, sFILE)
-        KSPDoSetIniString("FTP", "PASSWORD", G_FTPPassword, sFILE)
-        KSPDoSetIniString("FTP", "DIR", G_FTPDir, sFILE)
-    End Sub
-
-    ''' <summary>
     ''' Mail recipients (EcoViewer_System.ini [SENDTO], where 003's DoSaveMailSendToInf writes them)
     ''' and the mail account of SendMail.exe (MAILINF.INI [MAIL]).
     ''' </summary>
     Public Sub DoReadMailBaseInf()
-        Dim sFILE As String = G_MyPath & "" & C_MAILINF_INIFILE
+        Dim sFILE As String = G_MyPath & "\" & C_MAILINF_INIFILE
         For i As Integer = 1 To GC_SENDTO_MAX
             G_SendTo(i) = KSPDoGetIniString2("SENDTO", "ADDRESS" & i.ToString("00"), "", G_MyPath & "\EcoViewer_System.ini")
         Next
@@ -424,15 +402,17 @@ Module ModDemandWatch
         G_FromUser = KSPDoGetIniString2("MAIL", "User", G_FromUser, sFILE)
         G_FromPassword = KSPDoGetIniString2("MAIL", "PassWord", G_FromPassword, sFILE)
         G_FromMailAdr = KSPDoGetIniString2("MAIL", "MailAdr", G_FromMailAdr, sFILE)
+        G_SendFrSMTPPort = Val(KSPDoGetIniString2("MAIL", "SMTPPort", G_SendFrSMTPPort.ToString, sFILE))
     End Sub
 
     Public Sub DoSaveMailBaseInf()
-        Dim sFILE As String = G_MyPath & "" & C_MAILINF_INIFILE
+        Dim sFILE As String = G_MyPath & "\" & C_MAILINF_INIFILE
         KSPDoSetIniString("MAIL", "SMTPServer", G_SendFrSMTP, sFILE)
         KSPDoSetIniString("MAIL", "User", G_FromUser, sFILE)
         KSPDoSetIniString("MAIL", "PassWord", G_FromPassword, sFILE)
         KSPDoSetIniString("MAIL", "MailAdr", G_FromMailAdr, sFILE)
-        KSPDoSetIniString("BASEINF", "MAILSENDOPTION", G_MailSendOption.ToString, G_MyPath & "" & GC_INIFILE)
+        KSPDoSetIniString("MAIL", "SMTPPort", G_SendFrSMTPPort.ToString, sFILE)
+        KSPDoSetIniString("BASEINF", "MAILSENDOPTION", G_MailSendOption.ToString, G_MyPath & "\" & GC_INIFILE_BASEINF)
     End Sub
 
     ''' <summary>

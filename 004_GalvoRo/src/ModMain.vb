@@ -30,9 +30,13 @@ Module ModMain
     Public GC_INIFILEOP As String = "DemandWatchOP.ini"
     Public GC_INIFILECOMPANYNAME As String = "Company.ini"
     Public Const GC_INIFILE_DATAFORMAT As String = "DATAFORMAT.ini"
+    ''' <summary>
+    ''' The base settings ([BASEINF]) are kept where the savers of FrmBaseInfSet write them.
+    ''' </summary>
+    Public Const GC_INIFILE_BASEINF As String = "EcoViewer_System.ini"
     Public G_Debug1 As Integer = 0
     Public G_Debug2 As Integer = 0
-    Public G_Debug3 As Integer = 1
+    Public G_Debug3 As Integer = 0
     Public G_SimulationMode As Integer = 0
     Public G_MYSCREENTYPE As Integer = 1
     Public G_MYSCREENBACKCOLORFLAG As Integer = 0
@@ -161,6 +165,7 @@ Module ModMain
         G_UseEcoDataFilter = Val(sWRK)
 
         '---------------------------------------------------------------------------------------------------
+        sFILE = G_MyPath & "\" & GC_INIFILE_BASEINF
         sAPP = "BASEINF"
         sKEY = "POWERFACTOR"
         sWRK = KSPDoGetIniString(sAPP, sKEY, G_RIKIRITU.ToString, sFILE)
@@ -244,6 +249,7 @@ Module ModMain
         If G_AutoDisConnMINU < 0 Or G_AutoDisConnMINU > 99 Then G_AutoDisConnMINU = 0
         If G_AutoConnectHOUR < 0 Or G_AutoConnectHOUR > 99 Then G_AutoConnectHOUR = 0
         If G_AutoConnectMINU < 0 Or G_AutoConnectMINU > 99 Then G_AutoConnectMINU = 0
+        sFILE = G_MyPath & "\" & GC_INIFILE
 
         '---------------------------------------------------------------------------------------------------
         sAPP = "SCREEN"
@@ -570,6 +576,18 @@ Module ModMain
         ' SIMULATION/MODE, not this key.
         i = 43
         KSPDoSetIniString(sAPP, sKEY, i.ToString, sFILE)
+    End Sub
+
+    ''' <summary>
+    ''' The base settings FrmBaseInfSet edits beside those DoSaveRIKIRITU and DoSaveEtcBaseInf keep.
+    ''' </summary>
+    Public Sub DoSaveEtcBaseInf2()
+        Dim sFILE As String = G_MyPath & "\" & GC_INIFILE_BASEINF
+        KSPDoSetIniString("BASEINF", "ALARMMAIL", G_AlarmMail.ToString, sFILE)
+        KSPDoSetIniString("BASEINF", "AUTODISCONNHOUR", G_AutoDisConnHOUR.ToString, sFILE)
+        KSPDoSetIniString("BASEINF", "AUTODISCONNMINU", G_AutoDisConnMINU.ToString, sFILE)
+        KSPDoSetIniString("BASEINF", "AUTOCONNECTHOUR", G_AutoConnectHOUR.ToString, sFILE)
+        KSPDoSetIniString("BASEINF", "AUTOCONNECTMINU", G_AutoConnectMINU.ToString, sFILE)
     End Sub
 
     Public Sub DoSaveGraphParameter()

@@ -31,9 +31,12 @@ Module ModQueueVelmeLinCMDREQ
         End SyncLock
     End Sub
 
+    ''' <summary>
+    ''' Commands not yet done: those waiting, and the one sent while its reply is still awaited.
+    ''' </summary>
     Public Function DoRetQueueCntVelmeLinCMDREQ() As Integer
         SyncLock Loc_QueueCMDREQ
-            Return Loc_QueueCMDREQ.Count
+            Return Loc_QueueCMDREQ.Count + If(G_ProtocolResult.DoIsVelmeLinReplyPending(), 1, 0)
         End SyncLock
     End Function
 

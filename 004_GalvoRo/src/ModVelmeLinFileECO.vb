@@ -455,7 +455,7 @@ Module ModVelmeLinFileECO
         If intDay < 1 Or intDay > 31 Then
             Return wFullPath
         End If
-        wFullPath = DoRetParentPath() + "\" + G_VelmeLinFileECO_ParentSubFolder + "\" + G_VelmeLinFileECO_ParentSubFolder2 + "\Y" + intYear.ToString("0000") + "\DAY\CH" + intCHNo.ToString("00") + "\m" + intMonth.ToString("00") + "d" + intDay.ToString("00") + ".TXT"
+        wFullPath = DoRetParentPath() + G_VelmeLinFileECO_ParentSubFolder + "\" + G_VelmeLinFileECO_ParentSubFolder2 + "\Y" + intYear.ToString("0000") + "\DAY\CH" + intCHNo.ToString("00") + "\m" + intMonth.ToString("00") + "d" + intDay.ToString("00") + ".TXT"
         Return wFullPath
     End Function
 

@@ -126,6 +126,14 @@ Module ModVelmeLinProtocol
         End Sub
 
         ''' <summary>
+        ''' The command was refused (R&lt;n&gt;): its reply ends as one whose time is up.
+        ''' </summary>
+        Friend Sub DoEndReplyRefused()
+            Loc_TimeOutAt = Now
+            Loc_ReplyPendingUntil = Date.MinValue
+        End Sub
+
+        ''' <summary>
         ''' Tenths of a second left in the receive window; 0 when none is running or it has passed.
         ''' </summary>
         Public Function DoGetVelmeLinTimeOut() As Integer
@@ -142,7 +150,8 @@ Module ModVelmeLinProtocol
     End Class
 
     ''' <summary>
-    ''' Clears the counters and queues and reads the retry and time-out values (PROTOCOL.INI).
+    ''' Clears the counters and queues and reads the retry and time-out values and the unit's TCP
+    ''' address (PROTOCOL.INI).
     ''' </summary>
     Public Sub DoInitVelmeLinProtocol()
         Dim sFILE As String = G_MyPath & "\" & GC_PROTOCOL_INIFILE
@@ -153,6 +162,13 @@ Module ModVelmeLinProtocol
         G_Recv_EcoDataTimeOut_Cnt = Val(KSPDoGetIniString(C_PROTOCOL_SECTION, "RECVTIMEOUT", G_Recv_EcoDataTimeOut_Cnt.ToString, sFILE))
         G_RecvData_RetryCntToSkip = Val(KSPDoGetIniString(C_PROTOCOL_SECTION, "RETRYCNTTOSKIP", G_RecvData_RetryCntToSkip.ToString, sFILE))
         G_RecvData_RetrySkipMaxCnt = Val(KSPDoGetIniString(C_PROTOCOL_SECTION, "RETRYSKIPMAXCNT", G_RecvData_RetrySkipMaxCnt.ToString, sFILE))
+        ' the unit's address, where 003's DoSaveLANSet keeps it
+        G_IP00 = KSPDoGetIniString2("TCPIP", "IPADR", G_IP00, sFILE)
+        G_PORT00 = Val(KSPDoGetIniString2("TCPIP", "PORTNO", G_PORT00.ToString, sFILE))
+        ' the COM port, where 003's DoSaveCOMSet keeps it
+        G_ConnectRS232C_Port = KSPDoGetIniString2("RS232C", "COMPORT", "" & G_ConnectRS232C_Port, sFILE)
+        G_RS232CBaudRate = Val(KSPDoGetIniString2("RS232C", "BAUDRATE", G_RS232CBaudRate.ToString, sFILE))
+        G_RS485BaudRate = Val(KSPDoGetIniString2("RS232C", "RS485BAUD", G_RS485BaudRate.ToString, sFILE))
     End Sub
 
     Public Sub DoSaveProtocolRetryTimeoutVal()
@@ -193,7 +209,7 @@ Module ModVelmeLinProtocol
         G_VelmeLinConnectFlag = 1
         With G_ProtocolResult
             Dim sCMD As String = .Loc_SendCMD
-            .DoCountReceived1Seq()
+            If Not sFrame Like "R#" Then .DoCountReceived1Seq()
             .Loc_LastFrame = sFrame
             If sFrame = "AK" Then
                 .intVelmeLinAKFlag += 1
@@ -211,7 +227,7 @@ Module ModVelmeLinProtocol
                 .intVelmeLinA4ONFlag += 1
             ElseIf sFrame Like "R#" Then
                 .intVelmeLinRnFlag += 1
-                .DoEndReply()
+                .DoEndReplyRefused()
             ElseIf sFrame Like "Y##" OrElse sFrame Like "Y###" Then
                 .intVelmeLinCHNO = CInt(Mid(sFrame, 2))
                 If sCMD.StartsWith("RM") Then G_CONNECTSTRIGHT_CHNO = .intVelmeLinCHNO

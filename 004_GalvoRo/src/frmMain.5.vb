@@ -1067,7 +1067,8 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Once, one second after Load: shows and enables the toolbar and panels, the background
     ''' picture, the calendar, today's maximum demand and the graph; the right-click menu of the
-    ''' form holds the maintenance settings.
+    ''' form holds the maintenance settings. Then the once-a-month jobs (EVENT.ini): the collection
+    ''' of the previous month (asked with FrmConfirm) and the analysis mail.
     ''' </summary>
     Private Sub tmrOneTime_Tick(sender As System.Object, e As System.EventArgs) Handles tmrOneTime.Tick
         tmrOneTime.Enabled = False
@@ -1080,6 +1081,8 @@ Partial Public Class FrmMain
         DoInitGraph()
         Me.ContextMenuStrip = ContextMenuStrip1
         DoStartLinkTimers()
+        DoConfirmAndExecAutoDataRead()
+        DoExecAutoMonthlyMail()
     End Sub
 
 End Class

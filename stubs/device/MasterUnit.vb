@@ -8,7 +8,8 @@ Imports System.Text.RegularExpressions
 '''   ..W&lt;NN&gt;&lt;data&gt;  (AGW E101ONW E101AFW E101ACW CNW SNW ZNW TMW E101HSW E101HCW)  store, "AK";
 '''                  a page or channel out of range or data of another length: "R2"
 '''   ..R&lt;NN&gt;        "E101" + table letters + NN + data, then "OK"
-'''   E101XA7&lt;ch&gt; / E101XA&lt;ch&gt;&lt;item&gt;&lt;value&gt;   a slave's setting record (37 characters) / one item
+'''   E101XA7&lt;ch&gt; / E101XA&lt;ch&gt;&lt;item(2)&gt;&lt;value(4)&gt;   a slave's setting record (37 characters) /
+'''                  one item of it: 1-6, 8, 9 the 4-digit fields, 11 and 13 the 2-digit ones, 14 the flag
 '''   E101CHR / E101CHW&lt;5 x 2&gt;   slave counts;  PCTR / PCTW&lt;7 x 4&gt;   pulse constants
 '''   MPR / MPW&lt;3 x 6&gt;&lt;4 x 2&gt;   alarm limits (0.1 kW) and times; the status judges the alarm by them
 '''   JGOY&lt;yyMMddHHmmss&gt;  sets the unit's clock;  EP  back to factory settings;  CL  clears the logs
@@ -85,11 +86,11 @@ Module MasterUnit
                 Return Frame("E101" & sKey & DoGet(sKey, k.Item1, k.Item3)) & Frame("OK")
             End If
 
-            m = Regex.Match(cmd, "^E101XA(\d\d)(7|(\d\d)(\d{4}))$")
+            m = Regex.Match(cmd, "^E101XA(?:7(\d\d)|(\d\d)(\d\d)(\d{4}))$")
             If m.Success Then
-                Dim sKey As String = "XA" & m.Groups(1).Value
+                Dim sKey As String = "XA" & m.Groups(1).Value & m.Groups(2).Value
                 Dim s As String = DoGet(sKey, "XA", 37)
-                If m.Groups(2).Value = "7" Then Return Frame("E101" & sKey & s) & Frame("OK")
+                If m.Groups(1).Success Then Return Frame("E101" & sKey & s) & Frame("OK")
                 Dim intItem As Integer = CInt(m.Groups(3).Value)
                 Dim intVal As Integer = CInt(m.Groups(4).Value)
                 Select Case intItem

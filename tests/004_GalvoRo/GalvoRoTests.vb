@@ -35,6 +35,9 @@ Namespace GalvoRoTests
             Dim fInfo = GetType(ApplicationServices.ApplicationBase).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).
                 First(Function(f) f.FieldType Is GetType(ApplicationServices.AssemblyInfo))
             fInfo.SetValue(app, New ApplicationServices.AssemblyInfo(New FolderAssembly(sDir)))
+            ' this month's collection and mail are done: the start asks nothing (FrmConfirm)
+            Dim sToday As String = Today.ToString("yyyyMMdd")
+            File.WriteAllText(Path.Combine(sDir, "EVENT.ini"), "[AUTOUPDATE]" & vbCrLf & "LASTMONTHEXECDATE=" & sToday & vbCrLf & "MONTHLYMAILEXECDATE=" & sToday & vbCrLf)
             Return sDir
         End Function
 
