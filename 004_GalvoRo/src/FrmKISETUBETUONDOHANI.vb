@@ -737,7 +737,7 @@ Public Class FrmKISETUBETUONDOHANI
         G_SendRoutineEnableFlag = 0
 
         Loc_ReadCHNo = 0
-        Loc_WritCHNo = 1
+        Loc_WritCHNo = Loc_CHNO
 
         Loc_STXETXSeqCnt = 0
         Loc_AKFlag = 0

@@ -266,7 +266,7 @@ Module ModDemandWatch
     ''' 1-based table index of a code, 0 when it is not in the table.
     ''' </summary>
     Public Function DoConvCNNo2Index(ByVal intCode As Integer) As Integer
-        Return Array.IndexOf(G_CNTbl_VAL, intCode, 1, G_CNTbl_ItemCnt) + 1
+        Return Math.Max(0, Array.IndexOf(G_CNTbl_VAL, intCode, 1, G_CNTbl_ItemCnt))
     End Function
 
     Public Function DoConvIndex2CNNo(ByVal intIndex As Integer) As Integer
@@ -281,7 +281,7 @@ Module ModDemandWatch
     End Function
 
     Public Function DoConvCNDSP2Val2(ByVal sText As String) As Integer
-        Return DoConvIndex2CNNo(Array.IndexOf(G_CNTbl_DSP2, sText, 1, G_CNTbl_ItemCnt) + 1)
+        Return DoConvIndex2CNNo(Array.IndexOf(G_CNTbl_DSP2, sText, 1, G_CNTbl_ItemCnt))
     End Function
 #End Region
 

@@ -118,7 +118,8 @@ Module ModSendMail
         If sAttachFullPath.Length > 3 Then
             '添付ファイルが存在する
             If KSPFileIsExist(sAttachFullPath) = 0 Then
-                sDispFLAG = sDispFLAG & sSPC & "-A" & sAttachFullPath
+                ' Quoted: Mono splits the arguments as a shell does, where "\" outside quotes escapes.
+                sDispFLAG = sDispFLAG & sSPC & """-A" & sAttachFullPath & """"
             End If
         End If
 

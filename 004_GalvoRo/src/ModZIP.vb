@@ -41,7 +41,8 @@ Module ModZIP
 
         ' ToString("00") pads but never truncates, so 100 or more channels widens the -E field and
         ' shifts the year and month after it.
-        sCommand = "-PYOUR_ZIP_PASSWORD" & intVer.ToString & " -Z" & sZipFullPath & " -E" & intMaxCHno.ToString("00") & intYYYY.ToString("0000") & intMM.ToString("00") & ""   'ARG:OK
+        ' The zip path is quoted: Mono splits the arguments as a shell does ("\" escapes).
+        sCommand = "-PYOUR_ZIP_PASSWORD" & intVer.ToString & " ""-Z" & sZipFullPath & """ -E" & intMaxCHno.ToString("00") & intYYYY.ToString("0000") & intMM.ToString("00") & ""   'ARG:OK
         '       ZIPOPE -P(パスワード)&ver,-ZD20140207.ZIP->zipFile名,-E10201406->制御CH数10 2014年6月
         sRet = DoExecProc5MULTIRedirect(sProcess, sCommand)
         DoZIP_EcoData = sRet

@@ -78,8 +78,11 @@ Module MasterUnit
                 Dim sKey As String = k.Item1 & m.Groups(3).Value
                 If intNo < 1 OrElse intNo > k.Item2 Then Return Frame("R2")
                 If m.Groups(2).Value = "W" Then
-                    If m.Groups(4).Value.Length <> k.Item3 Then Return Frame("R2")
-                    Loc_Table(sKey) = m.Groups(4).Value
+                    Dim sData As String = m.Groups(4).Value
+                    ' temperature ranges are written as 8 x "+NN.N" and kept and read as 8 x "+NNN"
+                    If k.Item1 = "TM" AndAlso sData.Length = 40 Then sData = sData.Replace(".", "")
+                    If sData.Length <> k.Item3 Then Return Frame("R2")
+                    Loc_Table(sKey) = sData
                     Return Frame("AK")
                 End If
                 If m.Groups(4).Value.Length > 0 Then Return Frame("R1")

@@ -52,11 +52,12 @@ Namespace GalvoRoDemandViewerTests
         Public Sub Fetch_WritesTheMonthFromTheUnit_AndAnRReplyIsReported()
             Setup()
             Dim prc As Process = Nothing
-            RunProgram("Device.exe", "50123", 1500, prc)
+            Dim iPort = SmtpStandIn.FreePort()
+            RunProgram("Device.exe", iPort.ToString, 1500, prc)
             Dim main = GalvoRoDemandViewer.My.MyProject.Forms.FrmVelmelinDemandViewer
             Try
                 MakeFile("PROTOCOL.INI", "[COMSELECT]" & vbCrLf & "COM_TCP=1" & vbCrLf)
-                G_TCP_IPADR = "127.0.0.1" : G_TCP_PORTNO = 50123
+                G_TCP_IPADR = "127.0.0.1" : G_TCP_PORTNO = iPort
                 Invoke(main, "DoCOM_Init")
                 Assert.Equal(0, Invoke(GalvoRoDemandViewer.My.MyProject.Forms.FrmGetDmdData, "DoGet1M", 2024L, 2L))
                 Dim lines = File.ReadAllLines("C:/ECDMLOG/DMD2402.TXT")
