@@ -67,12 +67,17 @@ Partial Public Class FrmMain
         ToolStrip1.BackColor = G_MAIN_FORMTITLEBack
 
         ' These five value boxes get a fixed white, not a scheme colour, so they look the same in
-        ' every special scheme.
+        ' every special scheme; their text takes the label colour, as the other value boxes do.
         txtDMVal.BackColor = loc_BACKCOL1
         txtYSVal.BackColor = loc_BACKCOL1
         txtAlmGrp.BackColor = loc_BACKCOL1
         txtZan.BackColor = loc_BACKCOL1
         txtAlmSts.BackColor = loc_BACKCOL1
+        txtDMVal.ForeColor = G_LabelColor
+        txtYSVal.ForeColor = G_LabelColor
+        txtAlmGrp.ForeColor = G_LabelColor
+        txtZan.ForeColor = G_LabelColor
+        txtAlmSts.ForeColor = G_LabelColor
 
         ''ラベル
         ''帯域デマンド
