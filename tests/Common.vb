@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
+Imports System.Reflection
 Imports Xunit
 
 ' Every test changes the process-wide current directory or starts programs: run them one at a time.
@@ -40,6 +41,27 @@ Namespace Common
             Dim tOut = prc.StandardOutput.ReadToEndAsync()
             If Not prc.WaitForExit(iWaitMsec) Then Return Nothing
             Return tOut.Result
+        End Function
+
+        ''' <summary> Starts the unit stand-in (bin/Device.exe) on a free loopback port and returns the port.</summary>
+        Public Function StartUnit(ByRef prc As Process) As Integer
+            StartUnit = SmtpStandIn.FreePort()
+            RunProgram("Device.exe", StartUnit.ToString, 1000, prc)
+        End Function
+
+        ''' <summary> Calls a method of o by name, private ones included (event handlers, steps of a screen).</summary>
+        Public Function Invoke(o As Object, sName As String, ParamArray args As Object()) As Object
+            Return o.GetType().GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(o, args)
+        End Function
+
+        ''' <summary> Lets the windows work until cond holds or iMsec has passed; returns cond.</summary>
+        Public Function PumpUntil(cond As Func(Of Boolean), iMsec As Integer) As Boolean
+            Dim tEnd = Now.AddMilliseconds(iMsec)
+            Do Until cond() OrElse Now > tEnd
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+            Return cond()
         End Function
     End Module
 

@@ -19,10 +19,6 @@ Namespace ZipopeTests
             o.GetType().GetField(sName, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(o, v)
         End Sub
 
-        Private Shared Sub Invoke(o As Object, sName As String, ParamArray args As Object())
-            o.GetType().GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
-        End Sub
-
         <Fact>
         Public Sub EcoMonthZip_AddsEveryChannelsDayFiles_CountsMissingOnes()
             Dim sDir = EnterTempDir()

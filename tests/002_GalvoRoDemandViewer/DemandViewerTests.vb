@@ -21,10 +21,6 @@ Namespace GalvoRoDemandViewerTests
             Return sDir
         End Function
 
-        Private Shared Function Invoke(o As Object, sName As String, ParamArray args As Object()) As Object
-            Return o.GetType().GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, args)
-        End Function
-
         ''' <summary>A month file with day 1 at 100.0 kW (predicted 120.0) in every half-hour.</summary>
         Private Shared Sub DmdFile(dt As Date)
             Dim sb As New Text.StringBuilder()
@@ -52,8 +48,7 @@ Namespace GalvoRoDemandViewerTests
         Public Sub Fetch_WritesTheMonthFromTheUnit_AndAnRReplyIsReported()
             Setup()
             Dim prc As Process = Nothing
-            Dim iPort = SmtpStandIn.FreePort()
-            RunProgram("Device.exe", iPort.ToString, 1500, prc)
+            Dim iPort = StartUnit(prc)
             Dim main = GalvoRoDemandViewer.My.MyProject.Forms.FrmVelmelinDemandViewer
             Try
                 MakeFile("PROTOCOL.INI", "[COMSELECT]" & vbCrLf & "COM_TCP=1" & vbCrLf)

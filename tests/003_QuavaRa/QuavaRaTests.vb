@@ -79,10 +79,6 @@ Namespace QuavaRaTests
             End Sub
         End Class
 
-        Private Shared Function Invoke(o As Object, sName As String, ParamArray args As Object()) As Object
-            Return o.GetType().GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(o, args)
-        End Function
-
         <Fact>
         Public Sub Graphs_SumTheDayFiles_AndEveryGraphTypeDraws()
             Setup()
@@ -320,11 +316,7 @@ Namespace QuavaRaTests
         Public Sub Acquisition_WritesTheDayFilesFromTheUnit()
             Setup()
             Dim prc As Process = Nothing
-            Dim lsn As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-            lsn.Start()
-            Dim sPort = CType(lsn.LocalEndpoint, Net.IPEndPoint).Port.ToString()
-            lsn.Stop()
-            RunProgram("Device.exe", sPort, 1500, prc)
+            Dim sPort = StartUnit(prc).ToString()
             Dim main = QuavaRa.My.MyProject.Forms.FrmVelmelinEcoDataViewer
             Try
                 MakeFile("PROTOCOL.INI", "[COMSELECT]" & vbCrLf & "COM_TCP=1" & vbCrLf & "[TCPIP]" & vbCrLf & "IPADR=127.0.0.1" & vbCrLf & "PORTNO=" & sPort & vbCrLf)

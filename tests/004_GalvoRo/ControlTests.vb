@@ -20,7 +20,7 @@ Namespace GalvoRoControlTests
         Private ReadOnly Loc_Answer As New Timer With {.Interval = 150}
 
         Public Sub New()
-            Loc_Dir = CStr(Type.GetType("Tests.GalvoRoTests.GalvoRoTests").GetMethod("Setup", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing))
+            Loc_Dir = GalvoRoTests.GalvoRoTests.Setup()
             ' message boxes are noted (their titles) and closed
             AddHandler Loc_Answer.Tick, Sub()
                                             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -36,11 +36,7 @@ Namespace GalvoRoControlTests
         ''' <summary>The stand-in on a free port, the settings pointing at it, and the main window, connected.</summary>
         Private Sub Connect(Optional iPort As Integer = 0)
             If iPort = 0 Then
-                Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-                l.Start()
-                iPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-                l.Stop()
-                RunProgram("Device.exe", iPort.ToString, 1000, Loc_Unit)
+                iPort = StartUnit(Loc_Unit)
             End If
             File.WriteAllText(Path.Combine(Loc_Dir, "EcoViewer_System.ini"), "[BASEINF]" & vbCrLf & "NUMBER_AC=10" & vbCrLf)
             File.WriteAllText(Path.Combine(Loc_Dir, "PROTOCOL.INI"), "[COMSELECT]" & vbCrLf & "COM_TCP=1" & vbCrLf & "[TCPIP]" & vbCrLf & "IPADR=127.0.0.1" & vbCrLf &
@@ -59,15 +55,6 @@ Namespace GalvoRoControlTests
             ' the defaults the next start reads its settings with
             G_KOKISUU00 = 10 : G_CHUUIKW = 0 : G_KEIKAIKW = 0 : G_GENKAIKW = 0
         End Sub
-
-        Private Shared Function PumpUntil(cond As Func(Of Boolean), iMsec As Integer) As Boolean
-            Dim tEnd = Now.AddMilliseconds(iMsec)
-            Do Until cond() OrElse Now > tEnd
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-            Return cond()
-        End Function
 
         ''' <summary>Presses a button of a screen and waits until its exchange with the unit is over.</summary>
         Private Shared Function Exchange(btn As Button, tmr As Timer) As Boolean

@@ -29,7 +29,7 @@ Namespace GalvoRoTests
         ''' A scratch folder, taken as the folder GalvoRo.exe runs from (My.Application.Info) and
         ''' as the working folder.
         ''' </summary>
-        Private Shared Function Setup() As String
+        Friend Shared Function Setup() As String
             Dim sDir = EnterTempDir()
             Dim app As Object = Global.GalvoRo.My.MyProject.Application
             Dim fInfo = GetType(ApplicationServices.ApplicationBase).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).
@@ -57,14 +57,6 @@ Namespace GalvoRoTests
             tmr.Start()
             Return tmr
         End Function
-
-        Private Shared Sub PumpUntil(cond As Func(Of Boolean), iMsec As Integer)
-            Dim tEnd = Now.AddMilliseconds(iMsec)
-            Do Until cond() OrElse Now > tEnd
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-        End Sub
 
         <Fact>
         Public Sub StartUp_ReadsSettingsKeepsTrialAndAsksForIDPassword()

@@ -23,7 +23,7 @@ Namespace GalvoRoProtocolTests
         ''' stand-in, and the main window once its one-shot start has run.
         ''' </summary>
         Public Sub New()
-            Loc_Dir = CStr(Type.GetType("Tests.GalvoRoTests.GalvoRoTests").GetMethod("Setup", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing))
+            Loc_Dir = GalvoRoTests.GalvoRoTests.Setup()
             Loc_Port = SmtpStandIn.FreePort()
             StartUnit()
             File.WriteAllText(Path.Combine(Loc_Dir, "PROTOCOL.INI"), "[COMSELECT]" & vbCrLf & "COM_TCP=1" & vbCrLf & "[TCPIP]" & vbCrLf & "IPADR=127.0.0.1" & vbCrLf &
@@ -43,15 +43,6 @@ Namespace GalvoRoProtocolTests
             Loc_Main.Close()
             If Not Loc_Unit.HasExited Then Loc_Unit.Kill()
         End Sub
-
-        Private Shared Function PumpUntil(cond As Func(Of Boolean), iMsec As Integer) As Boolean
-            Dim tEnd = Now.AddMilliseconds(iMsec)
-            Do Until cond() OrElse Now > tEnd
-                Application.DoEvents()
-                Threading.Thread.Sleep(20)
-            Loop
-            Return cond()
-        End Function
 
         ''' <summary>Waits for the next status record of the unit and its display.</summary>
         Private Function NextStatus() As Boolean

@@ -17,7 +17,7 @@ Namespace GalvoRoSettingsTests
         Private ReadOnly Loc_Msgs As New List(Of String)
 
         Public Sub New()
-            Loc_Dir = CStr(Type.GetType("Tests.GalvoRoTests.GalvoRoTests").GetMethod("Setup", BF).Invoke(Nothing, Nothing))
+            Loc_Dir = GalvoRoTests.GalvoRoTests.Setup()
             Restart()
         End Sub
 
