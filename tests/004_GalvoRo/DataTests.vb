@@ -268,6 +268,8 @@ Namespace GalvoRoDataTests
                     ' behind the licence check: the collection option and the mail licence
                     G_LastMonAutoRecvOPTION2 = 1
                     SetMailBehindLicence()
+                    ' the unit's live demand may cross an alarm limit: only the monthly mail is wanted here
+                    G_OYAKIALARMMAILONOFF = 0 : G_PCALARMMAILONOFF = 0
                     PumpUntil(Function() File.ReadAllText(sIni("EVENT.ini")).Contains("MONTHLYMAILEXECDATE=" & sToday), 120000)
                     fr.Close()
                 End Using
@@ -296,6 +298,7 @@ Namespace GalvoRoDataTests
                 tmr.Stop()
                 G_HaveMailLicense = 0
                 G_LastMonAutoRecvOPTION2 = 0
+                G_OYAKIALARMMAILONOFF = 1 : G_PCALARMMAILONOFF = 1
                 If Not prcUnit.HasExited Then prcUnit.Kill()
             End Try
         End Sub
