@@ -44,6 +44,8 @@ Namespace GalvoRoControlTests
             Loc_Main = New FrmMain
             Loc_Main.Show()
             PumpUntil(Function() Not Loc_Main.tmrOneTime.Enabled, 5000)
+            ' the trial refuses these writes once it has ended: the tests begin behind the licence check
+            G_HaveLicense = 1
             Loc_Main.BtnRSOpen.PerformClick()
             Assert.Equal(1, G_TCPOpenFlag)
         End Sub
@@ -52,6 +54,7 @@ Namespace GalvoRoControlTests
             Loc_Answer.Stop()
             If Loc_Main IsNot Nothing Then Loc_Main.Close()
             If Loc_Unit IsNot Nothing AndAlso Not Loc_Unit.HasExited Then Loc_Unit.Kill()
+            G_HaveLicense = 0
             ' the defaults the next start reads its settings with
             G_KOKISUU00 = 10 : G_CHUUIKW = 0 : G_KEIKAIKW = 0 : G_GENKAIKW = 0
         End Sub

@@ -11,7 +11,7 @@ Namespace GalvoRoDataTests
     ''' program and working folder of 004's start-up tests (the month before this one).
     ''' </summary>
     Public Class DataTests
-        Implements IClassFixture(Of SmtpStandIn)
+        Implements IClassFixture(Of SmtpStandIn), IDisposable
         Private ReadOnly Loc_Smtp As SmtpStandIn
         Private ReadOnly Loc_Dir As String
         Private ReadOnly Loc_Day As Date = New Date(Today.Year, Today.Month, 1).AddMonths(-1)
@@ -94,8 +94,13 @@ Namespace GalvoRoDataTests
             SetMailBehindLicence()
         End Sub
 
-        ''' <summary>Recipient and sender, and the mail licence: tests begin behind the check.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+            G_HaveLicense = 0 : G_HaveMailLicense = 0
+        End Sub
+
+        ''' <summary>Recipient and sender, the licence and the mail licence: tests begin behind the check.</summary>
         Private Shared Sub SetMailBehindLicence()
+            G_HaveLicense = 1
             G_HaveMailLicense = 1
             For i As Integer = 1 To GC_SENDTO_MAX
                 G_SendTo(i) = If(i = 1, "boss@x.example", "")
@@ -315,6 +320,7 @@ Namespace GalvoRoDataTests
                 Using fr As New FrmMain
                     fr.Show()
                     PumpUntil(Function() Not fr.tmrOneTime.Enabled, 5000)
+                    SetMailBehindLicence()
                     ' 温度データ取得, channel 1, the first two days of last month
                     G_IF_SILENTMODE = C_IF_SILENTMODE_1 : G_IF_ECOREAD_SCREENTYPE = 1 : G_IF_ECOREAD_TYPE = 1
                     G_ONDOKOKI_ExistFlag(1) = 1   ' CH有無 (FrmCHSet): channel 1 has a temperature unit

@@ -42,6 +42,8 @@ Namespace GalvoRoProtocolTests
         Public Sub Dispose() Implements IDisposable.Dispose
             Loc_Main.Close()
             If Not Loc_Unit.HasExited Then Loc_Unit.Kill()
+            ' the schedule back to its defaults, which the next start writes as its settings
+            G_AutoDisConnHOUR = 0 : G_AutoDisConnMINU = 0 : G_AutoConnectHOUR = 0 : G_AutoConnectMINU = 0
         End Sub
 
         ''' <summary>Waits for the next status record of the unit and its display.</summary>

@@ -87,7 +87,7 @@ Namespace SendMailTests
             Using fr As New FrmSendMailMain, tm As New System.Windows.Forms.Timer With {.Interval = 300}
                 AddHandler tm.Tick, Sub()
                                         For Each f In Application.OpenForms.Cast(Of Form).ToArray()
-                                            If f IsNot fr Then
+                                            If f.GetType().Name = "MessageBoxForm" Then
                                                 sShown = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
                                                 f.Close()
                                             End If
