@@ -2453,6 +2453,7 @@ Exitprc:
                         Next
 
                         DoWiteTextFile(wFname, w1d)
+                        wRet += 1
                     End If
 
                 End If

@@ -378,7 +378,7 @@ Namespace QuavaRaTests
                     Using f As New FrmOutputCsv2
                         f.Show() : f.txtFileName.Text = Path.Combine(sDir, "ECDAYDAT.csv") : f.BtnMakeCsv.PerformClick()
                     End Using
-                    Assert.Equal("48件のレコードを書き込みました", dlg.Messages(0))
+                    Assert.Equal({"48件のレコードを書き込みました", "1件のレコードを書き込みました"}, dlg.Messages.Take(2).ToArray())
                 End Using
                 Assert.Equal("20261201,000000,100,12,01,1301,1101,0.0o10.0o5.0o1200o600o0o0.0o0.0o0.0o0.0,EcoViewer", File.ReadAllLines(Path.Combine(sOut, "Upload_01Ch.csv"))(0))
                 Assert.Equal("03" & vbTab & "00:00" & vbTab & "0200" & vbTab & "0050" & vbTab & "0600" & vbTab & "0000", File.ReadAllLines("C:/GRP01/EC1/Y2026/DAY/CH04/m12d03.TXT")(1))
