@@ -369,5 +369,82 @@ Namespace GalvoRoDataTests
             Assert.Equal({"警報履歴はありません。"}, Loc_Seen.Where(Function(x) x.Contains("履歴")))
             Assert.Equal("", File.ReadAllText(sHist))
         End Sub
+
+        <Fact>
+        Public Sub EcoDirectSlave_DaysOfTheConnectedChannel_ReadWithRM()
+            Dim prcUnit As Process = Nothing
+            Dim iPort As Integer = StartUnit(prcUnit)
+            File.WriteAllText(Path.Combine(Loc_Dir, "PROTOCOL.INI"), $"[COMSELECT]{vbLf}COM_TCP=1{vbLf}[TCPIP]{vbLf}IPADR=127.0.0.1{vbLf}PORTNO={iPort}{vbLf}[RETRY]{vbLf}RECVTIMEOUT=10{vbLf}")
+            File.WriteAllText(Path.Combine(Loc_Dir, "EcoViewer_System.ini"), $"[BASEINF]{vbLf}NUMBER_AC=2{vbLf}AUTOCONNECT=1{vbLf}")
+            Dim iStep As Integer = 0, tStart As Date = Now.AddSeconds(-1)
+            Try
+                Using fr As New FrmMain
+                    fr.Show()
+                    PumpUntil(Function() Not fr.tmrOneTime.Enabled, 5000)
+                    SetMailBehindLicence()
+                    Dim tmr As Timer = StartAnswering(Sub(f)
+                                                          If Not TypeOf f Is FrmEcoRead Then Exit Sub
+                                                          Dim fe = CType(f, FrmEcoRead)
+                                                          If iStep = 0 Then
+                                                              iStep = 1
+                                                              fe.DateTimePicker1.Value = Loc_Day : fe.DateTimePicker2.Value = Loc_Day
+                                                              Click(f, fe.btnOK)
+                                                          ElseIf Loc_Seen.Count > 0 Then
+                                                              f.Close()
+                                                          End If
+                                                      End Sub)
+                    Invoke(fr, "エコデータ取得子機直接ToolStripMenuItem_Click", fr, EventArgs.Empty)
+                    tmr.Stop()
+                    fr.Close()
+                End Using
+            Finally
+                If Not prcUnit.HasExited Then prcUnit.Kill()
+            End Try
+            ' the unit's answer to RM names channel 1: only its day is written
+            Assert.Contains(Loc_Seen, Function(s) s.Contains("取得数=1"))
+            Assert.Equal(0, DoEcoCheckDataFile(2, DoMakeVelmeLinFileFullPathECO(Loc_Day.Year, Loc_Day.Month, 1, 1)))
+            Assert.True(File.GetLastWriteTime(DoMakeVelmeLinFileFullPathECO(Loc_Day.Year, Loc_Day.Month, 1, 1)) > tStart)
+            Assert.True(File.GetLastWriteTime(DoMakeVelmeLinFileFullPathECO(Loc_Day.Year, Loc_Day.Month, 1, 2)) < tStart)
+        End Sub
+
+        <Fact>
+        Public Sub DailyAutoRead_AtTheSetMinute_ReadsYesterdayOnce()
+            Dim prcUnit As Process = Nothing
+            Dim iPort As Integer = StartUnit(prcUnit)
+            Dim sIni = Function(s As String) Path.Combine(Loc_Dir, s)
+            Dim tAt As Date = Now.AddSeconds(5), tYest As Date = tAt.Date.AddDays(-1), sAt As String = tAt.ToString("yyyyMMdd")
+            File.WriteAllText(sIni("PROTOCOL.INI"), $"[COMSELECT]{vbLf}COM_TCP=1{vbLf}[TCPIP]{vbLf}IPADR=127.0.0.1{vbLf}PORTNO={iPort}{vbLf}[RETRY]{vbLf}RECVTIMEOUT=10{vbLf}")
+            File.WriteAllText(sIni("EcoViewer_System.ini"), $"[BASEINF]{vbLf}NUMBER_AC=2{vbLf}AUTOCONNECT=1{vbLf}LASTDAYAUTOREAD=1{vbLf}LASTDAYREADHOUR={tAt.Hour}{vbLf}LASTDAYREADMINUTE={tAt.Minute}{vbLf}")
+            File.WriteAllText(sIni("EVENT.ini"), $"[AUTOUPDATE]{vbLf}LASTDAYEXECDATE=20170101{vbLf}LASTMONTHEXECDATE={sAt}{vbLf}MONTHLYMAILEXECDATE={sAt}{vbLf}")
+            For ch As Integer = 1 To 3
+                File.Delete(DoMakeVelmeLinFileFullPathECO(tYest.Year, tYest.Month, tYest.Day, ch))
+            Next
+            Dim iForms As Integer = 0
+            Dim tmr As Timer = StartAnswering(Sub(f)
+                                                  ' what is left open past its minute is recorded and closed
+                                                  If Now > tAt.AddSeconds(50) AndAlso Not TypeOf f Is FrmMain Then Loc_Seen.Add("LEFT " & f.GetType().Name) : f.Close()
+                                                  If TypeOf f Is FrmDemandRead OrElse TypeOf f Is FrmEcoRead Then f.Tag = "seen" : iForms += 1
+                                              End Sub)
+            Try
+                Using fr As New FrmMain
+                    fr.Show()
+                    SetMailBehindLicence()
+                    G_OYAKIALARMMAILONOFF = 0 : G_PCALARMMAILONOFF = 0
+                    PumpUntil(Function() File.Exists(DoMakeVelmeLinFileFullPathECO(tYest.Year, tYest.Month, tYest.Day, 2)) AndAlso Not Application.OpenForms.OfType(Of FrmEcoRead).Any(), 40000)
+                    PumpUntil(Function() False, 2000)
+                    fr.Close()
+                End Using
+            Finally
+                tmr.Stop()
+                G_OYAKIALARMMAILONOFF = 1 : G_PCALARMMAILONOFF = 1
+                If Not prcUnit.HasExited Then prcUnit.Kill()
+            End Try
+            Assert.DoesNotContain(Loc_Seen, Function(s) s.StartsWith("LEFT "))
+            Assert.Equal(2, iForms)
+            Assert.Contains("LASTDAYEXECDATE=" & sAt, File.ReadAllText(sIni("EVENT.ini")))
+            For ch As Integer = 1 To 2
+                Assert.Equal(0, DoEcoCheckDataFile(2, DoMakeVelmeLinFileFullPathECO(tYest.Year, tYest.Month, tYest.Day, ch)))
+            Next
+        End Sub
     End Class
 End Namespace
