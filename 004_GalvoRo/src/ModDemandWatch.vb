@@ -396,7 +396,7 @@ Module ModDemandWatch
     Public Sub DoReadMailBaseInf()
         Dim sFILE As String = G_MyPath & "\" & C_MAILINF_INIFILE
         For i As Integer = 1 To GC_SENDTO_MAX
-            G_SendTo(i) = KSPDoGetIniString2("SENDTO", "ADDRESS" & i.ToString("00"), "", G_MyPath & "\EcoViewer_System.ini")
+            G_SendTo(i) = KSPDoGetIniString2("SENDTO", "ADDRESS" & i.ToString("00"), "", G_MyPath & "\" & GC_INIFILE_BASEINF)
         Next
         G_SendFrSMTP = KSPDoGetIniString2("MAIL", "SMTPServer", G_SendFrSMTP, sFILE)
         G_FromUser = KSPDoGetIniString2("MAIL", "User", G_FromUser, sFILE)

@@ -119,7 +119,7 @@ Partial Module ModSETTEIFileOpe
     ''' The sub-unit count typed in the base settings, where DoSaveNumKOKI keeps it.
     ''' </summary>
     Public Sub DoReadNumKOKI()
-        G_KOKISUU00 = Val(KSPDoGetIniString("BASEINF", "NUMBER_AC", G_KOKISUU00.ToString, G_MyPath & "\EcoViewer_System.ini"))
+        G_KOKISUU00 = Val(KSPDoGetIniString("BASEINF", "NUMBER_AC", G_KOKISUU00.ToString, G_MyPath & "\" & GC_INIFILE_BASEINF))
         G_NumKOKI = G_KOKISUU00
     End Sub
 End Module
