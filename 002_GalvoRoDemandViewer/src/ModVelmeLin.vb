@@ -1927,6 +1927,7 @@ Exitprc:
             End If
 
         Else
+            DoDmDataInit()  'ファイルの無い月は空にする
             wRet = -1
         End If
 

@@ -45,6 +45,26 @@ Namespace GalvoRoDemandViewerTests
         End Sub
 
         <Fact>
+        Public Sub MonthWithoutFile_ShowsAnEmptyGraph()
+            Setup()
+            DmdFile(#11/1/2026#)
+            Using fr As New FrmVelmelinDemandViewer
+                fr.Show()
+                G_LineBar = 1   '棒グラフ
+                Dim Day1Bar = Function()
+                                  Using bmp As New Bitmap(fr.PictureBox1.Width, fr.PictureBox1.Height), g = Graphics.FromImage(bmp)
+                                      Invoke(fr, "PictureBox1_Paint", fr.PictureBox1, New PaintEventArgs(g, New Rectangle(Point.Empty, bmp.Size)))
+                                      Return bmp.GetPixel(65, bmp.Height - 25).ToArgb()
+                                  End Using
+                              End Function
+                fr.DateTimePicker1.Value = #11/10/2026#
+                Assert.Equal(G_bBarColoer.ToArgb(), Day1Bar())
+                fr.DateTimePicker1.Value = #8/10/2026#
+                Assert.Equal(G_bGlaphBackColoer.ToArgb(), Day1Bar())
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Fetch_WritesTheMonthFromTheUnit_AndAnRReplyIsReported()
             Setup()
             Dim prc As Process = Nothing
