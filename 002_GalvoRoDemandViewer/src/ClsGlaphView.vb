@@ -1941,7 +1941,7 @@ Partial Public Class ClsGlaphView
                     DoDrawMOJIVal(p0, iBaseY - nKijunStartY, ataiY(IX), dEnd, e)
                 End If
 
-                sStartX = p0
+                If GraphType <> 4 Then sStartX = p0 '比較表示は前年の折れ線を引いてから
                 sStartY = nKijunStartY
                 sStartY2 = nKijunEndY
             End If
