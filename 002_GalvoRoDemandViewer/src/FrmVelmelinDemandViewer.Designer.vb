@@ -36,10 +36,17 @@ Partial Class FrmVelmelinDemandViewer
         Me.ViewHikakuToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem("比較表示")
         Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.lblMaxDemandVal = New System.Windows.Forms.Label()
+        Me.lblSeigyoVal = New System.Windows.Forms.Label()
+        Me.lblYosokuVal = New System.Windows.Forms.Label()
+        Me.lblSyoueneVal = New System.Windows.Forms.Label()
+        Me.grDmdData = New System.Windows.Forms.DataGridView()
         Me.tmrComm = New System.Windows.Forms.Timer(Me.components)
         Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
         Me.MenuStrip1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grDmdData, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'MenuStrip1
@@ -68,14 +75,49 @@ Partial Class FrmVelmelinDemandViewer
         Me.PictureBox1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PictureBox1.Name = "PictureBox1"
         '
+        'FlowLayoutPanel1 (月の集計)
+        '
+        Me.FlowLayoutPanel1.AutoSize = True
+        Me.FlowLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.FlowLayoutPanel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblMaxDemandVal, Me.lblSeigyoVal, Me.lblYosokuVal, Me.lblSyoueneVal})
+        Me.lblMaxDemandVal.AutoSize = True
+        Me.lblMaxDemandVal.Name = "lblMaxDemandVal"
+        Me.lblSeigyoVal.AutoSize = True
+        Me.lblSeigyoVal.Name = "lblSeigyoVal"
+        Me.lblYosokuVal.AutoSize = True
+        Me.lblYosokuVal.Name = "lblYosokuVal"
+        Me.lblSyoueneVal.AutoSize = True
+        Me.lblSyoueneVal.Name = "lblSyoueneVal"
+        '
+        'grDmdData (日毎の一覧)
+        '
+        Me.grDmdData.AllowUserToAddRows = False
+        Me.grDmdData.AllowUserToDeleteRows = False
+        Me.grDmdData.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.grDmdData.Columns.Add("colDate", "日付")
+        Me.grDmdData.Columns.Add("colMaxDemand", "最大デマンド(kW)")
+        Me.grDmdData.Columns.Add("colMaxTime", "発生時刻")
+        Me.grDmdData.Columns.Add("colMaxYosoku", "予測値(kW)")
+        Me.grDmdData.Columns.Add("colSeigyo", "実績合計(kWh)")
+        Me.grDmdData.Columns.Add("colYosoku", "予測合計(kWh)")
+        Me.grDmdData.Columns.Add("colSakugen", "削減量(kWh)")
+        Me.grDmdData.Columns.Add("colFlag", "警報")
+        Me.grDmdData.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.grDmdData.Name = "grDmdData"
+        Me.grDmdData.ReadOnly = True
+        Me.grDmdData.RowHeadersVisible = False
+        Me.grDmdData.Size = New System.Drawing.Size(900, 250)
+        '
         'tmrComm
         '
         Me.tmrComm.Interval = 100
         '
         'FrmVelmelinDemandViewer
         '
-        Me.ClientSize = New System.Drawing.Size(900, 600)
+        Me.ClientSize = New System.Drawing.Size(900, 800)
         Me.Controls.Add(Me.PictureBox1)
+        Me.Controls.Add(Me.grDmdData)
+        Me.Controls.Add(Me.FlowLayoutPanel1)
         Me.Controls.Add(Me.DateTimePicker1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
@@ -85,6 +127,7 @@ Partial Class FrmVelmelinDemandViewer
         Me.MenuStrip1.ResumeLayout(False)
         Me.MenuStrip1.PerformLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grDmdData, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -108,6 +151,12 @@ Partial Class FrmVelmelinDemandViewer
     Friend WithEvents ViewHikakuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents lblMaxDemandVal As System.Windows.Forms.Label
+    Friend WithEvents lblSeigyoVal As System.Windows.Forms.Label
+    Friend WithEvents lblYosokuVal As System.Windows.Forms.Label
+    Friend WithEvents lblSyoueneVal As System.Windows.Forms.Label
+    Friend WithEvents grDmdData As System.Windows.Forms.DataGridView
     Friend WithEvents tmrComm As System.Windows.Forms.Timer
     Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
 End Class

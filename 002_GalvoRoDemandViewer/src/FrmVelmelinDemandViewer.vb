@@ -19,11 +19,12 @@ Public Class FrmVelmelinDemandViewer
 
         Me.Text = "DemandViewer" & G_DEM_Version
         clGlaph.DoSetGraphType(2)  '当月のグラフ
-        DoDMRead()    'データの読み込み
+        DoDyspDataDmd()    'データの読み込みと集計表示
     End Sub
 
     Private Sub FrmVelmelinDemandViewer_Activated(sender As Object, e As EventArgs) Handles Me.Activated, PictureBox1.Resize
         Me.BackColor = G_bBackColoer
+        Me.ForeColor = G_bForeColor
         Me.PictureBox1.Invalidate()
     End Sub
 
@@ -39,7 +40,26 @@ Public Class FrmVelmelinDemandViewer
         G_SelectY = DateTimePicker1.Value.ToString("yyyy")
         G_SelectM = DateTimePicker1.Value.ToString("MM")
         G_SelectD = DateTimePicker1.Value.ToString("dd")
+        DoDyspDataDmd()
         Me.PictureBox1.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' 選択中の月を読み込み、月の集計(DoMakeDyspData)をラベルに、日毎の一覧をグリッドに表示する。
+    ''' </summary>
+    Private Sub DoDyspDataDmd()
+        DoDMRead()
+        Me.lblMaxDemandVal.Text = "最大デマンド(kW): " & G_DmdDyspMaxDemandVal & "  " & G_DmdDyspMaxDemandDayTime
+        Me.lblSeigyoVal.Text = "実績合計(kWh): " & G_DmdDyspSeigyoVal
+        Me.lblYosokuVal.Text = "予測合計(kWh): " & G_DmdDyspYosokuVal
+        Me.lblSyoueneVal.Text = "削減量(kWh): " & G_DmdDyspSyoueneVal
+
+        Me.grDmdData.Rows.Clear()
+        For i As Integer = 1 To KSPRetNumberOfDate(Val(G_SelectY), Val(G_SelectM))
+            If G_DmdDyspgrDemand(i, 1) = "" Then Continue For
+            Me.grDmdData.Rows.Add(G_DmdDyspgrDemand(i, 1), G_DmdDyspgrDemand(i, 2), G_DmdDyspgrDemand(i, 3), G_DmdDyspgrDemand(i, 4),
+                                  G_DmdDyspgrDemand(i, 5), G_DmdDyspgrDemand(i, 6), G_DmdDyspgrDemand(i, 7), G_DmdDyspgrDemand(i, 8))
+        Next
     End Sub
 
     Private Sub ViewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ViewDateToolStripMenuItem.Click, ViewWeekToolStripMenuItem.Click, ViewMonthToolStripMenuItem.Click, ViewYearToolStripMenuItem.Click, ViewHikakuToolStripMenuItem.Click
@@ -49,6 +69,9 @@ Public Class FrmVelmelinDemandViewer
 
     Private Sub GetDmdDataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GetDmdDataToolStripMenuItem.Click
         FrmGetDmdData.ShowDialog()
+        '取得した月(G_SelectY/G_SelectM)へ日付も移す
+        DateTimePicker1.Value = DateTimePicker1.Value.AddMonths((Val(G_SelectY) - DateTimePicker1.Value.Year) * 12 + Val(G_SelectM) - DateTimePicker1.Value.Month)
+        DoDyspDataDmd()
     End Sub
 
     Private Sub DmdContToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DmdContToolStripMenuItem.Click

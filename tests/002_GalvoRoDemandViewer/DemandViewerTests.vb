@@ -65,6 +65,21 @@ Namespace GalvoRoDemandViewerTests
         End Sub
 
         <Fact>
+        Public Sub Summary_OfThePickedMonth_IsShownOnTheMainWindow()
+            Setup()
+            DmdFile(#2/1/2024#)
+            Using fr As New FrmVelmelinDemandViewer
+                fr.Show()
+                fr.DateTimePicker1.Value = #2/10/2024#
+                Assert.Equal("最大デマンド(kW): 100.0  1日 0:00", fr.lblMaxDemandVal.Text)
+                Assert.Equal({"実績合計(kWh): 2400.0", "予測合計(kWh): 2880.0", "削減量(kWh): 480.0"}, {fr.lblSeigyoVal.Text, fr.lblYosokuVal.Text, fr.lblSyoueneVal.Text})
+                Assert.Equal(29, fr.grDmdData.Rows.Count)
+                Assert.Equal({"2024年02月01日", "100.0", "0:00", "120.0", "2400.0", "2880.0", "480.0", "この時限は通常動作"},
+                             fr.grDmdData.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray())
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub Fetch_WritesTheMonthFromTheUnit_AndAnRReplyIsReported()
             Setup()
             Dim prc As Process = Nothing
