@@ -1465,6 +1465,9 @@ Exitprc:
                     wCo = Val(currentFields(4).ToString()) '制御時間取得'
                     wStop = Val(currentFields(5).ToString()) '停止時間取得'
                     wJikan = 900 * 2 - wCo - wStop '稼働時間取得'
+#If QUAVARA Then
+                    DoAdjVal(wCo, wStop, wJikan, 0, ch) '制御時間調整'
+#End If
 
                     wCs = DoCalcPowerUA(wCsNama, wCoNama, wJikan, wStop)
                     wCoPow = DoCalcPowerCA(wCsNama, wCoNama, wCo)
@@ -1565,6 +1568,9 @@ Exitprc:
 
                     wStop = Val(currentFields(5).ToString())              '停止時間取得'
                     wJikan = 900 * 2 - wCo - wStop                      '稼働時間取得'
+#If QUAVARA Then
+                    DoAdjVal(wCo, wStop, wJikan, 0, ch) '制御時間調整'
+#End If
 
                     wCs = DoCalcPowerUA(wCsNama, wCoNama, wJikan, wStop)
                     wCoPow = DoCalcPowerCA(wCsNama, wCoNama, wCo)
@@ -2152,15 +2158,15 @@ Exitprc:
                                 DoWiteTextFile(wFnamePre, wRec)
                                 wRec = ""
                             End If
-                            wRec = wRec & wDi & vbTab
-
-
-                            wRec = wRec & currentFields(2) & vbTab
-                            wRec = wRec & currentFields(3) & vbTab
-                            wRec = wRec & currentFields(4) & vbTab
-                            wRec = wRec & currentFields(5) & vbTab
-                            wRec = wRec & currentFields(6) & vbCrLf
                         End If
+                        wRec = wRec & wDi & vbTab
+
+
+                        wRec = wRec & currentFields(2) & vbTab
+                        wRec = wRec & currentFields(3) & vbTab
+                        wRec = wRec & currentFields(4) & vbTab
+                        wRec = wRec & currentFields(5) & vbTab
+                        wRec = wRec & currentFields(6) & vbCrLf
                         wFnamePre = wFname
 
                     End If
@@ -2362,33 +2368,22 @@ Exitprc:
 
     Public Function DoReadWeb1DayEcoDataFileToUpCsv(ByVal csvPath As String, ByVal wCLNo As String, ByVal wEQNo As String, ByVal wChiikiNo As String, ByVal fname As String) As Integer
         Dim wRec As String
-        Dim wDataFolder As String
-        Dim wFname As String
-        Dim wFnamePre As String
-
-        Dim wYear As String
-        Dim wMi As String
-        Dim wDi As String
         Dim wCch As Integer
 
         Dim wHi As String
         Dim wHi2 As String
 
         Dim wLs As Integer
+        Dim wCo As Integer
+        Dim wStop As Integer
 
         Dim wRet As Integer
 
-        wDataFolder = ""
-        wFname = ""
-        wFnamePre = ""
-        wYear = ""
-        wMi = ""
-        wDi = ""
         wCch = 0
         wRec = ""
         wRet = 0
 
-        Using tparser As New Microsoft.VisualBasic.FileIO.TextFieldParser(fname, System.Text.Encoding.GetEncoding("Shift_JIS"))  '日本語を読み込むときは指定する
+        Using tparser As New Microsoft.VisualBasic.FileIO.TextFieldParser(fname, System.Text.Encoding.GetEncoding("Shift_JIS")), sw As New System.IO.StreamWriter(csvPath, False, System.Text.Encoding.GetEncoding("Shift_JIS"))  '日本語を読み込むときは指定する
             tparser.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited        '区切り文字形式を指定
             tparser.SetDelimiters(",")             '区切文字がコンマの場合
             'フィールドを読み込む
@@ -2396,8 +2391,6 @@ Exitprc:
             Dim currentFields As String()
             Dim wCCHStr As String
             Dim wdt As String
-            Dim wrec2 As String
-            Dim w1d As String
 
             Dim wp As Integer
 
@@ -2412,28 +2405,10 @@ Exitprc:
                     End If
 
                     If currentFields(0).Length = 8 Then
-                        'ファイル名決定
-                        wYear = currentFields(0).Substring(0, 4)
-                        wMi = currentFields(0).Substring(4, 2)
-                        wDi = currentFields(0).Substring(6, 2)
                         wCch = Val(currentFields(4))
-                        wDataFolder = DoGetEcoDataDir(G_SelectGrp, wYear, wCch)
-
-                        If System.IO.Directory.Exists(wDataFolder) = False Then
-                            DoMakeEcoDataDir(G_SelectGrp, wYear, wCch)
-                        End If
-                        wFname = wDataFolder & "\m" & wMi & "d" & wDi & ".TXT"
-
                         wdt = currentFields(7)
-                        w1d = ""
-                        wrec2 = ""
-                        w1d = w1d & wYear.Substring(2, 2) & "/"
-                        w1d = w1d & wMi & "/"
-                        w1d = w1d & wDi & vbCrLf
 
                         For wp = 0 To 47
-                            w1d = w1d & wDi & vbTab
-
                             If wp Mod 2 = 0 Then
                                 wHi = (wp / 2).ToString("00")
                                 wHi2 = "00"
@@ -2442,18 +2417,18 @@ Exitprc:
                                 wHi2 = "30"
                             End If
 
-                            w1d = w1d & wHi & ":" & wHi2 & vbTab
-
                             wLs = wp * 32
-                            w1d = w1d & wdt.Substring(wLs, 4) & vbTab
-                            w1d = w1d & wdt.Substring(wLs + 4, 4) & vbTab
-                            w1d = w1d & wdt.Substring(wLs + 8, 4) & vbTab
-                            w1d = w1d & wdt.Substring(wLs + 12, 4) & vbCrLf
+                            wCo = Val(wdt.Substring(wLs + 8, 4))        '制御時間'
+                            wStop = Val(wdt.Substring(wLs + 12, 4))     '停止時間'
 
+                            '書き込み作成 データ行（DoMakeCsvFileと同じ形式）'
+                            wRec = currentFields(0) & "," & wHi & wHi2 & "00,"
+                            wRec = wRec & wCLNo & "," & wEQNo & "," & wCch.ToString("00") & "," & wChiikiNo & ",1101,"
+                            wRec = wRec & "0.0o" & Format(Val(wdt.Substring(wLs, 4)) / 10, "0.0") & "o" & Format(Val(wdt.Substring(wLs + 4, 4)) / 10, "0.0") & "o"
+                            wRec = wRec & (900 * 2 - wCo - wStop).ToString & "o" & wCo.ToString & "o" & wStop.ToString & "o0.0o0.0o0.0o0.0,EcoViewer"
+                            sw.Write(wRec & vbCrLf)
+                            wRet += 1
                         Next
-
-                        DoWiteTextFile(wFname, w1d)
-                        wRet += 1
                     End If
 
                 End If

@@ -78,6 +78,7 @@ Public Class FrmOutputCsv
         End If
         FName &= Ext
 
+        System.IO.Directory.CreateDirectory(My.Application.Info.DirectoryPath & "\OutPut")    '出力フォルダがなければ作る
         lRecNo = DoMakeCsvFile(FName, sLocNo, sEqNo, sPrNo, sChNo1, sChNo2, sYY1, sYY2, sMM1, sMM2)
         ' The result is a record count when positive, zero when nothing matched, and a negative
         ' error code on a failed write.

@@ -64,6 +64,7 @@ Public Class FrmOutputCsv2
 
         'CSVに書く
 
+        System.IO.Directory.CreateDirectory(My.Application.Info.DirectoryPath & "\OutPut")    '出力フォルダがなければ作る
         RetCount = DoReadWeb1DayEcoDataFileToUpCsv(LocCsvFileName, AppCurReg_CLNo, AppCurReg_SBNo1, AppCurReg_PrNo, txtFileName)
 
         ' A positive count is the number of records written, zero means none were found, and a

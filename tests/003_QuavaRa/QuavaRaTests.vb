@@ -21,7 +21,7 @@ Namespace QuavaRaTests
             G_MyIniPath = "C:\GRP01\Eco.ini"
             G_MyScreenIniPath = Path.Combine(sDir, "DemandViewer_Screen.ini")
             G_SystemIniPath = Path.Combine(sDir, "DemandViewer_System.ini")
-            G_ReadY = "" : G_ReadTempY = 0 : G_ReadTimeFlag = 0 : G_SelectLevel = 0 : G_HaveLicense = 0
+            G_ReadY = "" : G_ReadTempY = 0 : G_ReadTimeFlag = 0 : G_SelectLevel = 0 : G_HaveLicense = 0 : G_EcoSeigyoTimeADJUST = New Integer(99) {}
             DoInitMasClient() : DoInitMasGroup() : DoInitMasCh()
             clGlaph = New ClsGlaphView
             Return sDir
@@ -133,8 +133,8 @@ Namespace QuavaRaTests
         Public Sub SaveScreen_LoadAnotherFolder_ImportExternalData()
             Dim sDir = Setup()
             MakeFile("Other/EC1/Y2026/DAY/CH03/m12d01.TXT", "26/12/01" & vbCrLf & "01" & vbTab & "00:00" & vbTab & "0100" & vbTab & "0050" & vbTab & "0600" & vbTab & "0000" & vbCrLf)
-            MakeFile("C:/ECDMLOG/ECDAT01.TXT", "#date" & vbTab & "ch" & vbCrLf & "20261202" & vbTab & "2" & vbTab & "00:00" & vbTab & "0200" & vbTab & "0050" & vbTab & "0600" & vbTab & "0000" & vbCrLf &
-                     "20261202" & vbTab & "2" & vbTab & "00:30" & vbTab & "0200" & vbTab & "0050" & vbTab & "0600" & vbTab & "0000" & vbCrLf)
+            Dim sTimes = {"00:00", "00:30", "01:00"}
+            MakeFile("C:/ECDMLOG/ECDAT01.TXT", "#date" & vbTab & "ch" & vbCrLf & String.Concat(sTimes.Select(Function(t) "20261202" & vbTab & "2" & vbTab & t & vbTab & "0200" & vbTab & "0050" & vbTab & "0600" & vbTab & "0000" & vbCrLf)))
             Using fr As New FrmVelmelinEcoDataViewer
                 fr.DateTimePicker1.Value = #12/1/2026#
                 clGlaph.DoSetGraphType(2)
@@ -150,7 +150,8 @@ Namespace QuavaRaTests
                     Invoke(fr, "DoReadWebFile")
                 End Using
             End Using
-            Assert.Equal("02" & vbTab & "00:00" & vbTab & "0200" & vbTab & "0050" & vbTab & "0600" & vbTab & "0000", File.ReadAllLines("C:/GRP01/EC1/Y2026/DAY/CH02/m12d02.TXT")(0))
+            ' every record of the day, not only its first
+            Assert.Equal(sTimes.Select(Function(t) "02" & vbTab & t & vbTab & "0200" & vbTab & "0050" & vbTab & "0600" & vbTab & "0000"), File.ReadAllLines("C:/GRP01/EC1/Y2026/DAY/CH02/m12d02.TXT"))
         End Sub
 
         <Fact>
@@ -356,6 +357,7 @@ Namespace QuavaRaTests
             G_EcoSeigyoTimeADJUST(1) = 0 : G_ExcelOut = 0
             DoReadSeigyoTimeADJUST() : DoInitExcelOut()
             Assert.Equal("120 1 1", G_EcoSeigyoTimeADJUST(1) & " " & DoRetSeigyoTimeADJFLAG() & " " & G_ExcelOut)
+            G_EcoSeigyoTimeADJUST(1) = 0
 
             ' month file split: each record goes to the day file of its own day
             MakeFile("MONTH.TXT", "05" & vbTab & "00:30" & vbTab & "1" & vbTab & "2" & vbTab & "3" & vbTab & "4" & vbCrLf)
@@ -364,11 +366,10 @@ Namespace QuavaRaTests
             End Using
             Assert.Contains(vbTab & "0001" & vbTab & "0002" & vbTab & "0003" & vbTab & "0004", File.ReadAllText("C:/GRP01/EC1/Y2026/DAY/CH02/m11d05.TXT"))
 
-            ' upload CSVs: of the day files, and of a backup day file (ECDAYDAT)
+            ' upload CSVs: of the day files, and of a backup day file (ECDAYDAT), whose day files are left alone
             DayFile("C:/GRP01/EC1", 1, #12/1/2026#, "0100", "0050", "0600", "0000")
             MakeFile("ECDAYDAT.csv", "20261203,0,0,0,4,0,0," & String.Concat(Enumerable.Repeat("0200005006000000" & New String("0"c, 16), 48)) & ",0,0,0" & vbCrLf)
             Dim sOut = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OutPut")
-            Directory.CreateDirectory(sOut)
             Try
                 Using dlg As New DialogDriver
                     Using f As New FrmOutputCsv
@@ -378,15 +379,41 @@ Namespace QuavaRaTests
                     Using f As New FrmOutputCsv2
                         f.Show() : f.txtFileName.Text = Path.Combine(sDir, "ECDAYDAT.csv") : f.BtnMakeCsv.PerformClick()
                     End Using
-                    Assert.Equal({"48件のレコードを書き込みました", "1件のレコードを書き込みました"}, dlg.Messages.Take(2).ToArray())
+                    Assert.Equal({"48件のレコードを書き込みました", "48件のレコードを書き込みました"}, dlg.Messages.Take(2).ToArray())
                 End Using
                 Assert.Equal("20261201,000000,100,12,01,1301,1101,0.0o10.0o5.0o1200o600o0o0.0o0.0o0.0o0.0,EcoViewer", File.ReadAllLines(Path.Combine(sOut, "Upload_01Ch.csv"))(0))
-                Assert.Equal("03" & vbTab & "00:00" & vbTab & "0200" & vbTab & "0050" & vbTab & "0600" & vbTab & "0000", File.ReadAllLines("C:/GRP01/EC1/Y2026/DAY/CH04/m12d03.TXT")(1))
+                Dim sUpB = File.ReadAllLines(Path.Combine(sOut, "UploadB.csv"))
+                Assert.Equal({"48", "20261203,000000,100,12,04,1301,1101,0.0o20.0o5.0o1200o600o0o0.0o0.0o0.0o0.0,EcoViewer", "20261203,233000"},
+                             {CStr(sUpB.Length), sUpB(0), sUpB(47).Substring(0, 15)})
+                Assert.False(Directory.Exists("C:/GRP01/EC1/Y2026/DAY/CH04"))
             Finally
                 For Each s In Directory.GetFiles(sOut, "Upload*.csv")
                     File.Delete(s)
                 Next
             End Try
+        End Sub
+
+        <Fact>
+        Public Sub ControlTimeOffset_MovesTheControlTimeAndItsFigures()
+            Setup()
+            G_ChName(1) = "A" : G_ChName(2) = "B"
+            DayFile("C:/GRP01/EC1", 2, #12/1/2026#, "0100", "0050", "0600", "0300")
+            Using dlg As New DialogDriver, fr As New FrmVelmelinEcoDataViewer
+                fr.DateTimePicker1.Value = #12/1/2026#
+                clGlaph.DoSetGraphType(2)
+                Invoke(fr, "BtnDateSelect_Click", Nothing, EventArgs.Empty)
+                Dim sBefore = G_EcoSeigyoTime(2, 12, 1, 0, 1) & " " & fr.lblSeigyoTime.Text & " " & fr.lblSeigyoVal.Text
+                ' 右クリック 制御時間調整: CH02 +120 s
+                dlg.OnModal = Function(fm)
+                                  Dim f = CType(fm, FrmSeigyoTImeAdj)
+                                  f.lstCH.ClearSelected() : f.lstCH.SelectedIndex = 2 : f.txtCTLTIMEADJ.Text = "120" : f.btnSet.PerformClick() : f.btnSubmit.PerformClick()
+                                  Return ""
+                              End Function
+                Invoke(fr, "制御時間調整ToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                ' the handler re-reads through BtnDateSelect.PerformClick, which a form not shown ignores
+                Invoke(fr, "BtnDateSelect_Click", Nothing, EventArgs.Empty)
+                Assert.Equal("10:00 8:00 13.38 / 12:00 9:36 16.06", sBefore & " / " & G_EcoSeigyoTime(2, 12, 1, 0, 1) & " " & fr.lblSeigyoTime.Text & " " & fr.lblSeigyoVal.Text)
+            End Using
         End Sub
 
         <Theory>
