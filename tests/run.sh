@@ -7,7 +7,7 @@ mkdir -p bin
 gcc -shared -fPIC -O2 -o bin/libkernel32.so stubs/win32/kernel32.c
 dotnet build GalvoRo.sln -nologo -v q
 cd bin
-export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
+export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}" MONO_PATH="$PWD"   # as the README start
 set +e
 xvfb-run -a mono xunit.console.exe Tests.dll -noappdomain -noshadow -parallel none | tee ../tests.log
 rc=$?

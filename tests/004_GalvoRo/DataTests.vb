@@ -89,7 +89,6 @@ Namespace GalvoRoDataTests
                     File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sFile), Path.Combine(Loc_Dir, sFile), True)
                 Next
             Next
-            Environment.SetEnvironmentVariable("MONO_PATH", AppDomain.CurrentDomain.BaseDirectory)
             File.WriteAllText(Path.Combine(Loc_Dir, "MAILINF.INI"), $"[MAIL]{vbLf}MailAdr=galvoro@x.example{vbLf}User=u{vbLf}PassWord=pw{vbLf}SMTPServer=127.0.0.1{vbLf}SMTPPort={Loc_Smtp.Port}{vbLf}")
             SetMailBehindLicence()
         End Sub

@@ -121,7 +121,6 @@ Namespace GalvoRoProtocolTests
                 For Each f In {"SendMail.exe", "SendMail.exe.config", "libkernel32.so"}
                     File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f), Path.Combine(Loc_Dir, f))
                 Next
-                Environment.SetEnvironmentVariable("MONO_PATH", AppDomain.CurrentDomain.BaseDirectory)   ' MailKit
                 File.WriteAllText(Path.Combine(Loc_Dir, "MAILINF.INI"), $"[MAIL]{vbLf}MailAdr=pc@x.example{vbLf}User=u{vbLf}PassWord=pw{vbLf}SMTPServer=127.0.0.1{vbLf}SMTPPort={smtp.Port}{vbLf}")
                 File.AppendAllText(Path.Combine(Loc_Dir, GC_INIFILE_BASEINF), "[SENDTO]" & vbCrLf & "ADDRESS01=a@x.example" & vbCrLf)
                 DoReadMailBaseInf()

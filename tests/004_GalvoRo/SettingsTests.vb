@@ -193,7 +193,6 @@ Namespace GalvoRoSettingsTests
                 For Each f In {"SendMail.exe", "SendMail.exe.config", "libkernel32.so"}
                     File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f), Path.Combine(Loc_Dir, f))
                 Next
-                Environment.SetEnvironmentVariable("MONO_PATH", AppDomain.CurrentDomain.BaseDirectory)   ' MailKit
                 Dim fb As New FrmMailBaseInfSet
                 RunScreen(fb, Sub()
                                   Dim t = Boxes(fb)

@@ -23,7 +23,6 @@ Namespace SendMailTests
             For Each f In {"SendMail.exe", "SendMail.exe.config", "libkernel32.so"}
                 File.Copy(Path.Combine(sBin, f), Path.Combine(sApp, f))
             Next
-            Environment.SetEnvironmentVariable("MONO_PATH", sBin)   ' MailKit and the other libraries
             MailInf("MAILINF.INI", "sender@mail.example", smtp.Port)
             MailInf("MAILINF_DEF.INI", "def@mail.example", smtp.Port)
         End Sub
