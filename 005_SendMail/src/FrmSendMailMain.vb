@@ -132,6 +132,8 @@ Public Class FrmSendMailMain
             Else
                 MsgBox("メール送信NG:" + G_MailProcErrMsg, MsgBoxStyle.OkOnly, "メール送信")
             End If
+            ' Mono は End で結果ボックスのフォームを後始末し、持ち主のこのフォームを並べ直す(そのフォントが解放済みだと落ちる)ので、並べ直さない
+            Me.SuspendLayout()
         End If
 
         End

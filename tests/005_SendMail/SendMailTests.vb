@@ -40,6 +40,12 @@ Namespace SendMailTests
             Return If(File.Exists(s), File.ReadAllText(s), "")
         End Function
 
+        ' Return pressed on the display (XTest), as a user answers SendMail's result box
+        Private Declare Function XOpenDisplay Lib "libX11.so.6" (pName As IntPtr) As IntPtr
+        Private Declare Function XKeysymToKeycode Lib "libX11.so.6" (d As IntPtr, lSym As ULong) As Byte
+        Private Declare Function XTestFakeKeyEvent Lib "libXtst.so.6" (d As IntPtr, iCode As UInteger, iDown As Integer, lDelay As ULong) As Integer
+        Private Declare Function XFlush Lib "libX11.so.6" (d As IntPtr) As Integer
+
         <Fact>
         Public Sub Arguments_SendOneMessageToTheList_WithBodyLinesAttachmentAndBcc()
             File.WriteAllText("att.csv", "1,2")
@@ -97,6 +103,23 @@ Namespace SendMailTests
             End Using
             Assert.Equal("RET=0", sShown)
             Assert.Contains("Subject: TESTTITLE" & vbLf, Assert.Single(smtp.Take()))
+        End Sub
+
+        <Fact>
+        Public Sub Verbose_ResultBoxAnswered_EndsWithCode0EveryTime()
+            Dim d = XOpenDisplay(IntPtr.Zero)
+            Dim k = XKeysymToKeycode(d, &HFF0DUL)
+            For i As Integer = 1 To 5   ' the crash at the end this guards against came in about 4 runs of 10
+                Dim prc As Process = Nothing
+                Assert.Null(RunProgram(Path.Combine(sApp, "SendMail.exe"), $"-V {C_TOKEN} a@x.example ""V,b""", 0, prc))
+                PumpUntil(Function() File.Exists(Path.Combine(sApp, "RES.INI")), 30000)   ' sent: the box comes next
+                Do
+                    XTestFakeKeyEvent(d, k, 1, 0) : XTestFakeKeyEvent(d, k, 0, 0) : XFlush(d)
+                Loop Until prc.WaitForExit(1000)
+                Assert.Equal(0, prc.ExitCode)
+                File.Delete(Path.Combine(sApp, "RES.INI"))
+            Next
+            Assert.Equal(5, smtp.Take().Length)
         End Sub
 
         <Fact>
