@@ -113,9 +113,11 @@ Namespace SendMailTests
                 Dim prc As Process = Nothing
                 Assert.Null(RunProgram(Path.Combine(sApp, "SendMail.exe"), $"-V {C_TOKEN} a@x.example ""V,b""", 0, prc))
                 PumpUntil(Function() File.Exists(Path.Combine(sApp, "RES.INI")), 30000)   ' sent: the box comes next
-                Do
+                For iTry As Integer = 1 To 30
                     XTestFakeKeyEvent(d, k, 1, 0) : XTestFakeKeyEvent(d, k, 0, 0) : XFlush(d)
-                Loop Until prc.WaitForExit(1000)
+                    If prc.WaitForExit(1000) Then Exit For
+                Next
+                Assert.True(prc.HasExited)
                 Assert.Equal(0, prc.ExitCode)
                 File.Delete(Path.Combine(sApp, "RES.INI"))
             Next
