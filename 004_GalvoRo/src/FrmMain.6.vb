@@ -274,7 +274,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' After the one-shot start: the link timers run from here on; the link opens when
-    ''' [BASEINF] AUTOCONNECT asks for it.
+    ''' [BASEINF] AUTOCONNECT asks for it and the licence check of 接続 lets it.
     ''' </summary>
     Private Sub DoStartLinkTimers()
         tmrTCP.Interval = 100
@@ -288,7 +288,7 @@ Partial Public Class FrmMain
         tmrSystem.Enabled = True
         tmrFTPStart.Interval = 1000
         tmrFTPStart.Enabled = True
-        If G_AutoConnect <> 0 Then BtnRSOpen_Click(BtnRSOpen, EventArgs.Empty)
+        If G_AutoConnect <> 0 AndAlso DoLicenseCANDOFUNC(GC_LICENSE_BUNRUI1) = 0 Then BtnRSOpen_Click(BtnRSOpen, EventArgs.Empty)
     End Sub
 
     Private Sub tmrTCP_Tick(sender As System.Object, e As System.EventArgs) Handles tmrTCP.Tick
@@ -404,16 +404,17 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Every second: the scheduled jobs and the scheduled connect/disconnect, the reopen of a TCP
-    ''' link C_TCPOPENREQ_CNT seconds after an error, the connection status.
+    ''' Every second: the scheduled connect/disconnect, then the scheduled jobs (a read in the same
+    ''' minute finds the link open), the reopen of a TCP link C_TCPOPENREQ_CNT seconds after an
+    ''' error (behind the licence check of 接続), the connection status.
     ''' </summary>
     Private Sub tmrSystem_Tick(sender As System.Object, e As System.EventArgs) Handles tmrSystem.Tick
         Loc_SystemCnt += 1
-        txtEventSystem.Text = C_EVENT
         txtEVENTCheckConDiscon.Text = C_EVENT
+        txtEventSystem.Text = C_EVENT
         If Loc_TCPOPEN_REQUESTFlag > 0 Then
             Loc_TCPOPEN_REQUESTFlag -= 1
-            If Loc_TCPOPEN_REQUESTFlag = 0 AndAlso G_TCP = True AndAlso Not IsOpen() Then
+            If Loc_TCPOPEN_REQUESTFlag = 0 AndAlso G_TCP = True AndAlso Not IsOpen() AndAlso DoLicenseCANDOFUNC(GC_LICENSE_BUNRUI1) = 0 Then
                 Call DoDispText("TCP Reopen")
                 DoBtnRSOpen_Click()
             End If
@@ -422,12 +423,13 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' The daily read of yesterday's data at [BASEINF] LASTDAYREADHOUR:LASTDAYREADMINUTE, once a day.
+    ''' The daily read of yesterday's data at [BASEINF] LASTDAYREADHOUR:LASTDAYREADMINUTE, once a day;
+    ''' like 基本設定, it is off without option 1.
     ''' </summary>
     Private Sub txtEventSystem_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventSystem.TextChanged
         If txtEventSystem.Text <> C_EVENT Then Exit Sub
         txtEventSystem.Text = ""
-        If G_LastDayAutoRecv <> 1 Then Exit Sub
+        If G_LastDayAutoRecv <> 1 OrElse G_LastDayAutoRecvOPTION1 = 0 Then Exit Sub
         If Now.Hour <> G_LastDayAutoHOUR OrElse Now.Minute <> G_LastDayAutoMINU Then Exit Sub
         If G_LastDayExecYYYYMMDD = CInt(KSPToday2()) Then Exit Sub
         DoSaveEventInf1_LastDay()
@@ -437,7 +439,8 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' At [BASEINF] AUTODISCONNHOUR:MINU the link closes; at AUTOCONNECTHOUR:MINU it opens again
-    ''' when AUTOCONNECT is set or the schedule closed it. Each runs once in its minute.
+    ''' when AUTOCONNECT is set or the schedule closed it, and the licence check of 接続 lets it.
+    ''' Each runs once in its minute.
     ''' </summary>
     Private Sub txtEVENTCheckConDiscon_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEVENTCheckConDiscon.TextChanged
         Static intDisConnDone As Integer = -1
@@ -453,7 +456,7 @@ Partial Public Class FrmMain
         If intMinute = G_AutoConnectHOUR * 100 + G_AutoConnectMINU AndAlso intMinute <> intConnectDone AndAlso (G_AutoConnect <> 0 OrElse Loc_SystemAutoConDisConCnt <> 0) AndAlso Not IsOpen() Then
             intConnectDone = intMinute
             Loc_SystemAutoConDisConCnt = 0
-            BtnRSOpen_Click(BtnRSOpen, EventArgs.Empty)
+            If DoLicenseCANDOFUNC(GC_LICENSE_BUNRUI1) = 0 Then BtnRSOpen_Click(BtnRSOpen, EventArgs.Empty)
         End If
     End Sub
 
@@ -463,7 +466,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' At the FTP time ([FTP] HOUR:MINUTE), once a day, yesterday's collected data go to the FTP
-    ''' server when one is set.
+    ''' server when one is set and the licence check of the FTP menu lets it.
     ''' </summary>
     Private Sub txtEventFTPStart_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventFTPStart.TextChanged
         Static intDoneYYYYMMDD As Integer = 0
@@ -472,6 +475,7 @@ Partial Public Class FrmMain
         If G_FTPHost = "" OrElse Now.Hour <> G_FTPHour OrElse Now.Minute <> G_FTPMinute Then Exit Sub
         If intDoneYYYYMMDD = CInt(KSPToday2()) Then Exit Sub
         intDoneYYYYMMDD = CInt(KSPToday2())
+        If DoLicenseCANDOFUNC(GC_LICENSE_BUNRUI1) <> 0 Then Exit Sub
         Call DoDispText("FTP:" & DoFTPUploadCollectedData(Today.AddDays(-1)))
     End Sub
 #End Region

@@ -96,6 +96,7 @@ Namespace GalvoRoDataTests
 
         Public Sub Dispose() Implements IDisposable.Dispose
             G_HaveLicense = 0 : G_HaveMailLicense = 0
+            G_AutoConnect = 0   ' the next start in another folder would take it as its default
         End Sub
 
         ''' <summary>Recipient and sender, the licence and the mail licence: tests begin behind the check.</summary>
@@ -319,8 +320,8 @@ Namespace GalvoRoDataTests
             Try
                 Using fr As New FrmMain
                     fr.Show()
+                    SetMailBehindLicence()   ' before the start's AUTOCONNECT, which is behind the licence check
                     PumpUntil(Function() Not fr.tmrOneTime.Enabled, 5000)
-                    SetMailBehindLicence()
                     ' 温度データ取得, channel 1, the first two days of last month
                     G_IF_SILENTMODE = C_IF_SILENTMODE_1 : G_IF_ECOREAD_SCREENTYPE = 1 : G_IF_ECOREAD_TYPE = 1
                     G_ONDOKOKI_ExistFlag(1) = 1   ' CH有無 (FrmCHSet): channel 1 has a temperature unit
@@ -380,8 +381,8 @@ Namespace GalvoRoDataTests
             Try
                 Using fr As New FrmMain
                     fr.Show()
+                    SetMailBehindLicence()   ' before the start's AUTOCONNECT, which is behind the licence check
                     PumpUntil(Function() Not fr.tmrOneTime.Enabled, 5000)
-                    SetMailBehindLicence()
                     Dim tmr As Timer = StartAnswering(Sub(f)
                                                           If Not TypeOf f Is FrmEcoRead Then Exit Sub
                                                           Dim fe = CType(f, FrmEcoRead)
@@ -429,6 +430,7 @@ Namespace GalvoRoDataTests
                 Using fr As New FrmMain
                     fr.Show()
                     SetMailBehindLicence()
+                    G_LastDayAutoRecvOPTION1 = 1   ' the daily read's option, behind the licence check too
                     G_OYAKIALARMMAILONOFF = 0 : G_PCALARMMAILONOFF = 0
                     PumpUntil(Function() File.Exists(DoMakeVelmeLinFileFullPathECO(tYest.Year, tYest.Month, tYest.Day, 2)) AndAlso Not Application.OpenForms.OfType(Of FrmEcoRead).Any(), 40000)
                     PumpUntil(Function() False, 2000)
@@ -436,7 +438,7 @@ Namespace GalvoRoDataTests
                 End Using
             Finally
                 tmr.Stop()
-                G_OYAKIALARMMAILONOFF = 1 : G_PCALARMMAILONOFF = 1
+                G_OYAKIALARMMAILONOFF = 1 : G_PCALARMMAILONOFF = 1 : G_LastDayAutoRecvOPTION1 = 0
                 If Not prcUnit.HasExited Then prcUnit.Kill()
             End Try
             Assert.DoesNotContain(Loc_Seen, Function(s) s.StartsWith("LEFT "))

@@ -44,6 +44,7 @@ Namespace GalvoRoProtocolTests
             If Not Loc_Unit.HasExited Then Loc_Unit.Kill()
             ' the schedule back to its defaults, which the next start writes as its settings
             G_AutoDisConnHOUR = 0 : G_AutoDisConnMINU = 0 : G_AutoConnectHOUR = 0 : G_AutoConnectMINU = 0
+            G_HaveLicense = 0
         End Sub
 
         ''' <summary>Waits for the next status record of the unit and its display.</summary>
@@ -58,6 +59,7 @@ Namespace GalvoRoProtocolTests
 
         <Fact>
         Public Sub Connect_MonitorUpdates_Disconnect_ReconnectAfterError_Scheduled()
+            G_HaveLicense = 1   ' the reopen and the scheduled connect are behind 接続's licence check: the test begins behind it
             Loc_Main.BtnRSOpen.PerformClick()
             Assert.Equal(1, G_TCPOpenFlag)
             Assert.True(NextStatus())
