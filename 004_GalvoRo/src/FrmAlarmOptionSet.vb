@@ -44,31 +44,38 @@ Public Class FrmAlarmOptionSet
         If txtCHUUIKW.Text.Trim() = "" Then
             Call DoDispErrBox1()
             txtCHUUIKW.Focus()
+            Return -1
         End If
         If txtKEIKAIKW.Text.Trim() = "" Then
             Call DoDispErrBox1()
             txtKEIKAIKW.Focus()
+            Return -1
         End If
         If txtGENKAIKW.Text.Trim() = "" Then
             Call DoDispErrBox1()
             txtGENKAIKW.Focus()
+            Return -1
         End If
 
         If txtCHUUIEXEMM.Text.Trim() = "" Then
             Call DoDispErrBox1()
             txtCHUUIEXEMM.Focus()
+            Return -1
         End If
         If txtKEIKAIEXEMM.Text.Trim() = "" Then
             Call DoDispErrBox1()
             txtKEIKAIEXEMM.Focus()
+            Return -1
         End If
         If txtGENKAISTOPMM.Text.Trim() = "" Then
             Call DoDispErrBox1()
             txtGENKAISTOPMM.Focus()
+            Return -1
         End If
         If txtKEIHOUENDMM.Text.Trim() = "" Then
             Call DoDispErrBox1()
             txtKEIHOUENDMM.Focus()
+            Return -1
         End If
         '------------------------------------------------------
 
@@ -76,8 +83,8 @@ Public Class FrmAlarmOptionSet
         Loc_KEIKAIKW = Val(txtKEIKAIKW.Text.Trim())
         Loc_GENKAIKW = Val(txtGENKAIKW.Text.Trim())
 
-        ' Val reads only the leading number, so "12abc" gives 12 and a blank box gives 0. CInt
-        ' then rounds to even, so 2.5 gives 2.
+        ' Val reads only the leading number, so "12abc" gives 12 (a blank box is refused above).
+        ' CInt then rounds to even, so 2.5 gives 2.
         Loc_CHUUIEXEMM = CInt(Val(txtCHUUIEXEMM.Text.Trim()))
         Loc_KEIKAIEXEMM = CInt(Val(txtKEIKAIEXEMM.Text.Trim()))
         Loc_GENKAISTOPMM = CInt(Val(txtGENKAISTOPMM.Text.Trim()))

@@ -829,7 +829,7 @@ Public Class FrmDispDataTEMP
         intColTgt += 1
 
         ' CH4
-        DataGridView1.Rows(intRowTgt).Cells(intColTgt).Value = xx_22
+        DataGridView1.Rows(intRowTgt).Cells(intColTgt).Value = xx_D
         intColTgt += 1
 
     End Sub

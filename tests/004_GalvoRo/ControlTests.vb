@@ -242,11 +242,18 @@ Namespace GalvoRoControlTests
                 Assert.True(Exchange(f.btnGETDATA, f.tmrWaitTimeOut))
                 Assert.Equal("10" & StrDup(46, "0"c), G_YOUBICTLDATA(1))
             End Using
-            ' alarm conditions: the limit from 450 to 480 kW; the write closes the form
+            ' alarm conditions: an empty field is refused with its box and nothing is written; the limit
+            ' from 450 to 480 kW; the write closes the form
             Using f As New FrmAlarmOptionSet
                 f.Show()
                 Assert.True(Exchange(f.btnGetNewVal, f.tmrWaitTimeOut))
                 Assert.Equal("450", f.txtGENKAIKW.Text)
+                f.txtCHUUIKW.Text = ""
+                f.btnOK.PerformClick()
+                Assert.Equal({f.Text}, Loc_Msgs)
+                Assert.True(f.btnOK.Enabled AndAlso G_CHUUIKW = 350)
+                Loc_Msgs.Clear()
+                f.txtCHUUIKW.Text = "350"
                 f.txtGENKAIKW.Text = "480"
                 f.btnOK.PerformClick()
                 Assert.True(PumpUntil(Function() Not f.Visible, 15000))

@@ -137,7 +137,7 @@ Namespace GalvoRoDataTests
 
         <Fact>
         Public Sub RawViews_DemandAndTemperatureDayFromTheirCalendars_TemperatureSavedAsCsv()
-            Dim nDMD As Integer = -1, nTEMP As Integer = -1
+            Dim nDMD As Integer = -1, nTEMP As Integer = -1, sRow As String = ""
             Dim sCsv As String = Path.Combine(Loc_Dir, "t.CSV")
             Using cal As New FrmCalenderSelectDMD
                 ShowAnswered(cal, Sub(f)
@@ -165,6 +165,7 @@ Namespace GalvoRoDataTests
                                           f.Close()
                                       ElseIf TypeOf f Is FrmDispDataTEMP AndAlso nTEMP = 0 AndAlso CType(f, FrmDispDataTEMP).DataGridView1.Rows.Count > 0 Then
                                           nTEMP = CType(f, FrmDispDataTEMP).DataGridView1.Rows.Count
+                                          sRow = String.Join(",", CType(f, FrmDispDataTEMP).DataGridView1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
                                           Click(f, CType(f, FrmDispDataTEMP).btnSaveCSV)
                                       ElseIf TypeOf f Is FrmDispDataTEMP AndAlso File.Exists(sCsv) Then
                                           f.Close()
@@ -172,6 +173,7 @@ Namespace GalvoRoDataTests
                                   End Sub, sCsv)
             End Using
             Assert.True(nTEMP >= 48, nTEMP.ToString)
+            Assert.Equal("00:00,22.0,22.5,23.0,23.5", sRow)   ' 時分, +00分 .. +22分
             Dim sLines = File.ReadAllLines(sCsv)
             Assert.Equal(49, sLines.Length)
             Assert.Equal("""00:30"",""22.0"",""22.5"",""23.0"",""23.5""", sLines(2))
