@@ -29,11 +29,14 @@ Namespace Common
         End Sub
 
         ''' <summary>
-        ''' Starts bin/sExe under Mono in the current directory; returns its standard output once it
-        ''' ends, or Nothing when it is still running after iWaitMsec (it is then left running in prc).
+        ''' Starts bin/sExe (or sExe given with its full path) under Mono in the current directory,
+        ''' under faketime -f sFakeTime when given ("@<date> <time>": the clock starts there and runs,
+        ''' also where the tests run under faketime); returns its standard output once it ends, or
+        ''' Nothing when it is still running after iWaitMsec (it is then left running in prc).
         ''' </summary>
-        Public Function RunProgram(sExe As String, sArgs As String, iWaitMsec As Integer, Optional ByRef prc As Process = Nothing) As String
+        Public Function RunProgram(sExe As String, sArgs As String, iWaitMsec As Integer, Optional ByRef prc As Process = Nothing, Optional sFakeTime As String = Nothing) As String
             Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sExe) & """ " & sArgs)
+            If sFakeTime IsNot Nothing Then psi = New ProcessStartInfo("faketime", $"-f ""{sFakeTime}"" mono {psi.Arguments}")
             psi.UseShellExecute = False
             psi.RedirectStandardOutput = True
             psi.WorkingDirectory = Environment.CurrentDirectory

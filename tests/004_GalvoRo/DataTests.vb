@@ -223,6 +223,7 @@ Namespace GalvoRoDataTests
         <Fact>
         Public Sub DailyReport_DayFromTheCalendar_PreviewOfItsHalfHours()
             Dim bPreview As Boolean = False, bAsked As Boolean = False
+            G_HaveLicense = 1   ' the calendar's day is behind the licence check: the test begins behind it
             Using cal As New FrmCalenderSelectDMRep
                 ShowAnswered(cal, Sub(f)
                                       If f Is cal AndAlso Not bAsked Then

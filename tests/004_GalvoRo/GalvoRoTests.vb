@@ -88,6 +88,38 @@ Namespace GalvoRoTests
         End Sub
 
         <Fact>
+        Public Sub AutoConnect_StartedBeforeTheTrialsEndConnects_AfterItNothingConnects()
+            ' GalvoRo.exe as its own process in a program folder of its own, under faketime, with
+            ' [BASEINF] AUTOCONNECT=1 and the link to a listener of the test
+            Dim runs As New List(Of Tuple(Of Net.Sockets.TcpListener, Process))
+            Try
+                For Each sDate In {"@2026-12-30 10:00:00", "@2027-01-05 10:00:00"}
+                    Dim sDir = EnterTempDir()
+                    For Each f In {"GalvoRo.exe", "GalvoRo.exe.config"}
+                        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f), Path.Combine(sDir, f))
+                    Next
+                    Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                    l.Start()
+                    File.WriteAllText(Path.Combine(sDir, GC_INIFILE_BASEINF), "[BASEINF]" & vbCrLf & "AUTOCONNECT=1" & vbCrLf)
+                    File.WriteAllText(Path.Combine(sDir, "PROTOCOL.INI"), "[COMSELECT]" & vbCrLf & "COM_TCP=1" & vbCrLf & "[TCPIP]" & vbCrLf & "IPADR=127.0.0.1" & vbCrLf &
+                                      "PORTNO=" & CType(l.LocalEndpoint, Net.IPEndPoint).Port & vbCrLf)
+                    Dim prc As Process = Nothing
+                    RunProgram(Path.Combine(sDir, "GalvoRo.exe"), "", 0, prc, sDate)
+                    runs.Add(Tuple.Create(l, prc))
+                Next
+                ' both started together: once the first has connected, the second has had its time
+                Assert.True(PumpUntil(Function() runs(0).Item1.Pending(), 60000))
+                Threading.Thread.Sleep(5000)
+                Assert.False(runs(1).Item1.Pending())
+            Finally
+                For Each r In runs
+                    Process.Start("pkill", "-KILL -P " & r.Item2.Id).WaitForExit()   ' mono, the child of faketime
+                    r.Item1.Stop()
+                Next
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub MainWindow_ShowsToolbarAndPanels_EachMenuOpensItsScreen_ExitCloses()
             Setup()
             Dim seen As New List(Of String)

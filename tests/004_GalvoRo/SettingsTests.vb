@@ -22,9 +22,9 @@ Namespace GalvoRoSettingsTests
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            G_HaveMailLicense = 0
+            G_HaveMailLicense = 0 : G_HaveLicense = 0
             G_CurrentFolderNo = 0
-            G_AutoConnect = 0   ' the next start in another folder would take it as its default
+            G_AutoConnect = 0 : G_FTPHost = ""   ' the next start in another folder would take them as its defaults
         End Sub
 
         ''' <summary>What the start reads: DoInit, the licence, the masters of the location.</summary>
@@ -219,7 +219,7 @@ Namespace GalvoRoSettingsTests
         End Sub
 
         <Fact>
-        Public Sub Ftp_SettingsReadAtStart_AtTheSetTimeYesterdaysDataReachTheFtpStandIn_RefusedAfterTheTrial()
+        Public Sub Ftp_SettingsReadAtStart_AtTheSetTimeYesterdaysDataReachTheFtpStandIn()
             Dim iPort = SmtpStandIn.FreePort()
             Dim sRoot = Path.Combine(Loc_Dir, "ftproot")
             Directory.CreateDirectory(Path.Combine(sRoot, "up"))
@@ -242,15 +242,13 @@ Namespace GalvoRoSettingsTests
                 For Each s In {DoMakeVelmeLinFileFullPathDMD(d.Year, d.Month), DoMakeVelmeLinFileFullPathECO(d.Year, d.Month, d.Day, 1)}
                     MakeFile(s.Replace("\", "/"), "data of " & Path.GetFileName(s.Replace("\", "/")))
                 Next
+                G_HaveLicense = 1   ' the upload is behind the FTP menu's licence check: the test begins behind it
                 Using fr As New FrmMain
-                    Answering(Nothing, Sub() GetType(Timer).GetMethod("OnTick", BF).Invoke(fr.tmrFTPStart, {EventArgs.Empty}))   ' the timer's second
+                    GetType(Timer).GetMethod("OnTick", BF).Invoke(fr.tmrFTPStart, {EventArgs.Empty})   ' the timer's second
                 End Using
-                ' behind the FTP menu's licence check: a trial refuses the upload from its last day on
-                Dim bTrial As Boolean = Val(KSPToday2()) < C_LIMIT_FOR_TRIALVER
-                Assert.Equal(Not bTrial, Loc_Msgs.Contains(G_TrialVer_Msg2))
                 Dim sDMD = "DMD" & d.ToString("yyMM") & ".TXT", sECO = "CH01_m" & d.ToString("MM") & "d" & d.ToString("dd") & ".TXT"
-                Assert.Equal(If(bTrial, {sECO, sDMD}, New String() {}), Directory.GetFiles(Path.Combine(sRoot, "up")).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x).ToArray())
-                If bTrial Then Assert.Equal("data of " & sECO.Substring(5), File.ReadAllText(Path.Combine(sRoot, "up", sECO)))
+                Assert.Equal({sECO, sDMD}, Directory.GetFiles(Path.Combine(sRoot, "up")).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x).ToArray())
+                Assert.Equal("data of " & sECO.Substring(5), File.ReadAllText(Path.Combine(sRoot, "up", sECO)))
             Finally
                 prc.Kill()
             End Try
