@@ -95,6 +95,7 @@ Namespace GalvoRoDataTests
 
         Public Sub Dispose() Implements IDisposable.Dispose
             G_HaveLicense = 0 : G_HaveMailLicense = 0
+            G_AutoConnect = 0   ' the next start in another folder would take it as its default
         End Sub
 
         ''' <summary>Recipient and sender, the licence and the mail licence: tests begin behind the check.</summary>
@@ -135,7 +136,7 @@ Namespace GalvoRoDataTests
 
         <Fact>
         Public Sub RawViews_DemandAndTemperatureDayFromTheirCalendars_TemperatureSavedAsCsv()
-            Dim nDMD As Integer = -1, nTEMP As Integer = -1
+            Dim nDMD As Integer = -1, nTEMP As Integer = -1, sRow As String = ""
             Dim sCsv As String = Path.Combine(Loc_Dir, "t.CSV")
             Using cal As New FrmCalenderSelectDMD
                 ShowAnswered(cal, Sub(f)
@@ -163,6 +164,7 @@ Namespace GalvoRoDataTests
                                           f.Close()
                                       ElseIf TypeOf f Is FrmDispDataTEMP AndAlso nTEMP = 0 AndAlso CType(f, FrmDispDataTEMP).DataGridView1.Rows.Count > 0 Then
                                           nTEMP = CType(f, FrmDispDataTEMP).DataGridView1.Rows.Count
+                                          sRow = String.Join(",", CType(f, FrmDispDataTEMP).DataGridView1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
                                           Click(f, CType(f, FrmDispDataTEMP).btnSaveCSV)
                                       ElseIf TypeOf f Is FrmDispDataTEMP AndAlso File.Exists(sCsv) Then
                                           f.Close()
@@ -170,6 +172,7 @@ Namespace GalvoRoDataTests
                                   End Sub, sCsv)
             End Using
             Assert.True(nTEMP >= 48, nTEMP.ToString)
+            Assert.Equal("00:00,22.0,22.5,23.0,23.5", sRow)   ' 時分, +00分 .. +22分
             Dim sLines = File.ReadAllLines(sCsv)
             Assert.Equal(49, sLines.Length)
             Assert.Equal("""00:30"",""22.0"",""22.5"",""23.0"",""23.5""", sLines(2))
@@ -219,6 +222,7 @@ Namespace GalvoRoDataTests
         <Fact>
         Public Sub DailyReport_DayFromTheCalendar_PreviewOfItsHalfHours()
             Dim bPreview As Boolean = False, bAsked As Boolean = False
+            G_HaveLicense = 1   ' the calendar's day is behind the licence check: the test begins behind it
             Using cal As New FrmCalenderSelectDMRep
                 ShowAnswered(cal, Sub(f)
                                       If f Is cal AndAlso Not bAsked Then
@@ -318,8 +322,8 @@ Namespace GalvoRoDataTests
             Try
                 Using fr As New FrmMain
                     fr.Show()
+                    SetMailBehindLicence()   ' before the start's AUTOCONNECT, which is behind the licence check
                     PumpUntil(Function() Not fr.tmrOneTime.Enabled, 5000)
-                    SetMailBehindLicence()
                     ' 温度データ取得, channel 1, the first two days of last month
                     G_IF_SILENTMODE = C_IF_SILENTMODE_1 : G_IF_ECOREAD_SCREENTYPE = 1 : G_IF_ECOREAD_TYPE = 1
                     G_ONDOKOKI_ExistFlag(1) = 1   ' CH有無 (FrmCHSet): channel 1 has a temperature unit
@@ -379,8 +383,8 @@ Namespace GalvoRoDataTests
             Try
                 Using fr As New FrmMain
                     fr.Show()
+                    SetMailBehindLicence()   ' before the start's AUTOCONNECT, which is behind the licence check
                     PumpUntil(Function() Not fr.tmrOneTime.Enabled, 5000)
-                    SetMailBehindLicence()
                     Dim tmr As Timer = StartAnswering(Sub(f)
                                                           If Not TypeOf f Is FrmEcoRead Then Exit Sub
                                                           Dim fe = CType(f, FrmEcoRead)
@@ -428,6 +432,7 @@ Namespace GalvoRoDataTests
                 Using fr As New FrmMain
                     fr.Show()
                     SetMailBehindLicence()
+                    G_LastDayAutoRecvOPTION1 = 1   ' the daily read's option, behind the licence check too
                     G_OYAKIALARMMAILONOFF = 0 : G_PCALARMMAILONOFF = 0
                     PumpUntil(Function() File.Exists(DoMakeVelmeLinFileFullPathECO(tYest.Year, tYest.Month, tYest.Day, 2)) AndAlso Not Application.OpenForms.OfType(Of FrmEcoRead).Any(), 40000)
                     PumpUntil(Function() False, 2000)
@@ -435,7 +440,7 @@ Namespace GalvoRoDataTests
                 End Using
             Finally
                 tmr.Stop()
-                G_OYAKIALARMMAILONOFF = 1 : G_PCALARMMAILONOFF = 1
+                G_OYAKIALARMMAILONOFF = 1 : G_PCALARMMAILONOFF = 1 : G_LastDayAutoRecvOPTION1 = 0
                 If Not prcUnit.HasExited Then prcUnit.Kill()
             End Try
             Assert.DoesNotContain(Loc_Seen, Function(s) s.StartsWith("LEFT "))

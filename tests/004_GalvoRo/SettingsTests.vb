@@ -22,8 +22,9 @@ Namespace GalvoRoSettingsTests
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            G_HaveMailLicense = 0
+            G_HaveMailLicense = 0 : G_HaveLicense = 0
             G_CurrentFolderNo = 0
+            G_AutoConnect = 0 : G_FTPHost = ""   ' the next start in another folder would take them as its defaults
         End Sub
 
         ''' <summary>What the start reads: DoInit, the licence, the masters of the location.</summary>
@@ -240,6 +241,7 @@ Namespace GalvoRoSettingsTests
                 For Each s In {DoMakeVelmeLinFileFullPathDMD(d.Year, d.Month), DoMakeVelmeLinFileFullPathECO(d.Year, d.Month, d.Day, 1)}
                     MakeFile(s.Replace("\", "/"), "data of " & Path.GetFileName(s.Replace("\", "/")))
                 Next
+                G_HaveLicense = 1   ' the upload is behind the FTP menu's licence check: the test begins behind it
                 Using fr As New FrmMain
                     GetType(Timer).GetMethod("OnTick", BF).Invoke(fr.tmrFTPStart, {EventArgs.Empty})   ' the timer's second
                 End Using
