@@ -203,10 +203,11 @@ Partial Public Class FrmMain
                     If RcvDataFlag Then
                         Return
                     End If
+                    ' DoEvents keeps the window responsive while waiting; none runs once data has
+                    ' been read, so no screen's ShowDialog starts inside a receive (Mono fires no
+                    ' timer again while its tick is still running).
+                    System.Windows.Forms.Application.DoEvents()
                 End If
-                ' DoEvents keeps the window responsive while waiting, but it also lets other
-                ' handlers run before this loop returns.
-                System.Windows.Forms.Application.DoEvents()
             End While
 
         Catch ex As Exception
@@ -297,8 +298,8 @@ Partial Public Class FrmMain
 
     Private Sub txtEventTCP_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventTCP.TextChanged
         If txtEventTCP.Text <> C_EVENT Then Exit Sub
-        DoTCP_DataReceive()
         txtEventTCP.Text = ""
+        DoTCP_DataReceive()
     End Sub
 
     Private Sub tmrVelmeLinSEND_Tick(sender As System.Object, e As System.EventArgs) Handles tmrVelmeLinSEND.Tick
@@ -308,7 +309,8 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' The send loop: the next queued command goes out once the last one is answered (or its time is
     ''' up). While the screens leave the link to it (G_SendRoutineEnableFlag), every
-    ''' C_TMRVelmeLinSEND_RTNCNT ticks it queues the status pages 1..Loc_VelmeLinReqPageMax.
+    ''' C_TMRVelmeLinSEND_RTNCNT ticks it asks the status pages 1..Loc_VelmeLinReqPageMax, one page
+    ''' at a time while no command is queued, so a screen's command waits for one page at most.
     ''' </summary>
     Private Sub txtEventVelmeLinSND_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventVelmeLinSND.TextChanged
         If txtEventVelmeLinSND.Text <> C_EVENT Then Exit Sub
@@ -325,13 +327,16 @@ Partial Public Class FrmMain
             Exit Sub
         End If
         If G_SendRoutineEnableFlag = 0 Then Exit Sub
+        If Loc_VelmeLinReqPage <= Loc_VelmeLinReqPageMax Then
+            DoSendVelmeLinCMD(DoMakeCMD_DMW(Loc_VelmeLinReqPage))
+            Loc_VelmeLinReqPage += 1
+            Exit Sub
+        End If
         Loc_VelmeLinSendTimerCNT += 1
         If Loc_VelmeLinSendTimerCNT < C_TMRVelmeLinSEND_RTNCNT Then Exit Sub
         Loc_VelmeLinSendTimerCNT = 0
         Loc_VelmeLinSendCycleCnt += 1
-        For Loc_VelmeLinReqPage = 1 To Loc_VelmeLinReqPageMax
-            DoSetQueueVelmeLinCMDREQ_OnlyOne(DoMakeCMD_DMW(Loc_VelmeLinReqPage))
-        Next
+        Loc_VelmeLinReqPage = 1
     End Sub
 
     Private Sub tmrVelmeLinRECV_Tick(sender As System.Object, e As System.EventArgs) Handles tmrVelmeLinRECV.Tick

@@ -262,6 +262,39 @@ Namespace GalvoRoControlTests
             Assert.Empty(Loc_Msgs)
         End Sub
 
+        ''' <summary>
+        ''' 警報条件 opened from the menu right after a status record, while the reply to the next status
+        ''' page waits to be read: the screen asks the unit and shows its limits.
+        ''' </summary>
+        <Fact>
+        Public Sub AlarmConditions_OpenedWhileTheStatusPollRuns_ShowTheUnitsLimits()
+            Connect()
+            G_CHUUIKW = 0 : G_KEIKAIKW = 0 : G_GENKAIKW = 0
+            ' in the screen: 現在値取得, then what it shows once its wait is over
+            Dim bAsked As Boolean = False
+            Dim sShown As String = Nothing
+            Dim tmr As New Timer With {.Interval = 100}
+            AddHandler tmr.Tick, Sub()
+                                     For Each f In Application.OpenForms.OfType(Of FrmAlarmOptionSet)().ToList()
+                                         If Not bAsked Then
+                                             bAsked = True
+                                             f.btnGetNewVal.PerformClick()
+                                         ElseIf Not f.tmrWaitTimeOut.Enabled Then
+                                             sShown = String.Join("/", f.txtCHUUIKW.Text, f.txtKEIKAIKW.Text, f.txtGENKAIKW.Text)
+                                             f.Close()
+                                         End If
+                                     Next
+                                 End Sub
+            Dim n As Integer = G_DMWatchRecvCnt
+            Assert.True(PumpUntil(Function() G_DMWatchRecvCnt > n AndAlso G_ProtocolResult.DoIsVelmeLinReplyPending(), 8000))
+            Threading.Thread.Sleep(300)   ' that reply is not read yet when the menu is clicked
+            tmr.Start()
+            Loc_Main.BeginInvoke(Sub() Loc_Main.警報条件設定ToolStripMenuItem.PerformClick())
+            Assert.True(PumpUntil(Function() sShown IsNot Nothing, 15000))
+            tmr.Stop()
+            Assert.Equal("350/400/450", sShown)
+        End Sub
+
         <Fact>
         Public Sub MasterUnit_Clock_SlaveCounts_PulseConstants_SlaveSettings_Reset_LogClear()
             Connect()
