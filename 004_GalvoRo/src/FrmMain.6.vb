@@ -258,7 +258,6 @@ Partial Public Class FrmMain
 
 #Region "通信エンジン"
     Private Loc_DMWatchRecvCntLast As Integer = 0
-    Private Loc_RecvSeqCntLast As Integer = 0
 
     ''' <summary>
     ''' Sends one command on the open link, framed STX ... ETX; its replies are awaited from now.
@@ -307,22 +306,21 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' The send loop: the next queued command goes out once the last one is answered (or its time is
-    ''' up). While the screens leave the link to it (G_SendRoutineEnableFlag), every
-    ''' C_TMRVelmeLinSEND_RTNCNT ticks it asks the status pages 1..Loc_VelmeLinReqPageMax, one page
-    ''' at a time while no command is queued, so a screen's command waits for one page at most.
+    ''' The send loop: every frame received since the last tick goes to the comm screen; the next
+    ''' queued command goes out once the last one is answered (or its time is up). While the screens
+    ''' leave the link to it (G_SendRoutineEnableFlag), every C_TMRVelmeLinSEND_RTNCNT ticks it asks
+    ''' the status pages 1..Loc_VelmeLinReqPageMax, one page at a time while no command is queued,
+    ''' so a screen's command waits for one page at most.
     ''' </summary>
     Private Sub txtEventVelmeLinSND_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventVelmeLinSND.TextChanged
         If txtEventVelmeLinSND.Text <> C_EVENT Then Exit Sub
         txtEventVelmeLinSND.Text = ""
         If Not IsOpen() Then Exit Sub
-        If G_ProtocolResult.DoGetReceived1SeqCnt() <> Loc_RecvSeqCntLast Then
-            Loc_RecvSeqCntLast = G_ProtocolResult.DoGetReceived1SeqCnt()
-            DoDispText2("RCV:" & G_ProtocolResult.DoGetLastFrame())
-        End If
+        For Each sFrame As String In G_ProtocolResult.DoTakeRecvFrames()
+            DoDispText2("RCV:" & sFrame)
+        Next
         If DoRetQueueCntVelmeLinCMDREQ() > 0 Then
             If G_ProtocolResult.DoIsVelmeLinReplyPending() Then Exit Sub
-            Loc_RecvSeqCntLast = 0
             DoSendVelmeLinCMD(DoGetQueueVelmeLinCMDREQ())
             Exit Sub
         End If

@@ -59,7 +59,7 @@ Module ModVelmeLinProtocol
         Friend Loc_Phase As Integer = 0                 '0:STX待ち 1:ETX待ち
         Friend Loc_Frame As New System.Text.StringBuilder
         Friend Loc_SendCMD As String = ""               '応答を待つコマンド
-        Friend Loc_LastFrame As String = ""
+        Friend ReadOnly Loc_RecvFrames As New Queue(Of String)   '通信画面へまだ出していないフレーム
         Friend Loc_ReplyPendingUntil As Date = Date.MinValue
         Private Loc_Received1SeqCnt As Integer = 0
         Private Loc_TimeOutAt As Date = Date.MinValue
@@ -77,8 +77,14 @@ Module ModVelmeLinProtocol
             Return Now < Loc_ReplyPendingUntil
         End Function
 
-        Public Function DoGetLastFrame() As String
-            Return Loc_LastFrame
+        ''' <summary>
+        ''' The frames received since the last call, oldest first, refusals (R&lt;n&gt;) included.
+        ''' </summary>
+        Public Function DoTakeRecvFrames() As String()
+            SyncLock Loc_RecvFrames
+                DoTakeRecvFrames = Loc_RecvFrames.ToArray()
+                Loc_RecvFrames.Clear()
+            End SyncLock
         End Function
 
         ''' <summary>
@@ -210,7 +216,9 @@ Module ModVelmeLinProtocol
         With G_ProtocolResult
             Dim sCMD As String = .Loc_SendCMD
             If Not sFrame Like "R#" Then .DoCountReceived1Seq()
-            .Loc_LastFrame = sFrame
+            SyncLock .Loc_RecvFrames
+                .Loc_RecvFrames.Enqueue(sFrame)
+            End SyncLock
             If sFrame = "AK" Then
                 .intVelmeLinAKFlag += 1
                 .DoEndReply()

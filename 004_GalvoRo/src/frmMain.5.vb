@@ -1068,11 +1068,13 @@ Partial Public Class FrmMain
     ''' Once, one second after Load: shows and enables the toolbar and panels, the background
     ''' picture, the calendar, today's maximum demand and the graph; the right-click menu of the
     ''' form holds the maintenance settings. Then the once-a-month jobs (EVENT.ini): the collection
-    ''' of the previous month (asked with FrmConfirm) and the analysis mail.
+    ''' of the previous month (asked with FrmConfirm) and the analysis mail. The comm screen shows
+    ''' when [SYSTEM] COMMSCREENVIEW asks for it.
     ''' </summary>
     Private Sub tmrOneTime_Tick(sender As System.Object, e As System.EventArgs) Handles tmrOneTime.Tick
         tmrOneTime.Enabled = False
         DoVisibleOnonSTART()
+        If G_CommScreenView <> 0 Then FrmComm.Show()
         DoControlEnableDisable(True)
         DoDispBACKPICandCompanyEtc()
         DoLocateAndDispCALENDAR(True)

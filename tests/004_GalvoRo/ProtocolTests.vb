@@ -19,8 +19,8 @@ Namespace GalvoRoProtocolTests
         Private ReadOnly Loc_Main As FrmMain
 
         ''' <summary>
-        ''' Program folder and settings (TCP to the stand-in, 1 s reply time, the debug panel), the
-        ''' stand-in, and the main window once its one-shot start has run.
+        ''' Program folder and settings (TCP to the stand-in, 1 s reply time, the debug panel and the
+        ''' comm screen), the stand-in, and the main window once its one-shot start has run.
         ''' </summary>
         Public Sub New()
             Loc_Dir = GalvoRoTests.GalvoRoTests.Setup()
@@ -28,7 +28,7 @@ Namespace GalvoRoProtocolTests
             StartUnit()
             File.WriteAllText(Path.Combine(Loc_Dir, "PROTOCOL.INI"), "[COMSELECT]" & vbCrLf & "COM_TCP=1" & vbCrLf & "[TCPIP]" & vbCrLf & "IPADR=127.0.0.1" & vbCrLf &
                               "PORTNO=" & Loc_Port & vbCrLf & "[RETRY]" & vbCrLf & "RECVTIMEOUT=10" & vbCrLf)
-            File.WriteAllText(Path.Combine(Loc_Dir, "DemandWatch.ini"), "[DEBUG]" & vbCrLf & "DEBUG2=1" & vbCrLf)
+            File.WriteAllText(Path.Combine(Loc_Dir, "DemandWatch.ini"), "[DEBUG]" & vbCrLf & "DEBUG2=1" & vbCrLf & "[SYSTEM]" & vbCrLf & "COMMSCREENVIEW=1" & vbCrLf)
             File.WriteAllText(Path.Combine(Loc_Dir, GC_INIFILE_BASEINF), "[BASEINF]" & vbCrLf & "ALARMMAIL=1" & vbCrLf)
             Loc_Main = New FrmMain
             Loc_Main.Show()
@@ -41,6 +41,10 @@ Namespace GalvoRoProtocolTests
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Loc_Main.Close()
+            For Each f In Application.OpenForms.OfType(Of FrmComm)().ToList()
+                f.Close()
+            Next
+            G_CommScreenView = 0
             If Not Loc_Unit.HasExited Then Loc_Unit.Kill()
             ' the schedule back to its defaults, which the next start writes as its settings
             G_AutoDisConnHOUR = 0 : G_AutoDisConnMINU = 0 : G_AutoConnectHOUR = 0 : G_AutoConnectMINU = 0
@@ -139,7 +143,8 @@ Namespace GalvoRoProtocolTests
         End Sub
 
         <Fact>
-        Public Sub ManualSendBox_SendsTheTypedCommands_AndTheirRepliesAreTaken()
+        Public Sub ManualSendBox_SendsTheTypedCommands_TheCommScreenShowsEveryReplyFrame()
+            Dim fComm As FrmComm = Application.OpenForms.OfType(Of FrmComm)().Single()   ' shown at the start
             Loc_Main.BtnRSOpen.PerformClick()
             Assert.True(Loc_Main.BtnSend.Visible)
             Loc_Main.txtSend.Text = "E101CHW0302010000"
@@ -147,9 +152,11 @@ Namespace GalvoRoProtocolTests
             Loc_Main.txtSend.Text = "E101CHR"
             Loc_Main.BtnSend.PerformClick()
             Assert.True(PumpUntil(Function() G_OYAKINumKOKI = 3 AndAlso G_ONDOTUKIKOKI = 2, 8000))
-            Loc_Main.txtSend.Text = "XYZ"
+            Loc_Main.txtSend.Text = "ZZTOP99"
             Loc_Main.BtnSend.PerformClick()
             Assert.True(PumpUntil(Function() G_ProtocolResult.intVelmeLinRnFlag = 1, 5000))
+            Assert.True(PumpUntil(Function() fComm.lstDisp2.Items.Contains("RCV:R1"), 5000))
+            Assert.Contains("RCV:E101CH0302010000", fComm.lstDisp2.Items.Cast(Of String)())
         End Sub
         ''' <summary>
         ''' The replies of a command sent are counted from zero, and its records become the lines of
