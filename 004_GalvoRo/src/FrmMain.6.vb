@@ -203,10 +203,11 @@ Partial Public Class FrmMain
                     If RcvDataFlag Then
                         Return
                     End If
+                    ' DoEvents keeps the window responsive while waiting; none runs once data has
+                    ' been read, so no screen's ShowDialog starts inside a receive (Mono fires no
+                    ' timer again while its tick is still running).
+                    System.Windows.Forms.Application.DoEvents()
                 End If
-                ' DoEvents keeps the window responsive while waiting, but it also lets other
-                ' handlers run before this loop returns.
-                System.Windows.Forms.Application.DoEvents()
             End While
 
         Catch ex As Exception
@@ -257,7 +258,6 @@ Partial Public Class FrmMain
 
 #Region "通信エンジン"
     Private Loc_DMWatchRecvCntLast As Integer = 0
-    Private Loc_RecvSeqCntLast As Integer = 0
 
     ''' <summary>
     ''' Sends one command on the open link, framed STX ... ETX; its replies are awaited from now.
@@ -297,8 +297,8 @@ Partial Public Class FrmMain
 
     Private Sub txtEventTCP_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventTCP.TextChanged
         If txtEventTCP.Text <> C_EVENT Then Exit Sub
-        DoTCP_DataReceive()
         txtEventTCP.Text = ""
+        DoTCP_DataReceive()
     End Sub
 
     Private Sub tmrVelmeLinSEND_Tick(sender As System.Object, e As System.EventArgs) Handles tmrVelmeLinSEND.Tick
@@ -306,32 +306,35 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' The send loop: the next queued command goes out once the last one is answered (or its time is
-    ''' up). While the screens leave the link to it (G_SendRoutineEnableFlag), every
-    ''' C_TMRVelmeLinSEND_RTNCNT ticks it queues the status pages 1..Loc_VelmeLinReqPageMax.
+    ''' The send loop: every frame received since the last tick goes to the comm screen; the next
+    ''' queued command goes out once the last one is answered (or its time is up). While the screens
+    ''' leave the link to it (G_SendRoutineEnableFlag), every C_TMRVelmeLinSEND_RTNCNT ticks it asks
+    ''' the status pages 1..Loc_VelmeLinReqPageMax, one page at a time while no command is queued,
+    ''' so a screen's command waits for one page at most.
     ''' </summary>
     Private Sub txtEventVelmeLinSND_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEventVelmeLinSND.TextChanged
         If txtEventVelmeLinSND.Text <> C_EVENT Then Exit Sub
         txtEventVelmeLinSND.Text = ""
         If Not IsOpen() Then Exit Sub
-        If G_ProtocolResult.DoGetReceived1SeqCnt() <> Loc_RecvSeqCntLast Then
-            Loc_RecvSeqCntLast = G_ProtocolResult.DoGetReceived1SeqCnt()
-            DoDispText2("RCV:" & G_ProtocolResult.DoGetLastFrame())
-        End If
+        For Each sFrame As String In G_ProtocolResult.DoTakeRecvFrames()
+            DoDispText2("RCV:" & sFrame)
+        Next
         If DoRetQueueCntVelmeLinCMDREQ() > 0 Then
             If G_ProtocolResult.DoIsVelmeLinReplyPending() Then Exit Sub
-            Loc_RecvSeqCntLast = 0
             DoSendVelmeLinCMD(DoGetQueueVelmeLinCMDREQ())
             Exit Sub
         End If
         If G_SendRoutineEnableFlag = 0 Then Exit Sub
+        If Loc_VelmeLinReqPage <= Loc_VelmeLinReqPageMax Then
+            DoSendVelmeLinCMD(DoMakeCMD_DMW(Loc_VelmeLinReqPage))
+            Loc_VelmeLinReqPage += 1
+            Exit Sub
+        End If
         Loc_VelmeLinSendTimerCNT += 1
         If Loc_VelmeLinSendTimerCNT < C_TMRVelmeLinSEND_RTNCNT Then Exit Sub
         Loc_VelmeLinSendTimerCNT = 0
         Loc_VelmeLinSendCycleCnt += 1
-        For Loc_VelmeLinReqPage = 1 To Loc_VelmeLinReqPageMax
-            DoSetQueueVelmeLinCMDREQ_OnlyOne(DoMakeCMD_DMW(Loc_VelmeLinReqPage))
-        Next
+        Loc_VelmeLinReqPage = 1
     End Sub
 
     Private Sub tmrVelmeLinRECV_Tick(sender As System.Object, e As System.EventArgs) Handles tmrVelmeLinRECV.Tick
