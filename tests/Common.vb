@@ -77,6 +77,7 @@ Namespace Common
 
         Public Sub New()
             Dim sPy = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "stubs", "smtp", "smtpd.py")
+            Directory.CreateDirectory(Path.GetDirectoryName(MailDir))   ' the stand-in makes only the last folder
             Dim psi As New ProcessStartInfo("/usr/bin/python3", $"""{sPy}"" {Port} ""{MailDir}""")
             psi.UseShellExecute = False
             psi.RedirectStandardOutput = True
