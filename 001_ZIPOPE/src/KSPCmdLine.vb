@@ -21,9 +21,9 @@ Module KSPCmdLine
         Dim loc_cmd As String
         For Each loc_cmd In GetCommandLineArgs()
             i = i + 1
-            ' Only indices 0 to KSDC_MaxCmdCnt-1 are stored. Further arguments are dropped but
+            ' Only indices 0 to KSDC_MaxCmdCnt are stored. Further arguments are dropped but
             ' still raise the count.
-            If i >= 0 And i < KSDC_MaxCmdCnt Then
+            If i >= 0 And i <= KSDC_MaxCmdCnt Then
                 KSD_Cmd(i) = loc_cmd
             End If
         Next
