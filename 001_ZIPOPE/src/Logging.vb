@@ -90,8 +90,8 @@ Module Logging
     "Log1 = MainLog",
     "Log2 = ErrLog",
     "Log3 = CommLog",
-    "Log4 = DebugLog",
-    "Log5 = EventLog",
+    "Log4 = EventLog",
+    "Log5 = DebugLog",
     "",
     "[MainLog]",
     "FileName = MainLog",
@@ -209,7 +209,7 @@ Module Logging
                 ' gives 1,048,576 bytes, and a missing unit defaults to K.
                 GetPrivateProfileString(AdmLogs(LogNo).IDName, "LogUnit", "K", RetString, Convert.ToUInt32(RetString.Capacity), LoCalFullPath)
                 Filesize = KSPUnitToNum(RetString.ToString())
-                AdmLogs(LogNo).Filesize = Filesize * GetPrivateProfileInt(AdmLogs(LogNo).IDName, "LogSize", 1, LoCalFullPath)
+                AdmLogs(LogNo).Filesize = CInt(Math.Min(CLng(Filesize) * GetPrivateProfileInt(AdmLogs(LogNo).IDName, "LogSize", 1, LoCalFullPath), Integer.MaxValue))
                 AdmLogs(LogNo).FileGeneration = GetPrivateProfileInt(AdmLogs(LogNo).IDName, "LogGeneration", 1, LoCalFullPath)
                 AdmLogs(LogNo).NowGeneration = GetPrivateProfileInt(AdmLogs(LogNo).IDName, "NowGeneration", 1, LoCalFullPath)
                 ' A saved generation outside 1 to LogGeneration restarts at 1.
@@ -376,7 +376,7 @@ Exit_KSPWrite_ini_LogGene:
         ElseIf Unit = "M" Then
             Num = 1024 * 1024
         ElseIf Unit = "G" Then
-            Num = 1072693248
+            Num = 1024 * 1024 * 1024
         End If
 
         KSPUnitToNum = Num
@@ -403,7 +403,7 @@ Exit_KSPWrite_ini_LogGene:
         nLogID = GT_wLog.EventLog
         ' Returns an empty string when the EventLog slot has no file name.
         If AdmLogs(nLogID).FileName = "" Then Return (Ret_val)
-        Ret_val = My.Application.Info.DirectoryPath & "\" & AdmLogs(nLogID).FileName & "-"
+        Ret_val = My.Application.Info.DirectoryPath & "\" & Loc_MyName & "_" & AdmLogs(nLogID).FileName & "-"
         Ret_val = Ret_val & AdmLogs(nLogID).NowGeneration & ".log"
 
         Return (Ret_val)
