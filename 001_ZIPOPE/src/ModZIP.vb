@@ -25,10 +25,13 @@ Module ModZIP
             End If
 
             ' CreateEntry adds an empty entry, and a name ending in "/" appears as a folder.
-            Loc_arcZIP.CreateEntry(sDIRinZIP)
-            Loc_arcZIP.CreateEntryFromFile(sFile, sFileinZIP)
+            Try
+                Loc_arcZIP.CreateEntry(sDIRinZIP)
+                Loc_arcZIP.CreateEntryFromFile(sFile, sFileinZIP)
 
-            DoARC_CloseZIP()
+            Finally
+                DoARC_CloseZIP()
+            End Try
 
         Catch ex As Exception
             G_ZIPErrMsg = ex.Message
@@ -58,7 +61,8 @@ Module ModZIP
 
             End If
         Catch ex As Exception
-            ' This path returns -1 without setting G_ZIPErrMsg.
+            ' This path returns -1 and sets G_ZIPErrMsg.
+            G_ZIPErrMsg = ex.Message
             Ret_val = (-1)
 
         End Try
