@@ -541,6 +541,7 @@ Partial Public Class ClsGlaphView
         ElseIf GraphType = 5 Then
             '温度グラフ
             Call DrowGlaphEcoTemp(MyDeviceNo, pict, e)
+            fntMoji.Dispose() : bBack.Dispose() : bGlaph.Dispose() : bGlaphBar.Dispose() : bGlaphBar2.Dispose() : penKijunBar.Dispose() : bMoji.Dispose() : sf.Dispose() : penHakkoX.Dispose() : penHakko2X.Dispose()
             Exit Sub
         Else
             'エコグラフ(日別)
@@ -706,6 +707,7 @@ Partial Public Class ClsGlaphView
             e.Graphics.DrawString(MOJI, fntMoji, bMoji, p0 - 2, iBaseY, sf)
         Next
 
+        fntMoji.Dispose() : bBack.Dispose() : bGlaph.Dispose() : bGlaphBar.Dispose() : bGlaphBar2.Dispose() : penKijunBar.Dispose() : bMoji.Dispose() : sf.Dispose() : penHakkoX.Dispose() : penHakko2X.Dispose()
     End Sub
     '温度用をpictへ描く
     Public Sub DrowGlaphEcoTemp(ByVal MyDeviceNo As Integer, ByRef pict As PictureBox, ByRef e As System.Windows.Forms.PaintEventArgs)
@@ -859,7 +861,7 @@ Partial Public Class ClsGlaphView
             ElseIf iGlaphA > 100 Then
                 iGlaphA = (Int(iGlaphA / 100) + 1) * 100
             ElseIf iGlaphA > 50 Then
-                iGlaphA = (Int(iGlaphA / 100) + 1) * 50
+                iGlaphA = (Int(iGlaphA / 100) + 1) * 100
             Else
                 ' Up to 50 the maximum rounds up to the next multiple of 10 and always moves a
                 ' full step. Example: 35 becomes 40, and exactly 40 becomes 50.
@@ -896,7 +898,7 @@ Partial Public Class ClsGlaphView
         Dim w9 = 4
 
         'グラフの幅から外枠を引いたもの
-        w4 = p1 - w9 * 2 / 4
+        w4 = (p1 - w9 * 2) / 4
 
         'マイナス分を足す
         iBaseY = iBaseY + dx * iMNum
@@ -987,6 +989,7 @@ Partial Public Class ClsGlaphView
             '横軸表題（下）
             e.Graphics.DrawString(MOJI, fntMoji, bMoji, p0 - 2, iLabelY, sf)
         Next
+        fntMoji.Dispose() : bBack.Dispose() : bGlaph.Dispose() : bGlaphBar.Dispose() : bGlaphBar2.Dispose() : penKijunBar.Dispose() : bMoji.Dispose() : sf.Dispose()
 
     End Sub
     '##################################################################################
@@ -1602,6 +1605,7 @@ Partial Public Class ClsGlaphView
             e.Graphics.DrawString(MOJI, fntMoji, bMoji, p0 - 2, iBaseY, sf)
         Next
 
+        fntMoji.Dispose() : bBack.Dispose() : bGlaph.Dispose() : bGlaphBar.Dispose() : bGlaphBar2.Dispose() : penKijunBar.Dispose() : bMoji.Dispose() : sf.Dispose() : penHakkoX.Dispose() : penHakko2X.Dispose()
     End Sub
 
     ''' <summary>
@@ -1964,6 +1968,7 @@ Partial Public Class ClsGlaphView
             iMojiY = 6
             e.Graphics.DrawString(MOJI, fntMoji, bMoji, p0 - 2, iBaseY + iMojiY, sf)
         Next
+        fntMoji.Dispose() : bBack.Dispose() : bGlaph.Dispose() : bGlaphBar.Dispose() : bGlaphBar2.Dispose() : penKijunBar.Dispose() : bMoji.Dispose() : sf.Dispose() : penHakkoX.Dispose() : penHakko2X.Dispose()
 
     End Sub
     '点の値をpictへ描く
@@ -1999,6 +2004,7 @@ Partial Public Class ClsGlaphView
 
         'rectangleを描く
         e.Graphics.DrawRectangle(Pens.Cyan, intX, i, stSize.Width, stSize.Height)
+        fntMoji.Dispose()
 
     End Sub
 
