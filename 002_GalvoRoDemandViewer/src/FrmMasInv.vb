@@ -24,8 +24,9 @@ Public Class FrmMasInv
         wnVo = Val(Me.txtVo.Text)
         wnPowRate = Val(Me.txtPowRate.Text)
 
-        If wnVo = 99 Or wnPowRate = 0 Then
+        If wnVo = 0 Or wnPowRate = 0 Then
             MsgBox("数値を入力してください", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, Me.Text)
+            Exit Sub
         Else
             G_VoH = wnVo
             G_PowerRate = wnPowRate
@@ -33,7 +34,7 @@ Public Class FrmMasInv
             DoSetInv()
         End If
 
-        ' This runs in both branches, so the dialog closes even after the warning.
+        ' This runs only after the values were accepted, so the dialog stays open after the warning.
         Me.Close()
     End Sub
 
