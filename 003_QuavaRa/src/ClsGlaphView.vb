@@ -135,6 +135,7 @@ Public Class ClsGlaphView
             ' The temperature chart builds its own frame and scale from locals. DoMakeTitleEtc
             ' leaves at once for type 5, so the Loc_ layout would not be set for this chart.
             DrowGlaphEcoTemp(MyDeviceNo, pict, e)
+            DoDisposeAll(MojiFont, CanvasBrush, GlaphCanvasBrush, myBrush, GlaphBarBrush1, GlaphBarBrush2, KijunPen, MojiBrush, sf, PenW1, PenW2)
             Exit Sub
         End If
 
@@ -239,6 +240,7 @@ Public Class ClsGlaphView
             e.Graphics.DrawString(MojiRetu, MojiFont, MojiBrush, x1 - 2, Loc_GlaphStartPointY, sf)
         Next k
 
+        DoDisposeAll(MojiFont, CanvasBrush, GlaphCanvasBrush, myBrush, GlaphBarBrush1, GlaphBarBrush2, KijunPen, MojiBrush, sf, PenW1, PenW2)
     End Sub
 
 
@@ -294,6 +296,7 @@ Public Class ClsGlaphView
         '描画タイプ
         If GraphType = 5 Then
             DrowGlaphEcoTemp(MyDeviceNo, pict, e)
+            DoDisposeAll(MojiFont, CanvasBrush, GlaphCanvasBrush, GlaphBarBrush1, GlaphBarBrush2, KijunPen, MojiBrush, sf, PenW1, PenW2)
             Exit Sub
         End If
 
@@ -403,6 +406,7 @@ Public Class ClsGlaphView
 
         Next k
 
+        DoDisposeAll(MojiFont, CanvasBrush, GlaphCanvasBrush, GlaphBarBrush1, GlaphBarBrush2, KijunPen, MojiBrush, sf, PenW1, PenW2)
     End Sub
 
     Private Function DoMakeXJIKUMOJI_ForGraph6(ByVal intXJIKUNo As Integer, _
@@ -773,6 +777,12 @@ Public Class ClsGlaphView
         End If
     End Function
 
+    Private Sub DoDisposeAll(ByVal ParamArray items() As IDisposable)
+        For Each item As IDisposable In items
+            If item IsNot Nothing Then item.Dispose()
+        Next
+    End Sub
+
 
     ''' <summary>
     ''' 温度グラフ
@@ -891,7 +901,7 @@ Public Class ClsGlaphView
             ElseIf MaxVal > 100 Then   '
                 MaxVal = CInt(Int((MaxVal / 100)) + 1) * 100
             ElseIf MaxVal > 50 Then   '
-                MaxVal = CInt(Int((MaxVal / 100)) + 1) * 50
+                MaxVal = CInt(Int((MaxVal / 50)) + 1) * 50
             Else
                 MaxVal = CInt(Int((MaxVal / 10)) + 1) * 10
             End If
@@ -1044,6 +1054,7 @@ Public Class ClsGlaphView
             e.Graphics.DrawString(MojiRetu, MojiFont, MojiBrush, x1 - 2, GlaphStartPointY_M, sf)
         Next k
 
+        DoDisposeAll(MojiFont, CanvasBrush, GlaphCanvasBrush, GlaphBarBrush1, GlaphBarBrush2, KijunPen, MojiBrush, sf)
     End Sub
 
     Public Sub DoMakeEcoGraphData()
@@ -1676,6 +1687,7 @@ Public Class ClsGlaphView
                 ' checked on its own.
                 If MaxVal < ataiY(j) Then MaxVal = CInt(ataiY(j))
                 If MaxVal < ataiY2(j) Then MaxVal = CInt(ataiY2(j))
+                If GraphType = 4 AndAlso MaxVal < ataiY3(j) Then MaxVal = CInt(ataiY3(j))
                 If GraphType = 0 Then
                     If MaxVal < ataiY3(j) Then MaxVal = CInt(ataiY3(j))
                     If MaxVal < ataiY4(j) Then MaxVal = CInt(ataiY4(j))
@@ -1802,6 +1814,7 @@ Public Class ClsGlaphView
 
             e.Graphics.DrawString(MojiRetuX, MojiFont, MojiBrush, x1 - 2, GlaphStartPointY, sf)
         Next k
+        DoDisposeAll(MojiFont, CanvasBrush, GlaphCanvasBrush, GlaphBarBrush1, GlaphBarBrush2, KijunPen, MojiBrush, sf, PenW1, PenW2)
     End Sub
 #End Region
 
@@ -1952,7 +1965,7 @@ Public Class ClsGlaphView
 
                 If MaxVal < ataiY(j) Then MaxVal = CInt(ataiY(j))
                 If MaxVal < ataiY2(j) Then MaxVal = CInt(ataiY2(j))
-                If GraphType = 0 Then
+                If GraphType = 0 Or GraphType = 4 Then
                     If MaxVal < ataiY3(j) Then MaxVal = CInt(ataiY3(j))
                     If MaxVal < ataiY4(j) Then MaxVal = CInt(ataiY4(j))
                 End If
@@ -2084,8 +2097,8 @@ Public Class ClsGlaphView
                 y4 = CInt(Math.Floor(ataiY4(k) * GlaphKankakuY))
 
                 If StartXval <> k Then
-                    e.Graphics.DrawLine(PenW2, x1, GlaphStartPointY - y3, OLDx, GlaphStartPointY - OLDy3)
-                    e.Graphics.DrawLine(PenW1, x1, GlaphStartPointY - y4, OLDx, GlaphStartPointY - OLDy4)
+                    e.Graphics.DrawLine(PenW2, x1, GlaphStartPointY - y3, x1 - GlaphKankakuX, GlaphStartPointY - OLDy3)
+                    e.Graphics.DrawLine(PenW1, x1, GlaphStartPointY - y4, x1 - GlaphKankakuX, GlaphStartPointY - OLDy4)
                 End If
                 OLDx = x1
                 OLDy3 = y3
@@ -2097,6 +2110,7 @@ Public Class ClsGlaphView
 
             e.Graphics.DrawString(MojiRetuX, MojiFont, MojiBrush, x1 - 2, GlaphStartPointY, sf)
         Next k
+        DoDisposeAll(MojiFont, CanvasBrush, GlaphCanvasBrush, GlaphBarBrush1, GlaphBarBrush2, KijunPen, MojiBrush, sf, PenW1, PenW2)
     End Sub
 #End Region
 
