@@ -131,7 +131,7 @@ Public Class FrmGetTemperatureData
             lblMessage.Text = "年を指定してください。"
             Exit Sub
         End If
-        If ((Loc_MonthFrom < 1 Or Loc_MonthFrom > 12) And (Loc_MonthTo < 1 Or Loc_MonthTo > 12)) Then
+        If ((Loc_MonthFrom < 1 Or Loc_MonthFrom > 12) Or (Loc_MonthTo < 1 Or Loc_MonthTo > 12)) Then
             lblMessage.Text = "月を指定してください。"
             Exit Sub
         End If
