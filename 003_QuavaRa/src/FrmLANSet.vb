@@ -15,7 +15,7 @@ Public Class FrmLANSet
 
   ''' <summary>
   ''' Copies the screen into Loc_IP and Loc_PortNo. Returns -1 with focus on the address box when
-  ''' the trimmed address is empty, else 0.
+  ''' the trimmed address is empty, -1 with focus on the port box when the port is not 1-65535, else 0.
   ''' </summary>
   Private Function DoGetScreenData() As Integer
     Loc_IP = txtIPADR.Text.Trim
@@ -24,8 +24,14 @@ Public Class FrmLANSet
       txtIPADR.Focus()
       Return -1
     End If
-    ' Val reads leading digits only, so "50000x" gives 50000 and text without digits gives 0.
-    Loc_PortNo = Val(txtPortNo.Text)
+    ' The port must be a whole number from 1 to 65535.
+    Dim port As Integer
+    If Not Integer.TryParse(txtPortNo.Text.Trim, port) OrElse port < 1 OrElse port > 65535 Then
+      MsgBox("", MsgBoxStyle.Exclamation, Me.Text)
+      txtPortNo.Focus()
+      Return -1
+    End If
+    Loc_PortNo = port
     Return 0
   End Function
 
