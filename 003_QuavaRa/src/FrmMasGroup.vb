@@ -148,7 +148,7 @@ Public Class FrmMasGroup
             Next
         End If
 
-        If Loc_GroupName(LocGrpNo) <> wName Then
+        If wName <> "" And Loc_GroupName(LocGrpNo) <> wName Then
             Loc_GroupName(LocGrpNo) = wName
         End If
 
@@ -192,7 +192,7 @@ Public Class FrmMasGroup
         Loc_GroupName(LocGrpNo) = ""
 
         For ChIdx = 1 To 99
-            TmpGroupCh(LocGrpNo, ChIdx) = 0
+            Loc_GroupCh(LocGrpNo, ChIdx) = 0
         Next
 
         j = 0
@@ -205,6 +205,11 @@ Public Class FrmMasGroup
                 Loc_GroupCh(GIdx, ChIdx) = Loc_GroupCh(GIdx + 1, ChIdx)
             Next ChIdx
         Next GIdx
+
+        Loc_GroupName(99) = ""
+        For ChIdx = 1 To 99
+            Loc_GroupCh(99, ChIdx) = 0
+        Next ChIdx
 
         Call DoInitList()
 Button3_Click_Exit:
