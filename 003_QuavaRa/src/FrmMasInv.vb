@@ -30,8 +30,8 @@ Public Class FrmMasInv
         ' rounds, so "230.6" becomes 231.
         LocV = CInt(Val(txtVo.Text))
         LocP = CStr(Val(txtPowRate.Text))
-        ' A zero or unreadable power factor is rejected and the globals stay unchanged.
-        If LocV = 99 Or CDbl(LocP) = 0 Then
+        ' A zero or unreadable voltage or power factor is rejected and the globals stay unchanged.
+        If LocV = 0 Or CDbl(LocP) = 0 Then
             MsgBox("数値を入力してください", vbExclamation, Me.Text)
         Else
             G_VoH = LocV
