@@ -182,7 +182,12 @@ Public Class FrmPrintTemperatureExcel
                 lblStatus.Text = wFileCreateFrom & Loc_MSG4  '" データ処理中..."
                 ' Any nonzero return is listed as a day with no data. Successful days are not
                 ' listed.
-                wRC = MakeTemperatureExcel(wFileCreateFrom)
+                Try
+                    wRC = MakeTemperatureExcel(wFileCreateFrom)
+                Catch exDay As Exception
+                    DoDispText2(wFileCreateFrom & " " & exDay.Message)
+                    wRC = -1
+                End Try
                 If wRC = 0 Then
                     wBuf = wFileCreateFrom & Loc_MSG5 '" データOK"
                     lblStatus.Text = wFileCreateFrom & Loc_MSG6 '" データ処理完了."
