@@ -19,6 +19,11 @@ Public Class FrmSeigyoTImeAdj
     Private Function DoCheckVal(ByVal sNewVal As String) As Integer
         Dim nVal As Integer
 
+        If Math.Abs(Val(sNewVal)) > C_CTLTIMEADJ_LIMIT + 1 Then
+            DoCheckVal = -9999
+            Exit Function
+        End If
+
         nVal = CInt(Val(sNewVal))
 
         If nVal < -1800 Or nVal > C_CTLTIMEADJ_LIMIT Then
@@ -158,8 +163,10 @@ Public Class FrmSeigyoTImeAdj
         btnSet.Enabled = False
 
         ' Selecting row 0 sets every channel and ends the loop. Rebuilding the list clears the
-        ' selection being enumerated, and any other selected rows add nothing.
-        For Each intLstIdx As Integer In lstCH.SelectedIndices
+        ' selection, and any other selected rows add nothing.
+        Dim arrSelIdx(lstCH.SelectedIndices.Count - 1) As Integer
+        lstCH.SelectedIndices.CopyTo(arrSelIdx, 0)
+        For Each intLstIdx As Integer In arrSelIdx
             Dim intSetCh As Integer
             Dim intLstemm As Integer = intLstIdx
 
