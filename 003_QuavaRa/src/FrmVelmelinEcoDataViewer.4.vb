@@ -369,7 +369,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
                 If objNetStream.DataAvailable Then
                     intRead = objNetStream.Read(RecvByte, 0, RecvByte.Length)
                     strRecvData += System.Text.Encoding.Default.GetString( _
-                                    RecvByte).Substring(0, intRead)
+                                    RecvByte, 0, intRead)
                 Else
                     ' With ReadTimeout 0, the loop keeps polling until some data has arrived. With
                     ' any other value, it ends as soon as nothing is waiting.
@@ -661,6 +661,7 @@ Partial Public Class FrmVelmelinEcoDataViewer
             MsgBox(Loc_msg, MsgBoxStyle.OkOnly, "JPGファイルの保存")
             RetFlag = 0
         Catch ex As Exception
+            If Loc_img IsNot Nothing Then Loc_img.Dispose()
             Loc_msg = "ファイル(" + Loc_SavePath + ")への保存が失敗しました。" + _
                       vbNewLine + _
                       ex.Message
@@ -723,6 +724,8 @@ Partial Public Class FrmVelmelinEcoDataViewer
             MsgBox(Loc_msg, MsgBoxStyle.OkOnly, "JPGファイルの保存")
             RetFlag = 0
         Catch ex As Exception
+            If Loc_gr IsNot Nothing Then Loc_gr.Dispose()
+            If Loc_img IsNot Nothing Then Loc_img.Dispose()
             Loc_msg = "ファイル(" + Loc_SavePath + ")への保存が失敗しました。" + _
                       vbNewLine + _
                       ex.Message
@@ -769,7 +772,10 @@ Partial Public Class FrmVelmelinEcoDataViewer
 
         Try
             'ピクチャボックスの画像をファイルに保存する
-            PictureBox1.InitialImage.Save(Loc_SavePath, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Using Loc_bmp As New Bitmap(PictureBox1.Width, PictureBox1.Height)
+                PictureBox1.DrawToBitmap(Loc_bmp, PictureBox1.ClientRectangle)
+                Loc_bmp.Save(Loc_SavePath, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
             Loc_msg = Loc_SavePath + _
                      vbNewLine + "の保存が完了しました。"
             MsgBox(Loc_msg, MsgBoxStyle.OkOnly, "JPGファイルの保存")
