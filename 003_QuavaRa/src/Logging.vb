@@ -105,7 +105,7 @@ Module Logging
         If AdmLogs(i).FileName = "" Then
             Return rtnene
         End If
-        rtnene = My.Application.Info.DirectoryPath & "\" & AdmLogs(i).FileName & "-" & CStr(AdmLogs(i).NowGeneration) & ".log"
+        rtnene = My.Application.Info.DirectoryPath & "\" & Loc_MyName & "_" & AdmLogs(i).FileName & "-" & CStr(AdmLogs(i).NowGeneration) & ".log"
         Return rtnene
     End Function
 
@@ -297,6 +297,9 @@ DefaultHandler:
         Exit Sub
 
 DefaultHandler:
+        On Error GoTo -1
+        On Error Resume Next
+        If F <> 0 Then FileClose(F)
         Exit Sub
     End Sub
 
