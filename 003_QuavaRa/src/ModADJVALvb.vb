@@ -39,9 +39,9 @@ Module ModADJVALvb
         '制御時間は加減する、B変更　July,21,2010
         If SecSeig >= 100 Then
             SecSeig = SecSeig + G_EcoSeigyoTimeADJUST(intCHNo)
-            ' Caps control at 1800 minus the stop time before the recompute below.
-            If SecSeig > (1800 - SecTeis) Then
-                SecSeig = (1800 - SecTeis)
+            ' Caps control at 1800 minus the usage time before the recompute below.
+            If SecSeig > (1800 - SecSiyo) Then
+                SecSeig = (1800 - SecSiyo)
             End If
             If SecSeig > 1800 Then
                 SecSeig = 1800
@@ -52,6 +52,7 @@ Module ModADJVALvb
 
             ' Keeps control, stop and usage summing to 1800.
             SecTeis = 1800 - SecSeig - SecSiyo
+            SecSiyo2 = 1800 - SecSeig
         End If
         '制御時間は加減する、E変更　July,21,2010
     End Sub
