@@ -378,9 +378,10 @@ Module ModBeOne
 
         For intDate = 1 To intMAXDAY
 
-            ' Only the last day's outcome is returned, so a -1 from an earlier day is replaced by
-            ' a later 0.
-            DoSave1MTemperature = DoSave1DTemperature(intGrp, intYear, intMonth, intDate, intCH)
+            ' A -1 from any day is kept as the result, and the remaining days are still saved.
+            If DoSave1DTemperature(intGrp, intYear, intMonth, intDate, intCH) <> 0 Then
+                DoSave1MTemperature = -1
+            End If
         Next intDate
 2:
         Exit Function
