@@ -163,6 +163,7 @@ Module ModExcel
         '   ローカル変数定義
         '
         Dim ExcelOutFlag As Integer = G_outPutLastFlag
+        Dim ExcelAppObj As Excel.Application = Nothing
 
 
         ' ExcelOutFlag starts as the OUTLASTFLAG setting and decides at the end whether Excel is
@@ -171,7 +172,7 @@ Module ModExcel
         ' file.
         Try
 
-            Dim ExcelAppObj As Excel.Application = New Excel.Application
+            ExcelAppObj = New Excel.Application
             Dim ExcelWrkbksObj As Excel.Workbooks = ExcelAppObj.Workbooks
             Dim ExcelWrkBookObj As Excel.Workbook
             Dim strBuf As String
@@ -665,6 +666,16 @@ Module ModExcel
             MRComObject(ExcelAppObj)
 
         Catch ex As Exception
+            If ExcelAppObj IsNot Nothing Then
+                Try
+                    If Not ExcelAppObj.Visible Then
+                        ExcelAppObj.DisplayAlerts = False
+                        ExcelAppObj.Quit()
+                    End If
+                Catch
+                End Try
+                MRComObject(ExcelAppObj)
+            End If
             MsgBox("ERR:" & ex.Message, , "ReadExcel")
         End Try
 
@@ -1470,12 +1481,19 @@ Module ModExcel
         MRComObject(ExcelWksObj4)
         MRComObject(ExcelWksAllObj)
 
+        If G_ExcelOut <= 0 Then
+            ExcelWrkBookObj.Close(False)
+        End If
         MRComObject(ExcelWrkBookObj)
 
         ' ブックを全て解放します。
         MRComObject(ExcelWrkbksObj)
 
         ' Excelを解放します。
+        If G_ExcelOut <= 0 Then
+            ExcelAppObj.Quit()
+            KSPDoEvents()
+        End If
 
         MRComObject(ExcelAppObj)
 
