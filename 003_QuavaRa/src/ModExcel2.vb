@@ -31,15 +31,13 @@ Module ModExcel2
 
         ' isDATE is read by position: characters 1-4 are the year, 6-7 the month and 9-10 the day.
         ' The separators are never checked.
-        yy = CInt(Mid(isDATE, 1, 4))
-        mm = CInt(Mid(isDATE, 6, 2))
-        dd = CInt(Mid(isDATE, 9, 2))
-
         ' Returns -1 if the date is not 10 characters or the day file cannot be read, and 0 once
         ' the workbook is built.
         MakeTemperatureExcel = -1
 
         If isDATE.Length <> 10 Then Exit Function
+        If Not Integer.TryParse(Mid(isDATE, 1, 4), yy) OrElse Not Integer.TryParse(Mid(isDATE, 6, 2), mm) _
+            OrElse Not Integer.TryParse(Mid(isDATE, 9, 2), dd) Then Exit Function
 
         i = DoReadTemperatureFile(G_ShiteiNo, yy, mm, dd)
         If i <> 0 Then Exit Function
@@ -60,6 +58,7 @@ Module ModExcel2
 
         filePath = G_TemplateDir & G_ExlFileTemperature(ScreenID) & ".xls"
 
+        Try
         app = New Excel.Application()
         app.Visible = False
         ' With alerts off, SaveAs does not prompt, so an existing report of the same name is
@@ -115,6 +114,18 @@ Module ModExcel2
         MRComObject(myRange)
 
         obook.SaveAs(Fname)
+        Catch
+            If obook IsNot Nothing Then obook.Close(False)
+            If sheet IsNot Nothing Then MRComObject(sheet)
+            If mySheets IsNot Nothing Then MRComObject(mySheets)
+            If obook IsNot Nothing Then MRComObject(obook)
+            If books IsNot Nothing Then MRComObject(books)
+            If app IsNot Nothing Then
+                app.Quit()
+                MRComObject(app)
+            End If
+            Throw
+        End Try
         MRComObject(sheet)
         MRComObject(mySheets)
         ' When G_outPutLastFlag is not 0, the workbook stays open and Excel is not quit.
@@ -129,8 +140,8 @@ Module ModExcel2
             ' Waits one second after Quit before returning.
             System.Threading.Thread.Sleep(1000)
         End If
-        app = Nothing
         MRComObject(app)
+        app = Nothing
     End Function
 
     ''' <summary>
@@ -155,7 +166,7 @@ Module ModExcel2
 
         s = Format(intYear, "0000")
         'ゼロクリア
-        For t = 1 To 48
+        For t = 0 To 48
             For intX = 1 To 4
                 G_EcoTempData1CH(t, intX) = 0
             Next
@@ -216,7 +227,8 @@ Module ModExcel2
                 strTemp3 = DoCalcTempStr(str1(4).ToString)
                 strTemp4 = DoCalcTempStr(str1(5).ToString)
                 ' Rows are filled in file order, one per accepted record, whatever time the record
-                ' carries. More than 49 accepted records overrun the array.
+                ' carries. Accepted records beyond row 48 are not stored.
+                If i2 > G_EcoTempData1CH.GetUpperBound(0) Then GoTo G3
                 G_EcoTempData1CH(i2, 1) = strTemp1
                 G_EcoTempData1CH(i2, 2) = strTemp2
                 G_EcoTempData1CH(i2, 3) = strTemp3
