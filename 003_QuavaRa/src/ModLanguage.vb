@@ -74,7 +74,7 @@ Module ModLanguage
     Public Sub DoInitLanguage_CommonMSG()
         G_MSG_READING_MSG = "Reading, wait a moment please..."
         G_MSG_WRITING_MSG = "Writing, wait a moment please..."
-        G_MSG_DELETING_MSG = "Writing, wait a moment please..."
+        G_MSG_DELETING_MSG = "Deleting, wait a moment please..."
         G_MSG_PROCESSING_MSG = "Processing, wait a moment please..."
         G_MSG_MAIN_ALRMGRP = "AlarmGrp_"
         G_MSG_MAIN_ZANMIN = "min"
