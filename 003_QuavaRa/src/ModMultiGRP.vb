@@ -51,9 +51,9 @@ Module ModMultiGRP
     Public Sub DoNormalizeCurrentGRPNo()
         Dim sName As String
 
-        ' Only 0 to GC_GRPNO_MAX - 1 is kept. A group whose name lookup comes back empty falls
+        ' Only 0 to GC_GRPNO_MAX is kept. A group whose name lookup comes back empty falls
         ' back to 0.
-        If G_CurrentGRPNo < 0 Or G_CurrentGRPNo >= GC_GRPNO_MAX Then
+        If G_CurrentGRPNo < 0 Or G_CurrentGRPNo > GC_GRPNO_MAX Then
             G_CurrentGRPNo = 0
         End If
 
