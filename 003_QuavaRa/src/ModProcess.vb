@@ -34,6 +34,7 @@ Module ModProcess
             If p.HasExited() = True Then
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -70,6 +71,7 @@ Module ModProcess
             System.Diagnostics.Process.Start(start)
         Catch ex As Exception
             Dim sReport As String = ex.Message
+            Throw
         End Try
     End Sub
 
@@ -91,6 +93,7 @@ Module ModProcess
             ' ReadToEnd blocks until the child closes its output, normally when it exits. Standard
             ' error is not captured.
             sReturnMsg = p.StandardOutput.ReadToEnd
+            p.Dispose()
             ' Collapses CR CR LF to LF, so "A\r\r\nB" becomes "A\nB". Plain CR LF pairs stay as
             ' they are.
             sReturnMsg = sReturnMsg.Replace(vbCr + vbCrLf, vbLf)
