@@ -28,11 +28,12 @@ Module ModVelmeLinFileECO
     Private Loc_DMD_FormerCheckType As Integer = -1
     Private Loc_DMD_FormerYYYY As Integer = -1
     Private Loc_DMD_FormerMM As Integer = -1
+    Private Loc_DMD_BufFilled As Boolean = False
 
     ''' <summary>
     ''' Reads one month of demand lines into G_VelmeLinDMDBuf(day, n), with n starting at 1 for each
-    ''' day. The year/month cache is shared with DoDemandCheckDataFile, so after a check of the same
-    ''' month this returns 9999 without reading. Passing bForce True to DoDemandCheckDataFile clears
+    ''' day. The year/month cache is shared with DoDemandCheckDataFile, so after a successful full
+    ''' check of the same month this returns 9999 without reading. Passing bForce True to DoDemandCheckDataFile clears
     ''' that cache.
     ''' </summary>
     Public Function DoReadVelmeLinFileDMD(ByVal intYear As Integer, ByVal intMonth As Integer) As Integer
@@ -45,11 +46,13 @@ Module ModVelmeLinFileECO
         '           -2                - File Open Error
         '===========================================================================
         '
-        If (Loc_DMD_FormerYYYY = intYear) And (Loc_DMD_FormerMM = intMonth) Then
+        If (Loc_DMD_FormerYYYY = intYear) And (Loc_DMD_FormerMM = intMonth) And Loc_DMD_BufFilled Then
             Return 9999
         End If
+        Loc_DMD_FormerCheckType = -1
         Loc_DMD_FormerYYYY = intYear
         Loc_DMD_FormerMM = intMonth
+        Loc_DMD_BufFilled = True
 
         Dim sr As System.IO.StreamReader
         Dim intReadCnt As Integer = 0
@@ -189,6 +192,7 @@ Line_Continue:
         Loc_DMD_FormerCheckType = intCheckNo
         Loc_DMD_FormerYYYY = intYear
         Loc_DMD_FormerMM = intMonth
+        Loc_DMD_BufFilled = False
 
         Dim sr As System.IO.StreamReader
         Dim ii As Integer
@@ -374,6 +378,7 @@ Line_Continue:
                 Return intRtn
             End If
         Next
+        Loc_DMD_BufFilled = True
         Return intRtn
     End Function
 
