@@ -205,12 +205,15 @@ Public Class frmEcoList
         G_SelectY = DateTimePicker1.Value.Year.ToString("0000")
         G_SelectM = DateTimePicker1.Value.Month.ToString("00")
         G_SelectD = DateTimePicker1.Value.Day.ToString("00")
-        ' Index 0 is the label item, not a channel, so any other index is the channel number.
+        ' Index 0 is the label item and -1 means nothing is selected; neither is a channel, so
+        ' the list is loaded only for an index that is a channel number.
         SelectCh = ComboBox1.SelectedIndex
 
-        G_SelectCh = SelectCh
+        If SelectCh >= 1 Then
+            G_SelectCh = SelectCh
 
-        DoDataListView()
+            DoDataListView()
+        End If
 
         txtBlinkMsg.Text = ""
         txtBlinkMsg.Visible = False
