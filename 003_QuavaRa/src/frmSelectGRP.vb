@@ -49,7 +49,7 @@ Public Class FrmSelectGRP
         Loc_BtnSelectGRP(0).Text = DoMultiGRP_RetLocName0()
         Loc_BtnSelectGRP(0).Visible = True
 
-        For ii = 1 To G_FolderInfNum - 1
+        For ii = 1 To Math.Min(G_FolderInfNum, C_MAX_NUM_BUTTON) - 1
             Loc_BtnSelectGRP(ii).Text = G_FolderLocName(ii)
             Loc_BtnSelectGRP(ii).Visible = True
         Next
