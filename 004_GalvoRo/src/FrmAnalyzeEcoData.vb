@@ -477,8 +477,8 @@ Public Class FrmAnalyzeEcoData
 
                 ' The ratio is the absolute work difference over the average count of days with a
                 ' file. For example, 30 and 29 days give a base of 29.5, and a difference of 200
-                ' gives about 6.78. That exceeds C_HOBOONAJI (5.0), so the channel gets 1 and is
-                ' shown as "＿".
+                ' gives about 6.78. That exceeds C_HOBOONAJI (5.0), so the channel keeps 2 or 3. A
+                ' ratio at or below C_HOBOONAJI gives 1, shown as "＿".
                 Dim dblKeisho As Double     'iDiffの2カ月平均に対する比率（平均に対する比率）
                 Dim base As Double          '2カ月平均
                 dblKeisho = 0.0
@@ -487,7 +487,7 @@ Public Class FrmAnalyzeEcoData
                     '先月比で同等とみなせる件数
                     dblKeisho = CDbl(Math.Abs(iDiff / base))
                 End If
-                If dblKeisho > C_HOBOONAJI Then
+                If dblKeisho <= C_HOBOONAJI Then
                     iRetHanni = 1
                 End If
 
@@ -889,13 +889,14 @@ Public Class FrmAnalyzeEcoData
             stErrMessage = ex.Message
             ' ファイルが開けませんでした。
             Call KSPWrite_Logging(G_MyLOGLevelNow, 2, "ERR:ModCSVOut.DoSaveCSVFile_Sub:" & stErrMessage)
+            yoko = 0
             If tate > 0 Then
                 sw.Close()
             End If
 
         End Try
 
-        ' Returns the number of lines written. The caller treats any value above 0 as saved.
+        ' Returns the number of lines written, or 0 on an error. The caller treats any value above 0 as saved.
         DoSaveCSVFile_Sub = yoko
 
     End Function
