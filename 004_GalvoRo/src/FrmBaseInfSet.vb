@@ -128,21 +128,21 @@ Public Class FrmBaseInfSet
         Dim MINUConnectVal As Integer   ' 「接続」にする時間 分
 
         '子機数
-        KOKISUU00 = CInt(Val(txtNumKOKI.Text.Trim))
+        KOKISUU00 = ValToInt(txtNumKOKI.Text.Trim)
         ' 力率
-        RIKIRITU = CInt(Val(txtRIKIRITU.Text.Trim))
+        RIKIRITU = ValToInt(txtRIKIRITU.Text.Trim)
         '時 前日データ自動取得時刻
-        LastDayAutoHourVal = CInt(Val(txtHOUR.Text.Trim))
+        LastDayAutoHourVal = ValToInt(txtHOUR.Text.Trim)
         '分 前日データ自動取得時刻
-        LastDayAutoMINUVal = CInt(Val(txtMINUTE.Text.Trim))
+        LastDayAutoMINUVal = ValToInt(txtMINUTE.Text.Trim)
         '時 「切断」にする時間
-        HourDisConnVal = CInt(Val(txtHOURDisConn.Text.Trim))
+        HourDisConnVal = ValToInt(txtHOURDisConn.Text.Trim)
         '分 「切断」にする時間
-        MINUDisConnVal = CInt(Val(txtMINUDisConn.Text.Trim))
+        MINUDisConnVal = ValToInt(txtMINUDisConn.Text.Trim)
         '時 「接続」にする時間
-        HourConnectVal = CInt(Val(txtHOURConnect.Text.Trim))
+        HourConnectVal = ValToInt(txtHOURConnect.Text.Trim)
         '分 「接続」にする時間
-        MINUConnectVal = CInt(Val(txtMINUConnect.Text.Trim))
+        MINUConnectVal = ValToInt(txtMINUConnect.Text.Trim)
 
         '
         ' 入力チェック
@@ -168,13 +168,13 @@ Public Class FrmBaseInfSet
         End If
         ' --数値型データ
         '時 前日データ自動取得時刻
-        If LastDayAutoHourVal > 23 Then
+        If LastDayAutoHourVal < 0 OrElse LastDayAutoHourVal > 23 Then
             MsgBox(C_ERR_MSG3, MsgBoxStyle.Exclamation, Me.Text)
             Me.txtHOUR.Focus()
             Return -4
         End If
         ' 分
-        If LastDayAutoMINUVal > 59 Then
+        If LastDayAutoMINUVal < 0 OrElse LastDayAutoMINUVal > 59 Then
             MsgBox(C_ERR_MSG4, MsgBoxStyle.Exclamation, Me.Text)
             Me.txtMINUTE.Focus()
             Return -5
@@ -182,25 +182,25 @@ Public Class FrmBaseInfSet
         ' 接続時間
 
         '時 「切断」にする時間
-        If HourDisConnVal > 23 Then
+        If HourDisConnVal < 0 OrElse HourDisConnVal > 23 Then
             MsgBox(C_ERR_MSG3, MsgBoxStyle.Exclamation, Me.Text)
             Me.txtHOURDisConn.Focus()
             Return -6
         End If
         '分 「切断」にする時間
-        If MINUDisConnVal > 59 Then
+        If MINUDisConnVal < 0 OrElse MINUDisConnVal > 59 Then
             MsgBox(C_ERR_MSG4, MsgBoxStyle.Exclamation, Me.Text)
             Me.txtMINUDisConn.Focus()
             Return -7
         End If
         '時 「接続」にする時間
-        If HourConnectVal > 23 Then
+        If HourConnectVal < 0 OrElse HourConnectVal > 23 Then
             MsgBox(C_ERR_MSG3, MsgBoxStyle.Exclamation, Me.Text)
             Me.txtHOURConnect.Focus()
             Return -8
         End If
         '分 「接続」にする時間
-        If MINUConnectVal > 59 Then
+        If MINUConnectVal < 0 OrElse MINUConnectVal > 59 Then
             MsgBox(C_ERR_MSG4, MsgBoxStyle.Exclamation, Me.Text)
             Me.txtMINUConnect.Focus()
             Return -9
@@ -233,6 +233,13 @@ Public Class FrmBaseInfSet
         G_PowerRate = G_RIKIRITU / 100.0
 
         Return 0
+    End Function
+
+    Private Function ValToInt(ByVal s As String) As Integer
+        Dim v As Double = Val(s)
+        If v > Integer.MaxValue Then Return Integer.MaxValue
+        If v < Integer.MinValue Then Return Integer.MinValue
+        Return CInt(v)
     End Function
 
     Private Sub FrmKOKISet_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
