@@ -191,7 +191,7 @@ Public Class FrmCalenderSelectDMRep
         '計算でＩＮＤＥＸ出してしまうストーリーへ、つぎの３０分後からはじめる（「36:00」になる）
         '１日は、0:00-0:29,0:30-0:59,1:00-1:29,1:30-1:59,.....,23:30-23:59の４８指標
         DoChkJIHUN = intHOUR * 2 + 1
-        If intMIN <> 0 Then DoChkJIHUN = DoChkJIHUN + 1
+        If intMIN >= 30 Then DoChkJIHUN = DoChkJIHUN + 1
         If DoChkJIHUN < 1 Or DoChkJIHUN > 48 Then
             '時間外（時は0-23範囲）
             Return -4
