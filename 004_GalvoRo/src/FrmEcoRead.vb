@@ -362,8 +362,8 @@ Public Class FrmEcoRead
             DateTimePicker2.Focus() '入力エラーコントロールにフォーカスを設定
             Return -6
         End If
-        ' The range is compared by month only, for example 2024/05 as 202405 against 202404.
-        If LocFR_Y * 100 + LocFR_M > LocTO_Y * 100 + LocTO_M Then
+        ' The range is compared by full date, for example 2024/05/03 as 20240503 against 20240502.
+        If LocFR_Y * 10000 + LocFR_M * 100 + LocFR_D > LocTO_Y * 10000 + LocTO_M * 100 + LocTO_D Then
             DoErrMsg1()
             DateTimePicker1.Focus() '入力エラーコントロールにフォーカスを設定
             Return -7
@@ -636,6 +636,7 @@ Public Class FrmEcoRead
         Loc_GetTotalCount = C_NIL
         LocERRetryCount = C_NIL
         LocERSkipCount = C_NIL
+        Loc_RnRetryCount = C_NIL
         ' The run stays marked as incomplete until a tick reports a normal end.
         LocInComplete = C_TRUE
         'At Start Write Log Result,not complete
@@ -685,7 +686,17 @@ Public Class FrmEcoRead
         If Loc_RnRetryCount <= C_RnRETRYMAX Then
             ' Each retry restarts the request for the current date and channel through
             ' DoRequestECOData_Start.
+            Dim intCHPos As Integer = LocCHCount
+            Dim intDayPos As Integer = LocDayCount
+            Dim intMax1 As Integer = Loc_ProgressBar1_MaxCount
+            Dim intMax2 As Integer = Loc_ProgressBar2_MaxCount
             DoRequestECOData_Start()
+            Loc_ProgressBar1_MaxCount = intMax1
+            Loc_ProgressBar2_MaxCount = intMax2
+            LocCHCount = intCHPos
+            LocDayCount = intDayPos
+            DoSetNewCount(C_SELECT_BAR1, LocCHCount)
+            DoSetNewCount(C_SELECT_BAR2, LocDayCount)
             Return
         End If
         Dim intRet As Integer
@@ -1022,6 +1033,7 @@ Public Class FrmEcoRead
         End If
         LocFormerMDCount = C_NIL
         LocFormerOKCount = C_NIL
+        Loc_RnRetryCount = C_NIL
         ' Records left from the earlier request are dropped and the counters rebased to 0, so the
         ' next reply is measured from scratch.
         DoClearQueueVelmeLinMDD()
