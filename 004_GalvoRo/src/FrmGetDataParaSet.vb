@@ -57,19 +57,19 @@ Public Class FrmGetDataParaSet
 
 
 
-        If txtRetryUntilSkip.Text = "" Then
+        If txtRetryUntilSkip.Text = "" OrElse Not IsNumeric(txtRetryUntilSkip.Text) Then
             DoDispErrBox1()
             txtRetryUntilSkip.Focus()
             Exit Function
         End If
-        If txtSkipMaxCnt.Text = "" Then
+        If txtSkipMaxCnt.Text = "" OrElse Not IsNumeric(txtSkipMaxCnt.Text) Then
             DoDispErrBox1()
             txtSkipMaxCnt.Focus()
             Exit Function
         End If
 
         ' Val reads only the leading number, so text such as "abc" becomes 0. That is rejected for
-        ' the timeout but accepted for the two counts.
+        ' the timeout by the range check and for the two counts by the numeric check above.
         Loc_Recv_TimeOut_Cnt = Val(txtRcvTimeOut.Text)
         Loc_RecvData_RetryCntToSkip = Val(txtRetryUntilSkip.Text)
         Loc_RecvData_RetrySkipMaxCnt = Val(txtSkipMaxCnt.Text)
@@ -154,7 +154,7 @@ Public Class FrmGetDataParaSet
     'フォーム(画面)　クローズ時
     Private Sub FrmGetDataParaSet_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         '-------------------------------------------------------------------------------
-
+        pf14.Dispose()
     End Sub
 
 
@@ -169,11 +169,10 @@ Public Class FrmGetDataParaSet
 
     Private Sub btnSetBack_Click(sender As System.Object, e As System.EventArgs) Handles btnSetBack.Click
         ' 80 is the stored form of the 8-second default. Retries and maximum skips both default to
-        ' 0. The globals change at once, before OK is pressed.
-        G_Recv_EcoDataTimeOut_Cnt = 80
-        G_RecvData_RetryCntToSkip = 0              'データ受信でのエラー時リトライ回数(スキップまで)
-        G_RecvData_RetrySkipMaxCnt = 0             '〃の回数のMAXｶｳﾝﾀ
-        DoDispScreen()
+        ' 0. Only the boxes change here; the globals change when OK is pressed.
+        txtRcvTimeOut.Text = (80 \ 10).ToString
+        txtRetryUntilSkip.Text = "0"              'データ受信でのエラー時リトライ回数(スキップまで)
+        txtSkipMaxCnt.Text = "0"             '〃の回数のMAXｶｳﾝﾀ
     End Sub
 
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
