@@ -108,13 +108,11 @@ Public Class FrmJUNJOCONTROL
             Loc_lblCHNO(intI).Text = "CH" & (i_CHNO - 1 + intI).ToString("00")
         Next
 
-        ' The buttons are repainted only when the stored page string is exactly 48 characters
-        ' long.
-        If Loc_JUNJOCTL(Loc_PageNo).Length = C_BUTTON_ONOFF_CNT Then
-            For intI As Integer = 1 To C_BUTTON_ONOFF_CNT
-                Call DoDispPageOnOffInf_Sub(intI)
-            Next
-        End If
+        ' The buttons are always repainted from Loc_CurrentPageOnOff, which holds all OFF when the
+        ' stored page string is shorter than 48 characters.
+        For intI As Integer = 1 To C_BUTTON_ONOFF_CNT
+            Call DoDispPageOnOffInf_Sub(intI)
+        Next
     End Sub
 
     Private Sub DoDispPageOnOffInf_Sub(ByVal intButtonNo As Integer)
@@ -668,7 +666,7 @@ Public Class FrmJUNJOCONTROL
         Loc_WaitRcvorTimeoutCNT = Loc_WaitRcvorTimeoutCNT - 1
 
         '受信ｵｰ･ｱｲﾄﾞﾙ
-        If G_ProtocolResult.DoGetVelmeLinTimeOut() > 0 AndAlso Loc_WaitRcvorTimeoutCNT <= 0 Then
+        If DoRetQueueCntVelmeLinCMDREQ() > 0 AndAlso Loc_WaitRcvorTimeoutCNT > 0 Then
             Exit Sub
         End If
 
