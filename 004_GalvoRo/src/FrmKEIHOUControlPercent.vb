@@ -403,9 +403,9 @@ Public Class FrmKEIHOUControlPercent
         tmrWaitTimeOut.Interval = C_WAITRCVORTIMEOUT_1STINTERVAL
         tmrWaitTimeOut.Enabled = True
 
-        ' Controls are enabled again while the write is still running. The timer enables them once
-        ' more after the last page.
-        Call DoControlOnOff(True)
+        ' Controls stay disabled while the write is still running. The timer enables them after
+        ' the last page.
+        Call DoControlOnOff(False)
 
     End Sub
 
