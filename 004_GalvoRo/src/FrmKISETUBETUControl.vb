@@ -489,6 +489,9 @@ Public Class FrmKISETUBETUControl
                 MsgBox(wkstr, MsgBoxStyle.Exclamation, Me.Text)
                 DoControlOnOff(True)
                 Exit Sub
+            Else
+                tmrWaitTimeOut.Enabled = True
+                Exit Sub
             End If
         End If
 
