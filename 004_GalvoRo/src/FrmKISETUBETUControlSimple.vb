@@ -37,9 +37,8 @@ Public Class FrmKISETUBETUControlSimple
                     strCTL = strCTL & Loc_EachChCTl(CH_Cnt, loop_Combo).ToString("00")
                 Next
             Next
-            ' Every channel from 1 to G_NumKOKI is rewritten, including unchecked ones, which get
-            ' whatever Loc_EachChCTl holds for them.
-            G_KISETUBETUCTL(CH_Cnt) = strCTL
+            ' Only checked channels are rewritten; unchecked ones keep their stored settings.
+            If Loc_CHNoCheck(CH_Cnt) > 0 Then G_KISETUBETUCTL(CH_Cnt) = strCTL
         Next
     End Sub
 
@@ -216,10 +215,6 @@ Public Class FrmKISETUBETUControlSimple
     '-------------------------------------------------------------
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        ' Set before validation, so it stays 1 after a rejected input while the dialog remains
-        ' open. Cancel resets it to 0.
-        G_IF_SimpleRegScreenRet = 1
-
         Select Case DoGetScreen()
             Case 0  '正常
                 '続行
@@ -233,6 +228,9 @@ Public Class FrmKISETUBETUControlSimple
                 MsgBox("未入力項目があります。", MsgBoxStyle.Exclamation, Me.Text)
                 Exit Sub
         End Select
+
+        ' Set only after valid input, so a rejected input leaves it at 0. Cancel resets it to 0.
+        G_IF_SimpleRegScreenRet = 1
 
         'ローカル変数のコピー
         DoFromLocal2Global()
