@@ -37,7 +37,7 @@ Public Class FrmLANSet
     End Sub
 
     ''' <summary>
-    ''' Returns -1 only when the trimmed address is empty; the address format is not checked.
+    ''' Returns -1 when the trimmed address is empty or the port number does not fit in Integer; the address format is not checked.
     ''' </summary>
     Private Function DoGetScreenData() As Integer
 
@@ -49,8 +49,13 @@ Public Class FrmLANSet
         End If
 
         ' Val reads only the leading digits, so "abc" gives 0 and "50000x" gives 50000. There is
-        ' no range check, and a value too large for Integer makes CInt throw.
-        Loc_PortNo = CInt(Val(txtPortNo.Text))
+        ' no port range check; a value that does not fit in Integer is rejected.
+        Dim Loc_PortVal As Double = Math.Round(Val(txtPortNo.Text))
+        If Loc_PortVal > Integer.MaxValue OrElse Loc_PortVal < Integer.MinValue Then
+            txtPortNo.Focus()
+            Return -1
+        End If
+        Loc_PortNo = CInt(Loc_PortVal)
 
         Return 0
 
