@@ -12,19 +12,19 @@ Partial Public Class FrmMain
         Try
             Dim sMsg As String
 
-            SerialPortVelmeLin.PortName = G_ConnectRS232C_Port
-            SerialPortVelmeLin.BaudRate = G_RS232CBaudRate
-            SerialPortVelmeLin.DataBits = G_RS232CDataBits
-            SerialPortVelmeLin.Parity = G_RS232CParity
-            SerialPortVelmeLin.StopBits = G_RS232CStopBits
-
-            ' The port settings above are assigned before this check. An open port returns -1; a
-            ' new open returns 0.
+            ' The port settings below are assigned after this check. An open port or a failed
+            ' open returns -1; a new open returns 0.
             If SerialPortVelmeLin.IsOpen = True Then
                 DoDispText("接続済です")
 
                 Return -1
             End If
+
+            SerialPortVelmeLin.PortName = G_ConnectRS232C_Port
+            SerialPortVelmeLin.BaudRate = G_RS232CBaudRate
+            SerialPortVelmeLin.DataBits = G_RS232CDataBits
+            SerialPortVelmeLin.Parity = G_RS232CParity
+            SerialPortVelmeLin.StopBits = G_RS232CStopBits
             sMsg = "COMポートオープン"
             Call KSPLogging(sMsg)
             DoDispText(sMsg)
@@ -42,6 +42,7 @@ Partial Public Class FrmMain
         Catch ex As Exception
             KSPWrite_Logging(G_MyLOGLevelNow, 2, "ERR:frmMain.DoRsOpen:" & ex.Message)
             DoDispText("DoRSOpenErr:" & ex.Message)
+            Return -1
         End Try
     End Function
 
@@ -536,17 +537,16 @@ Partial Public Class FrmMain
     End Function
 
     ''' <summary>
-    ''' Only control codes below 32 are escaped, e.g. CR LF shows as "&lt;D&gt;&lt;A&gt;". CByte
-    ''' throws OverflowException if Asc returns a value outside 0 to 255, and nothing here catches
-    ''' it.
+    ''' Only control codes below 32 are escaped, e.g. CR LF shows as "&lt;D&gt;&lt;A&gt;". Other
+    ''' characters, including double-byte ones, are shown as they are.
     ''' </summary>
     Public Sub DoDispSendRecvText(ByVal sMsg1 As String)
         Dim i As Int32
-        Dim btWord As Byte
+        Dim btWord As Integer
         Dim sMsg2 As String
         sMsg2 = ""
         For i = 1 To sMsg1.Length
-            btWord = CByte(Asc(Mid(sMsg1, i, 1)))
+            btWord = AscW(Mid(sMsg1, i, 1))
             If btWord < 32 Then
                 sMsg2 = sMsg2 & "<" & Hex(btWord) & ">"
             Else
