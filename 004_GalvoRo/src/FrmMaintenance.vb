@@ -393,34 +393,35 @@ Public Class FrmMaintenance
     Private Sub btnGRP01REF_Click(sender As Object, e As EventArgs) Handles btnGRP01REF.Click
 
         'FOLDERDIALOG
-        Dim frm As FolderBrowserDialog = New FolderBrowserDialog()
-        Dim sDir As String = DoDataPath_RetParentFolder()
-        Dim sNameOnly As String = G_VelmeLinFileECO_ParentSubFolder
+        Using frm As FolderBrowserDialog = New FolderBrowserDialog()
+            Dim sDir As String = DoDataPath_RetParentFolder()
+            Dim sNameOnly As String = G_VelmeLinFileECO_ParentSubFolder
 
 
-        frm.Description = "GRP01親フォルダを指定してください。"
-        frm.RootFolder = System.Environment.SpecialFolder.Desktop
-        frm.SelectedPath = DoDataPath_RetParentFolder() & G_VelmeLinFileECO_ParentSubFolder
-        frm.ShowNewFolderButton = False
+            frm.Description = "GRP01親フォルダを指定してください。"
+            frm.RootFolder = System.Environment.SpecialFolder.Desktop
+            frm.SelectedPath = DoDataPath_RetParentFolder() & G_VelmeLinFileECO_ParentSubFolder
+            frm.ShowNewFolderButton = False
 
-        If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            txtParentPath.Text = frm.SelectedPath
-            ' Loc_sDIR keeps the parent of the selected GRP01 folder. For example, D:\data\GRP01
-            ' stores D:\data.
-            sDir = System.IO.Path.GetDirectoryName(frm.SelectedPath)
-            sNameOnly = System.IO.Path.GetFileName(frm.SelectedPath)
-            ' The name must be exactly "GRP01", case included. On rejection the text box still
-            ' shows the selected path, but Loc_sDIR is unchanged.
-            If sNameOnly <> "GRP01" Then
-                MsgBox("正しいGRP01を指定してください。", MsgBoxStyle.OkOnly, Me.Text)
+            If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                txtParentPath.Text = frm.SelectedPath
+                ' Loc_sDIR keeps the parent of the selected GRP01 folder. For example, D:\data\GRP01
+                ' stores D:\data.
+                sDir = System.IO.Path.GetDirectoryName(frm.SelectedPath)
+                sNameOnly = System.IO.Path.GetFileName(frm.SelectedPath)
+                ' The name must be exactly "GRP01", case included. On rejection the text box still
+                ' shows the selected path, but Loc_sDIR is unchanged.
+                If sNameOnly <> "GRP01" Then
+                    MsgBox("正しいGRP01を指定してください。", MsgBoxStyle.OkOnly, Me.Text)
+                    Exit Sub
+                End If
+
+                '採用場所を取る
+                Loc_sDIR = sDir
+            Else
                 Exit Sub
             End If
-
-            '採用場所を取る
-            Loc_sDIR = sDir
-        Else
-            Exit Sub
-        End If
+        End Using
     End Sub
 
     Private Sub cmbSCREENTYPE_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSCREENTYPE.SelectedIndexChanged
