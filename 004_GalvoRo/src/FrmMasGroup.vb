@@ -311,13 +311,13 @@ DoExit:
 
             GCnt = 1
             Do While (1)
-                ' Group names come from G_GroupName, so unsaved names are not shown, while the
-                ' channels come from Loc_GroupCh.
-                If G_GroupName(GCnt) = "" Then
+                ' Group names come from Loc_GroupName and the channels from Loc_GroupCh, so both
+                ' follow the working copy.
+                If Loc_GroupName(GCnt) = "" Then
                     Exit Do
                 Else
                     strGCH = GCnt.ToString("00") & ":"
-                    strwk = strGCH & G_GroupName(GCnt)
+                    strwk = strGCH & Loc_GroupName(GCnt)
                     RootNode.Nodes.Add(strwk)
                     Dim intCountIn As Integer = GCnt
                     ' Index GCnt - 1 holds because group nodes are added one per GCnt from 1 and
