@@ -114,15 +114,20 @@ Public Class FrmOYAKINOKOKISet
         Dim Loc_POWERKOKI As Integer
         Dim Loc_IPPANFUKAKOKI As Integer
         Dim Loc_FUNSHAKOKI As Integer
-        Loc_OYAKINumKOKI = Val(txtOYAKINOKOKISUU.Text.Trim())
-        Loc_ONDOTUKIKOKI = Val(txtONDOTUKIKOKI.Text.Trim())
-        Loc_POWERKOKI = Val(txtPOWERKOKI.Text.Trim())
-        Loc_IPPANFUKAKOKI = Val(txtIPPANFUKAKOKI.Text.Trim())
-        Loc_FUNSHAKOKI = Val(txtFUNSHAKOKI.Text.Trim())
+        Try
+            Loc_OYAKINumKOKI = Val(txtOYAKINOKOKISUU.Text.Trim())
+            Loc_ONDOTUKIKOKI = Val(txtONDOTUKIKOKI.Text.Trim())
+            Loc_POWERKOKI = Val(txtPOWERKOKI.Text.Trim())
+            Loc_IPPANFUKAKOKI = Val(txtIPPANFUKAKOKI.Text.Trim())
+            Loc_FUNSHAKOKI = Val(txtFUNSHAKOKI.Text.Trim())
+        Catch ex As OverflowException
+            Call DoErrMsg01()
+            Return -1
+        End Try
 
         ' Val gives 0 for blank or non-numeric text, so such a field passes as 0, and "12abc"
         ' reads as 12. With Option Strict Off the Double is rounded to Integer, so "2.5" becomes
-        ' 2. A value past the Integer range raises OverflowException.
+        ' 2. A value past the Integer range is refused with the error message.
         If (Loc_OYAKINumKOKI < 0 Or Loc_OYAKINumKOKI > 99) Then
             Call DoErrMsg01()
             txtOYAKINOKOKISUU.Focus()
@@ -377,6 +382,8 @@ Public Class FrmOYAKINOKOKISet
             Else
                 msgtext = Loc_MSG_END03
             End If
+            Loc_ReadPageNo = 0
+            Loc_WritPageNo = 0
             MsgBox(msgtext, MsgBoxStyle.Exclamation, Text)
 
 
