@@ -164,8 +164,10 @@ Public Class FrmOYAKIRESET
 
                 If Loc_WritPageNo > 0 Then
 
-                    ' A receive timeout while a reset is in progress closes the form without a
-                    ' message.
+                    ' A receive timeout while a reset is in progress shows the write error,
+                    ' resumes sending and closes the form.
+                    G_SendRoutineEnableFlag = 1
+                    MsgBox(Loc_MSG_END02, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, Me.Text)
                     Loc_WritPageNo = 0
                     Me.Close()
 
