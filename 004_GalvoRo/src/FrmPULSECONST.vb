@@ -88,12 +88,12 @@ Public Class FrmPULSECONST
             Loc_PCT_MAXGRP = 0
         End If
         '//動作モード PULSECONST用
-        If (Loc_PCT_ACTIONMODE < 0 Or Loc_PCT_ACTIONMODE > C_2DIGITSVAL) Then
-            Loc_PCT_ACTIONMODE = 0
+        If (G_PCT_ACTIONMODE < 0 Or G_PCT_ACTIONMODE > cmbACTIONMODE.Items.Count - 1) Then
+            G_PCT_ACTIONMODE = 0
         End If
         '//時計モード PULSECONST用
-        If (Loc_PCT_CLOCKMODE < 0 Or Loc_PCT_CLOCKMODE > C_2DIGITSVAL) Then
-            Loc_PCT_CLOCKMODE = 0
+        If (G_PCT_CLOCKMODE < 0 Or G_PCT_CLOCKMODE > cmbCLOCKMODE.Items.Count - 1) Then
+            G_PCT_CLOCKMODE = 0
         End If
     End Sub
     Private Sub DoInitScreen()
@@ -143,12 +143,12 @@ Public Class FrmPULSECONST
 
         ' Val reads only the leading number: empty or non-numeric text gives 0, and "12abc" gives
         ' 12. CInt rounds halves to even, so "2.5" gives 2, and text beyond the Integer range such
-        ' as "3000000000" throws OverflowException.
-        Loc_PT = CInt(Val(txtPT.Text.Trim))
-        Loc_CT = CInt(Val(txtCT.Text.Trim))
-        Loc_PULSECONST = CInt(Val(txtPULSECONST.Text.Trim))
-        Loc_CYCLETIME = CInt(Val(txtCYCLETIME.Text.Trim))
-        Loc_MAXGRP = CInt(Val(txtMAXGRP.Text.Trim))
+        ' as "3000000000" is first limited to the Integer range.
+        Loc_PT = CInt(Math.Max(Math.Min(Val(txtPT.Text.Trim), Integer.MaxValue), Integer.MinValue))
+        Loc_CT = CInt(Math.Max(Math.Min(Val(txtCT.Text.Trim), Integer.MaxValue), Integer.MinValue))
+        Loc_PULSECONST = CInt(Math.Max(Math.Min(Val(txtPULSECONST.Text.Trim), Integer.MaxValue), Integer.MinValue))
+        Loc_CYCLETIME = CInt(Math.Max(Math.Min(Val(txtCYCLETIME.Text.Trim), Integer.MaxValue), Integer.MinValue))
+        Loc_MAXGRP = CInt(Math.Max(Math.Min(Val(txtMAXGRP.Text.Trim), Integer.MaxValue), Integer.MinValue))
 
         ' SelectedIndex is -1 when nothing is selected or typed text matches no item, and the < 0
         ' check below rejects that.
@@ -391,10 +391,12 @@ Public Class FrmPULSECONST
                 txtBlinkMsg.Text = ""
                 txtBlinkMsg.Visible = False
 
-                ' A write that times out closes the dialog without a message, and FormClosed turns
-                ' sending back on. Only reads reach the messages below.
+                ' A write that times out shows a message, puts G_PCT_* back and closes the dialog,
+                ' and FormClosed turns sending back on. Only reads reach the messages below.
                 If (Loc_WritPageNo > 0) Then
                     Loc_WritPageNo = 0
+                    MsgBox(Loc_MSG_END02, MsgBoxStyle.Exclamation, Text)
+                    DoCopyLoc2Global()
                     Me.Close()
                     Exit Sub
                 End If
