@@ -179,8 +179,8 @@ Public Class FrmTempRead
         iMM_TO = iMM_FR
         iDD_FR = 1
         ' The default range is day 1 of this month to yesterday. On the first of a month To moves
-        ' back into the previous month while From stays on day 1 of the current one, so From is
-        ' later than To.
+        ' back into the previous month, and for a manual open From moves to day 1 of that month
+        ' as well.
         iDD_TO = Today.Day
         iDD_TO = iDD_TO - 1
         If iDD_TO < 1 Then
@@ -190,6 +190,10 @@ Public Class FrmTempRead
                 iYYYY_TO = iYYYY_TO - 1
             End If
             iDD_TO = KSPRetNumberOfDate(iYYYY_TO, iMM_TO)
+            If Loc_LastDayorMonthAutoRecv = 0 Then
+                iYYYY_FR = iYYYY_TO
+                iMM_FR = iMM_TO
+            End If
         End If
         ' Automatic modes: 1 reads yesterday only, 2 the whole previous month, 3 day 1 of the
         ' previous month to yesterday. For example, mode 3 on the 15th runs from the 1st of last
@@ -505,6 +509,7 @@ Public Class FrmTempRead
         Loc_GetTotalCount = 0
         LocERRetryCount = 0
         LocERSkipCount = 0
+        Loc_RnRetryCount = 0
         ' Counters start from zero for each run.
         LocInComplete = 1                                                       'キャンセルされない場合
         DoAutoTempRead_WriteStartTime()                                         'Log
@@ -535,8 +540,8 @@ Public Class FrmTempRead
     '
     Private Sub tmrRnRetryTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrRnRetryTimer.Tick
         tmrRnRetryTimer.Enabled = False
-        ' Loc_RnRetryCount is never reset in this form, so the limit of C_RnRETRYMAX (3) covers
-        ' every run of the form, not each day.
+        ' Loc_RnRetryCount is reset at the start of a run and with each new request, so the limit
+        ' of C_RnRETRYMAX (3) covers each request, not the whole form.
         Loc_RnRetryCount = Loc_RnRetryCount + 1
         If Loc_RnRetryCount <= C_RnRETRYMAX Then
             ' Restarts from the current LocFR day and channel, not from the start of the range.
@@ -678,16 +683,20 @@ Public Class FrmTempRead
 
         DoDispSelectedMMCH(LocFR_Y, LocFR_M, LocFR_D, LocFR_CHNO)                       'Selection Change
 
-        ' The totals move into the maximums before LocCHCount and LocDayCount are reset. From here
-        ' on both fields are reused as the running position within the range.
-        Loc_ProgressBar1_MaxCount = LocCHCount
-        Loc_ProgressBar2_MaxCount = LocDayCount
-        LocCHCount = 0
-        LocDayCount = 0                                                                 '9:準備完了
-        Dim intCnt As Integer
-        intCnt = 0
-        DoSetNewCount(C_SELECT_BAR1, intCnt)
-        DoSetNewCount(C_SELECT_BAR2, intCnt)
+        ' On the first start of a run the totals move into the maximums before LocCHCount and
+        ' LocDayCount are reset. From here on both fields are reused as the running position
+        ' within the range. An Rn retry keeps the maximums and the channel position, and takes
+        ' the day position from the days still left.
+        If Loc_RnRetryCount = 0 Then
+            Loc_ProgressBar1_MaxCount = LocCHCount
+            Loc_ProgressBar2_MaxCount = LocDayCount
+            LocCHCount = 0
+            LocDayCount = 0                                                             '9:準備完了
+        Else
+            LocDayCount = Loc_ProgressBar2_MaxCount - LocDayCount
+        End If
+        DoSetNewCount(C_SELECT_BAR1, LocCHCount)
+        DoSetNewCount(C_SELECT_BAR2, LocDayCount)
 
         ' With a 100 ms tick this allows at least 80 ticks, about 8 seconds, before the receive
         ' timeout is checked. Ticks spent while a command is still queued do not count down.
@@ -842,16 +851,17 @@ Public Class FrmTempRead
             ToolStripStatusLblMsg.Text = Loc_CMD & "(Rn=" & LocRNCount.ToString          'データCH位置を表示
         End If
         DoSetQueueVelmeLinCMDREQ_CheckMax(Loc_CMD)                                    '一度だけ出すコマンド
-        ' Each new request restarts the wait countdown.
+        ' Each new request restarts the wait countdown and the Rn retry count.
         Loc_WaitRcvorTimeoutCNT = 80
+        Loc_RnRetryCount = 0
         '
         Return 99
     End Function
     '
     Private Function DoRequestTEMPData_Next_FirstSub() As Integer
         ' Evaluates the reply to the last request. Returns 0 when a day was saved, 1 for a
-        ' timeout, 2 when the reply ended without data, and 91 to 94 while the caller should keep
-        ' waiting.
+        ' timeout or a day that could not be saved, 2 when the reply ended without data, and 91
+        ' to 94 while the caller should keep waiting.
         Dim Loc_MDCount As Integer = G_ProtocolResult.intVelmeLinMDCount                         '現在のデータの数を受け取り
         Dim Loc_OKFlag As Integer = G_ProtocolResult.intVelmeLinOKFlag                           'OKの回数（前回のチェック用）
         Dim Loc_RNFlag As Integer = G_ProtocolResult.intVelmeLinRnFlag                           'Rnの回数（前回のチェック用）
@@ -894,7 +904,11 @@ Public Class FrmTempRead
         LocFormerOKCount = Loc_OKFlag                                                           '今回のデータのOK
         ' An OK with an empty data queue ends the run with code 2 and writes no file.
         If DoRetQueueCntVelmeLinMDD() > 0 Then
-            DoSaveTempData(LocFR_Y, LocFR_M, LocFR_D, LocFR_CHNO)
+            Try
+                DoSaveTempData(LocFR_Y, LocFR_M, LocFR_D, LocFR_CHNO)
+            Catch ex As Exception
+                Return 1                                                                        'TimeOut
+            End Try
             Loc_GetTotalCount = Loc_GetTotalCount + 1
         Else
             Return 2                                                                            'No Data終了
@@ -963,10 +977,11 @@ Public Class FrmTempRead
     Private Sub DoSaveTempData(ByVal intY As Integer, ByVal intM As Integer, ByVal intD As Integer, ByVal intCHNo As Integer)
         Dim Loc_DestFileName As String
         Loc_DestFileName = DoMakeVelmeLinFileFullPathTEMP4Write(intY, intM, intD, intCHNo)
-        ' Overwrites any existing file for that day, written as Shift-JIS. The writer is opened
-        ' outside the Try, so a failure to open the file goes to the caller.
-        Dim oStreamWriter As System.IO.StreamWriter = New System.IO.StreamWriter(Loc_DestFileName, False, System.Text.Encoding.GetEncoding("shift-jis"))
+        ' Overwrites any existing file for that day, written as Shift-JIS. A failure to open or
+        ' write the file is logged and passed on to the caller.
+        Dim oStreamWriter As System.IO.StreamWriter = Nothing
         Try
+            oStreamWriter = New System.IO.StreamWriter(Loc_DestFileName, False, System.Text.Encoding.GetEncoding("shift-jis"))
             Dim Loc_DataStr As String
             ' Drains the data queue into the file and drops empty lines. If a write fails, the
             ' error is logged and the loop stops.
@@ -978,8 +993,9 @@ Public Class FrmTempRead
             Loop
         Catch ex As Exception
             KSPWrite_Logging(G_MyLOGLevelNow, 2, "ERR:frmTempRead.DoSaveTempData:" & ex.Message)
+            Throw
         Finally
-            oStreamWriter.Close()
+            If oStreamWriter IsNot Nothing Then oStreamWriter.Close()
         End Try
         '
     End Sub
