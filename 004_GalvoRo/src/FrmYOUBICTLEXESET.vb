@@ -66,8 +66,8 @@ Public Class FrmYOUBICTLEXESET
     End Sub
 
     ''' <summary>
-    ''' The string for intCHNo must hold at least C_GRID_CNT characters. Only the _All variant
-    ''' checks the length first.
+    ''' The string for intCHNo must hold at least C_GRID_CNT characters. Both callers check the
+    ''' length first.
     ''' </summary>
     Private Sub DoConvGlobalToLocal_ByCHNo(ByVal intCHNo As Integer)
         For j As Integer = 1 To C_GRID_CNT
@@ -189,7 +189,7 @@ Public Class FrmYOUBICTLEXESET
 
         Call DoClearQueueVelmeLinCMDREQ()      '送信キュー
         If Loc_ReadCHNo > 0 Then
-            Call DoConvGlobalToLocal_ByCHNo(Loc_ReadCHNo)
+            If G_YOUBICTLEXE(Loc_ReadCHNo).Length >= C_GRID_CNT Then Call DoConvGlobalToLocal_ByCHNo(Loc_ReadCHNo)
             Loc_ReadCHNo = Loc_ReadCHNo + 1
             ' After the last channel, all channels are converted again, saved to the file and
             ' redrawn.
