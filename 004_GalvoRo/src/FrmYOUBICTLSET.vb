@@ -342,9 +342,11 @@ Public Class FrmYOUBICTLSET
         DoClearQueueVelmeLinCMDREQ()
 
         If Loc_ReadPageNo > 0 Then
-            ' The page just answered is taken from G_YOUBICTLDATA into the local array before the
-            ' page number advances.
-            DoConvGlobalToLocal_ByPageNo(Loc_ReadPageNo)
+            ' The page just answered, when it is 48 characters long, is taken from G_YOUBICTLDATA
+            ' into the local array before the page number advances.
+            If ModVelmeLinCONTROL.G_YOUBICTLDATA(Loc_ReadPageNo).Length = (24 * 2) Then
+                DoConvGlobalToLocal_ByPageNo(Loc_ReadPageNo)
+            End If
 
             Loc_ReadPageNo += 1
             If Loc_ReadPageNo > Loc_PageCnt Then
