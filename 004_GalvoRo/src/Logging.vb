@@ -119,8 +119,8 @@ Module Logging
     Private Const sLogIni4 As String = "Log1 = MainLog"
     Private Const sLogIni5 As String = "Log2 = ErrLog"
     Private Const sLogIni6 As String = "Log3 = CommLog"
-    Private Const sLogIni7 As String = "Log4 = DebugLog"
-    Private Const sLogIni8 As String = "Log5 = EventLog"
+    Private Const sLogIni7 As String = "Log4 = EventLog"
+    Private Const sLogIni8 As String = "Log5 = DebugLog"
     Private Const sLogIni9 As String = ""
 
     Private Const sLogIni10 As String = "[MainLog]"
@@ -371,6 +371,9 @@ Module Logging
 
 
 KSPWRITERR:
+        On Error GoTo -1
+        On Error Resume Next
+        If iFile <> 0 Then FileClose(iFile)
         On Error GoTo 0
     End Sub   '********** End KSPWrite_Logging.
 
@@ -417,6 +420,9 @@ KSPWRITERR:
 
 
 KSPWRITERR:
+        On Error GoTo -1
+        On Error Resume Next
+        If iFile <> 0 Then FileClose(iFile)
         On Error GoTo 0
     End Sub
 
@@ -533,9 +539,10 @@ WRITEINIERR:
             Return sReturnFName
         End If
 
-        ' Built as "<dir>\<FileName>-<NowGeneration>.log", with no Loc_MyName prefix.
+        ' Built as "<dir>\<Loc_MyName>_<FileName>-<NowGeneration>.log".
         sReturnFName = _
             My.Application.Info.DirectoryPath & "\" & _
+            Loc_MyName & "_" & _
             AdmLogs(intLogID).FileName & "-" & CStr(AdmLogs(intLogID).NowGeneration) & ".log"
 
         Return sReturnFName
