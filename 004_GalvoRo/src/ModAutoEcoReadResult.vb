@@ -59,6 +59,7 @@ Module ModAutoEcoReadResult
 
         ' Date and time from KSPToday2 and KSPTime, joined by a space. ENDTIME uses the same
         ' format.
+        DoAutoEcoRead_Clear()
         G_AUTOREAD_StaTime = KSPToday2() & " " & KSPTime()
 
         'エコ自動読込
@@ -67,7 +68,6 @@ Module ModAutoEcoReadResult
         ' result writes keep it.
         KSPDoSetIniString(strSecname, "STARTTIME", G_AUTOREAD_StaTime, strFilePath)
         KSPDoSetIniString(strSecname, "INCOMPLETE", G_AUTOREAD_InComplete.ToString, strFilePath)
-        DoAutoEcoRead_Clear()
         DoAutoEcoRead_WriteResult_Sub()
     End Sub
     '---OK
@@ -114,13 +114,13 @@ Module ModAutoEcoReadResult
         Dim strFilePath As String = G_MyPath & "\" & GC_AUTOREADRESULT_INIFILE
         Dim strSecname As String
 
+        DoAutoTempRead_Clear()
         G_AUTOREADTEMP_StaTime = KSPToday2() & " " & KSPTime()
 
         'Tempdata自動読込
         strSecname = "TEMPRESULT"
         KSPDoSetIniString(strSecname, "STARTTIME", G_AUTOREADTEMP_StaTime, strFilePath)
         KSPDoSetIniString(strSecname, "INCOMPLETE", G_AUTOREADTEMP_InComplete.ToString, strFilePath)
-        DoAutoTempRead_Clear()
         DoAutoTempRead_WriteResult_Sub()
     End Sub
 
