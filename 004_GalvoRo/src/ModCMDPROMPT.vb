@@ -19,6 +19,7 @@ Module ModCMDPROMPT
         cmd.StartInfo.Arguments = ""                                           ' 動作条件の設定
         ' The process is not waited for, so this returns as soon as the prompt window opens.
         cmd.Start()
+        cmd.Close()
     End Sub
 
     '得られた情報を変数に取得
