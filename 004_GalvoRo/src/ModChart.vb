@@ -79,7 +79,7 @@ Module ModChart
         Dim FilePath As String
         Dim ParentPath As String = G_MyPath
         FilePath = System.IO.Path.Combine(ParentPath, csvFileName)
-        ' Clear drops only the rows and Tables.Clear drops the tables. After both, an empty or
+        ' Clear drops only the rows and Tables.Clear drops the tables. After both, an
         ' unreadable file leaves the data set with no table at all.
         G_Chart_ds.Clear()
         G_Chart_ds.Tables.Clear()
@@ -90,9 +90,9 @@ Module ModChart
             Using hSTREAM As New System.IO.StreamReader(FilePath, System.Text.Encoding.GetEncoding(G_FileCodeType))
                 ' 1行目の読み込み
                 Dim sHead As String = hSTREAM.ReadLine()
-                ' An empty file leaves with the data set empty. Tables(0) in DoChartDispSet then
-                ' has no table to read.
+                ' An empty file leaves with an empty table, so DoChartDispSet makes no series.
                 If sHead Is Nothing Then
+                    G_Chart_ds.Tables.Add(myDt)
                     Exit Sub
                 End If
                 '１行目からカラム名取得・カンマ区切り
@@ -369,32 +369,33 @@ Module ModChart
     Public Sub DoChartCustomAtr(ByRef cht As Chart)
 
         With cht
+            If .Series.Count = 0 Then Exit Sub
 
             '-- Bar Style --
             Select Case G_BarStyle
-                ' Only the first two series are styled. The chart needs at least two data columns
-                ' besides column 0, or Series(1) does not exist.
+                ' Only the first two series are styled. Series(1) is styled only when a second
+                ' data column exists.
                 Case 1
                     .Series(0)("DrawingStyle") = "Cylinder"
-                    .Series(1)("DrawingStyle") = "Cylinder"
+                    If .Series.Count > 1 Then .Series(1)("DrawingStyle") = "Cylinder"
                 Case 2
                     .Series(0)("DrawingStyle") = "Emboss"
-                    .Series(1)("DrawingStyle") = "Emboss"
+                    If .Series.Count > 1 Then .Series(1)("DrawingStyle") = "Emboss"
                 Case 3
                     .Series(0)("DrawingStyle") = "LightToDark"
-                    .Series(1)("DrawingStyle") = "LightToDark"
+                    If .Series.Count > 1 Then .Series(1)("DrawingStyle") = "LightToDark"
                 Case 4
                     .Series(0)("DrawingStyle") = "Wedge"
-                    .Series(1)("DrawingStyle") = "Wedge"
+                    If .Series.Count > 1 Then .Series(1)("DrawingStyle") = "Wedge"
                 Case Else
                     .Series(0)("DrawingStyle") = "Default"
-                    .Series(1)("DrawingStyle") = "Default"
+                    If .Series.Count > 1 Then .Series(1)("DrawingStyle") = "Default"
             End Select
 
             '-- PointWidth --
             .Series(0)("PointWidth") = G_PointWidth.ToString("0.0") '棒幅を設定
             ' The width is given as a fraction of the category width, with 1.0 meaning full width.
-            .Series(1)("PointWidth") = G_PointWidth.ToString("0.0") '棒幅を設定
+            If .Series.Count > 1 Then .Series(1)("PointWidth") = G_PointWidth.ToString("0.0") '棒幅を設定
 
         End With
 
