@@ -121,7 +121,7 @@ Module ModLanguage
 
         G_MSG_READING_MSG = "Reading, wait a moment please..."
         G_MSG_WRITING_MSG = "Writing, wait a moment please..."
-        G_MSG_DELETING_MSG = "Writing, wait a moment please..."
+        G_MSG_DELETING_MSG = "Deleting, wait a moment please..."
         G_MSG_PROCESSING_MSG = "Processing, wait a moment please..."
 
         G_MSG_MAIN_ALRMGRP = "AlarmGrp_"
