@@ -40,6 +40,7 @@ Public Function DoDispMessageBox(ByVal intFlag As Integer, _
                                  ByVal sMsg As String) As Integer
 
     G_IF_SUBFORMRESULT = 0
+    G_MSGBOX_Type = intFlag
     G_IF_Msg = sMsg
     Dim MSGFrm As New FrmMessageBox
     MSGFrm.ShowDialog()
