@@ -32,6 +32,7 @@ Module ModSPECIAL
     Public G_KOKISTS_BACKCOLOR_NOKOKI As Color = Color.FromArgb(100, 100, 100)
 
     '文字色関連
+    Public G_LabelColor As Color = Color.Black
     Public G_KOKISTS_FORECOLOR_NORMAL As Color = G_LabelColor
     ''' <summary>
     ''' Takes a one-time copy of G_KOKISTS_FORECOLOR_NORMAL at initialization, not a live link.
@@ -57,7 +58,6 @@ Module ModSPECIAL
     Public G_GRAPH_DRAWCHARPen As Color = Color.FromArgb(100, 100, 100)
 
 
-    Public G_LabelColor As Color = Color.Black
     Public G_PanelBorderCol As Color = Color.FromArgb(127, 127, 127)    '2014/06/25 Panelの境界線の色を変出来る様にした。
 
     '★00006★2013/05/27
