@@ -338,12 +338,12 @@ Module ModVelmeLinEcoAggrigate
         Dim d1000000 As Double
         Dim dRet81 As Double
 
-        ' Keeps two decimals. Math.Round rounds halves to even: 0.125 → 12.5 → 12 → 0.12. Any
+        ' Keeps two decimals. Math.Round rounds halves away from zero: 0.125 → 12.5 → 13 → 0.13. Any
         ' G_RoundOff other than 1 floors, so negatives move down: -0.125 → -0.13.
         d1000000 = wA * 100
         If G_RoundOff = 1 Then
             '四捨五入
-            dRet81 = Math.Round(d1000000) / 100
+            dRet81 = Math.Round(d1000000, MidpointRounding.AwayFromZero) / 100
         Else
             '切り捨て
             dRet81 = Math.Floor(d1000000) / 100
