@@ -214,6 +214,8 @@ Module ModVelmeLinFileECO
         End If
         If intCheckNo < 2 Then
             intRet = 0
+            Loc_DMD_FormerYYYY = -1
+            Loc_DMD_FormerMM = -1
             DoDemandCheckDataFile = intRet
             Exit Function
         End If
