@@ -37,9 +37,11 @@ Module ModVelmeLinFileTEMP
                 End If
             Loop
         Catch myException As Exception
-
+            Logging.KSPWrite_Logging(Logging.G_MyLOGLevelNow, 2, "ERR:ModVelmeLinFileTEMP.DoReadVelmeLinFileTEMP:" & myException.Message)
+            iFileNumLine = -2
+            ModVelmeLinFileECO.G_VelmeLinFileBufCnt = 0
         Finally
-            If (iFileNumLine >= 0) Then objFileReader.Close()
+            If (objFileReader IsNot Nothing) Then objFileReader.Close()
         End Try
 
         Return iFileNumLine
