@@ -218,9 +218,9 @@ Public Class RoundedButton
                 End Using
 
                 ' 境界線描画
-                Using buttonPen = New Pen(ForeColor, 1)
+                Using buttonPen = New Pen(_borderColor, 1)
 
-                    ' The outline uses ForeColor and is 1 pixel wide.
+                    ' The outline uses BorderColor and is 1 pixel wide.
                     .DrawPath(buttonPen, path)
                 End Using
 
