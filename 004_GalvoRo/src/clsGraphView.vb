@@ -227,8 +227,8 @@ Public Class clsGraphView
         Dim DmColor As Color
         Dim YsColor As Color
 
-        Dim aDmPen As Pen
-        Dim aYsPen As Pen
+        Dim aDmPen As Pen = Nothing
+        Dim aYsPen As Pen = Nothing
 
         Dim iXAt1 As Integer = 0            '今秒
         Dim iXAt0 As Integer = 0            '今秒前
@@ -340,6 +340,8 @@ Public Class clsGraphView
             Exit Sub
 
         Catch ex As Exception
+            If aDmPen IsNot Nothing Then aDmPen.Dispose()
+            If aYsPen IsNot Nothing Then aYsPen.Dispose()
             Logging.KSPWrite_Logging(Logging.G_MyLOGLevelNow, 2, "ERR:" & MOD_NAME & ".DrawGraphDMDWatch:" & ex.Message)
         End Try
 
