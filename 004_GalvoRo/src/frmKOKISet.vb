@@ -142,7 +142,7 @@ Public Class FrmKOKISet
                                 Loc_Value(7).ToString("0000") & _
                                 Loc_Value(8).ToString("0000") & _
                                 Loc_Value(9).ToString("00") & _
-                                "00" & _
+                                Loc_Value(10).ToString("00") & _
                                 Loc_Value(11).ToString("0")
 
     End Sub
@@ -228,9 +228,8 @@ Public Class FrmKOKISet
                 mVal = Loc_Value(nCHNO) * 2
                 Loc_txtVAL(nCHNO).Text = mVal.ToString("0")
             Case 9, 10
-                ' These boxes are always shown blank, even after a read, so DoGetScreen reads them
-                ' as 0 into slots 9 and 10 unless a value is typed.
-                Loc_txtVAL(nCHNO).Text = ""
+                ' These boxes show slots 9 and 10, so DoGetScreen reads the shown values back.
+                Loc_txtVAL(nCHNO).Text = Loc_Value(nCHNO).ToString("0")
             Case 11
                 ' Slot 11 is shown on btnKOUGOCTLMode, not in a text box.
                 Call DoDispOnOffInf_Sub(1)
@@ -619,7 +618,7 @@ Public Class FrmKOKISet
                 strMSG = Loc_MSG_END01
                 ToolStripStatusLblMsg.Text = strMSG
                 '読込の場合
-                Call DoSetValueGlobal2Local()
+                Call DoSetValueGlobal2LocalAll()
                 Call DoDispScreen()
             Else
                 ToolStripStatusLblMsg.Text = ""
