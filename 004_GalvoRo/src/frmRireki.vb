@@ -338,6 +338,7 @@ Public Class FrmRireki
                 ToolStripStatusLblMsg.Text = strMSG
             Else
                 '' 最大待ち時間内に2つ目のSTXETXまで到着=＞待ち時間を延長する。
+                Loc_STXETXSeqCnt = intReceived1SeqCnt
                 Loc_WaitRcvorTimeoutCNT = C_WAITRCVORTIMEOUTCNT
                 tmrWaitTimeOut.Interval = C_WAITRCVORTIMEOUT_1STINTERVAL
                 tmrWaitTimeOut.Enabled = True
@@ -355,6 +356,7 @@ Public Class FrmRireki
                     MsgBox(sMsg, MsgBoxStyle.Exclamation, Me.Text)
                 End If
                 ToolStripStatusLblMsg.Text = sMsg
+                G_SendRoutineEnableFlag = 1
                 Call DoControlOnOff(True)
                 Exit Sub
             Else
@@ -467,9 +469,8 @@ Public Class FrmRireki
             End If
         End Try
         If intLineCnt < C_GRID_DUMMY_CNT Then
-            ' With zero data lines this starts at index 0, which clears the grid first and then
-            ' adds 30 blank rows.
-            For IDX As Integer = intLineCnt To C_GRID_DUMMY_CNT
+            ' Blank rows are numbered after the last data line until the grid holds 30 rows.
+            For IDX As Integer = intLineCnt + 1 To C_GRID_DUMMY_CNT
                 Call DoDispDataGridView1Line(DataGridView1, IDX, Loc_BlankLine)
             Next
         End If
