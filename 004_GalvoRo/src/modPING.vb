@@ -17,7 +17,7 @@ Module ModPING
         ' 送信エラー結果をクリア
         G_PingMsg = ""
         ' pingクラスのインスタンスを作成する
-        Dim p As New System.Net.NetworkInformation.Ping()
+        Using p As New System.Net.NetworkInformation.Ping()
         ' pingを実行する
         Dim reply As System.Net.NetworkInformation.PingReply = p.Send(sIP)
         ' 結果を取得する
@@ -39,7 +39,7 @@ Module ModPING
             RetVal = -1 ' エラーend
             G_PingMsg = ("Ping Failure." & reply.Status.ToString())
         End If
-        p.Dispose()
+        End Using
         Return RetVal
     End Function
 
