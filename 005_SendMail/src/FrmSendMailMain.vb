@@ -23,6 +23,7 @@ Public Class FrmSendMailMain
     ''' </summary>
     Dim Loc_BodySub(C_BODYCnt) As String
     Dim Loc_Body As String
+    Dim Loc_BodyReadErr As Boolean = False
     Dim Loc_SIMULATIONCODE As Integer = 0
     Private Const C_ENABLESENDMAIL As Integer = 43
 
@@ -160,6 +161,8 @@ Public Class FrmSendMailMain
                 DoGetParameter = DoGetParameter1(intParCnt, sPar1, sPar2)
             Case 2
                 DoGetParameter = DoGetParameter2(intParCnt, sPar1, sPar2)
+            Case Else
+                DoGetParameter = -1
         End Select
 
     End Function
@@ -218,6 +221,8 @@ Public Class FrmSendMailMain
             DoGetParameter2 = -1
         ElseIf Loc_Subj.Length < 1 Then
             DoGetParameter2 = -1
+        ElseIf Loc_BodyReadErr Then
+            DoGetParameter2 = -1
         Else
             DoGetParameter2 = 0
         End If
@@ -234,8 +239,8 @@ Public Class FrmSendMailMain
 
 
         ' A body shaped like "X:\..." is taken as a file path. The file is read as Shift_JIS, and
-        ' every line gets a trailing CRLF. Loc_Body is cleared first, so the body is empty if the
-        ' read fails.
+        ' every line gets a trailing CRLF. Loc_Body is cleared first, and a failed read marks the
+        ' parameters as invalid.
         If Loc_Body.Substring(1, 1) = ":" And Loc_Body.Substring(2, 1) = "\" Then
             Dim sFile As String = Loc_Body
             Loc_Body = ""
@@ -247,6 +252,7 @@ Public Class FrmSendMailMain
                 Loop
                 fTXTRead.Close()
             Catch ex As Exception
+                Loc_BodyReadErr = True
             End Try
         End If
     End Sub
@@ -329,7 +335,7 @@ Public Class FrmSendMailMain
         message.Body = body
 
         'SMTPサーバーへ接続して送信
-        Dim client = New SmtpClient()
+        Using client = New SmtpClient()
 
         lblMSG.Text = "MailKit:DoSendMailKitTEST (1)........."
 
@@ -366,6 +372,7 @@ Public Class FrmSendMailMain
         lblMSG.Text = "MailKit:DoSendMailKitTEST (3)........."
         client.Send(message)
         client.Disconnect(True)
+        End Using
     End Sub
 
     ''' <summary>
