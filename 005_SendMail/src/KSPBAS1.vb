@@ -1144,11 +1144,11 @@ LABEL_NEXT_TAB:
 
         ' An existing destination is deleted first and the result isn't checked; the copy below
         ' overwrites it anyway.
-        If KSPFileIsExist(sFullPathTo) = 0 Then
-            KSPFileDelete(sFullPathTo)
-        End If
         intWrk = KSPDoMakeCascadeDir2MakeFile(sFullPathTo)
         If intWrk = 0 Then
+            If KSPFileIsExist(sFullPathTo) = 0 Then
+                KSPFileDelete(sFullPathTo)
+            End If
             Try
                 System.IO.File.Copy(sFullPathFr, sFullPathTo, True)
             Catch ex As Exception
@@ -1289,6 +1289,10 @@ LABEL_NEXT_TAB:
                 FileClose(FileID)
 
             Catch ex As Exception
+                Try
+                    FileClose(FileID)
+                Catch
+                End Try
                 intWrk = -11
             End Try
         End If
@@ -1387,6 +1391,10 @@ LABEL_NEXT_TAB:
             FileClose(FileID)
 
         Catch ex As Exception
+            Try
+                FileClose(FileID)
+            Catch
+            End Try
         Finally
         End Try
     End Sub
@@ -1761,7 +1769,7 @@ L1:
             '4で割り切れる年
             If intYear Mod 100 = 0 Then
                 '100で割り切れる年
-                If intYear Mod 2000 = 0 Then
+                If intYear Mod 400 = 0 Then
                     blnRet = True
                 Else
                     blnRet = False
