@@ -67,8 +67,8 @@ Module Logging
                                    "Log1 = MainLog", _
                                    "Log2 = ErrLog", _
                                    "Log3 = CommLog", _
-                                   "Log4 = DebugLog", _
-                                   "Log5 = EventLog", _
+                                   "Log4 = EventLog", _
+                                   "Log5 = DebugLog", _
                                    "", _
                                    "[MainLog]", _
                                    "FileName = MainLog", _
@@ -261,9 +261,8 @@ Module Logging
                 AdmLogs(index).FileName = sBuf.ToString
                 GetPrivateProfileString(AdmLogs(index).IDName, "LogUnit", "K", sBuf, sBuf.Capacity, IniFileFullPath)
                 lFilesize = KSPUnitToNum(sBuf.ToString)
-                ' Unit defaults to K and LogSize to 1. With unit G, a LogSize above 2 overflows
-                ' Integer and throws.
-                AdmLogs(index).Filesize = lFilesize * GetPrivateProfileInt(AdmLogs(index).IDName, "LogSize", 1, IniFileFullPath)
+                ' Unit defaults to K and LogSize to 1. A size past Integer.MaxValue is capped there.
+                AdmLogs(index).Filesize = CInt(Math.Min(CLng(lFilesize) * GetPrivateProfileInt(AdmLogs(index).IDName, "LogSize", 1, IniFileFullPath), Integer.MaxValue))
                 AdmLogs(index).FileGeneration = GetPrivateProfileInt(AdmLogs(index).IDName, "LogGeneration", 1, IniFileFullPath)
                 AdmLogs(index).NowGeneration = GetPrivateProfileInt(AdmLogs(index).IDName, "NowGeneration", 1, IniFileFullPath)
                 If (AdmLogs(index).FileGeneration < AdmLogs(index).NowGeneration) Or (AdmLogs(index).NowGeneration < 1) Then
@@ -340,6 +339,11 @@ Module Logging
         KSPLogManagement(Index)
 
 EndFunc:
+        If Err.Number <> 0 And FileNum <> 0 Then
+            On Error GoTo -1
+            On Error Resume Next
+            FileClose(FileNum)
+        End If
     End Sub
     '---------------------------------------------------------------------------
     '機能:エラーログを記録する                  Dec. 14, 2006
@@ -481,7 +485,7 @@ EndFunc:
                 Case "M"
                     KSPUnitToNum = (2 ^ (10 * 2))
                 Case "G"
-                    KSPUnitToNum = 1072693248
+                    KSPUnitToNum = (2 ^ (10 * 3))
             End Select
         End If
     End Function
@@ -521,8 +525,8 @@ EndFunc:
             Exit Function
         End If
 
-        ' This path has no Loc_MyName & "_" prefix, unlike the one KSPWrite_Logging builds.
-        sStat = My.Application.Info.DirectoryPath & "\" & AdmLogs(LogID).FileName & "-" & CStr(AdmLogs(LogID).NowGeneration) & ".log"
+        ' This path has the same Loc_MyName & "_" prefix as the one KSPWrite_Logging builds.
+        sStat = My.Application.Info.DirectoryPath & "\" & Loc_MyName & "_" & AdmLogs(LogID).FileName & "-" & CStr(AdmLogs(LogID).NowGeneration) & ".log"
 
         DoGetEventLogFName = sStat
     End Function
