@@ -220,7 +220,7 @@ Module ModMailKit
             bodytext.Text = sBody
             message1.Body = bodytext
 
-            Dim mailer1 As SmtpClient = New MailKit.Net.Smtp.SmtpClient()
+            Using mailer1 As SmtpClient = New MailKit.Net.Smtp.SmtpClient()
 
             ' Values outside 0 to 4 connect with no encryption, the same as 0.
             Select Case G_SecureNo
@@ -245,6 +245,7 @@ Module ModMailKit
 
             mailer1.Send(message1)
             mailer1.Disconnect(True)
+            End Using
 
         Catch ex As Exception
             ' Any failure in building, connecting, authenticating or sending returns -1 and leaves
@@ -270,6 +271,7 @@ Module ModMailKit
             Return -1
         End If
         Dim sendCnt As Integer = 0
+        Dim attachStream As System.IO.Stream = Nothing
         Try
             Dim senderMailAddress As String = G_smtpFrom
             Dim message1 = New MimeMessage()
@@ -308,7 +310,8 @@ Module ModMailKit
                     Dim attachment As MimePart = New MimePart(mimeType)
                     ' The file stream has to stay open until Send has written the message, because
                     ' the content is read from it then.
-                    attachment.Content = New MimeContent(System.IO.File.OpenRead(sAttachFilePath), ContentEncoding.Default)
+                    attachStream = System.IO.File.OpenRead(sAttachFilePath)
+                    attachment.Content = New MimeContent(attachStream, ContentEncoding.Default)
                     attachment.ContentDisposition = New ContentDisposition()
                     ' Base64 lets binary file content pass through SMTP unchanged.
                     attachment.ContentTransferEncoding = ContentEncoding.Base64
@@ -322,7 +325,7 @@ Module ModMailKit
                 message1.Body = bodytext
             End If
 
-            Dim mailer1 As SmtpClient = New MailKit.Net.Smtp.SmtpClient()
+            Using mailer1 As SmtpClient = New MailKit.Net.Smtp.SmtpClient()
 
             mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.Auto)
 
@@ -333,10 +336,13 @@ Module ModMailKit
             mailer1.Send(message1)
             ' Disconnect(True) sends QUIT so the server ends the session cleanly.
             mailer1.Disconnect(True)
+            End Using
 
         Catch ex As Exception
             rc = -1
             G_MailProcErrMsg = ex.Message
+        Finally
+            If attachStream IsNot Nothing Then attachStream.Dispose()
         End Try
 
         Return rc
