@@ -189,6 +189,9 @@ Module Logging
         Exit Sub
 
 DefaultHandler:
+        On Error GoTo -1
+        On Error Resume Next
+        If F <> 0 Then FileClose(F)
         Exit Sub
 
     End Sub
@@ -251,9 +254,9 @@ DefaultHandler:
 
                 'ログファイルサイズをINIファイル情報の配列に格納
                 csunit = KSPUnitToNum(udata)
-                ' Example: LogUnit=M and LogSize=5 give 5 * 1048576 = 5242880 bytes. The product
-                ' must fit in Integer, so with G only LogSize=1 fits.
-                AdmLogs(Index).Filesize = csunit * GetPrivateProfileInt(AdmLogs(Index).IDName, "LogSize", 1, number)
+                ' Example: LogUnit=M and LogSize=5 give 5 * 1048576 = 5242880 bytes. A product
+                ' past Integer.MaxValue is capped there.
+                AdmLogs(Index).Filesize = CInt(Math.Min(CLng(csunit) * GetPrivateProfileInt(AdmLogs(Index).IDName, "LogSize", 1, number), Integer.MaxValue))
                 'ログファイルの世代をINIファイル情報の配列に格納
                 AdmLogs(Index).FileGeneration = GetPrivateProfileInt(AdmLogs(Index).IDName, "LogGeneration", 1, number)
                 AdmLogs(Index).NowGeneration = GetPrivateProfileInt(AdmLogs(Index).IDName, "NowGeneration", 1, number)
