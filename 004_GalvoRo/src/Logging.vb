@@ -294,11 +294,11 @@ Module Logging
                 '　ログファイルユニット解析から、最大サイズの計算
                 pbytes = GetPrivateProfileString(AdmLogs(cnt).IDName, "LogUnit", "K", _
                                                   KeyValue, CType(KeyValue.Capacity, UInteger), strFullPath)
-                ' Unit letter times LogSize, e.g. "M" and 2 give 2,097,152 bytes. The product must
-                ' fit in an Integer (at most 2,147,483,647).
+                ' Unit letter times LogSize, e.g. "M" and 2 give 2,097,152 bytes. A product past
+                ' Integer.MaxValue (2,147,483,647) is capped there.
                 iClacBase = KSPUnitToNum(KeyValue.ToString)
-                AdmLogs(cnt).Filesize = iClacBase * _
-                        GetPrivateProfileInt(AdmLogs(cnt).IDName, "LogSize", 1, strFullPath)
+                AdmLogs(cnt).Filesize = CInt(Math.Min(CLng(iClacBase) * _
+                        GetPrivateProfileInt(AdmLogs(cnt).IDName, "LogSize", 1, strFullPath), Integer.MaxValue))
 
                 AdmLogs(cnt).FileGeneration = _
                         GetPrivateProfileInt(AdmLogs(cnt).IDName, "LogGeneration", 1, strFullPath)
@@ -514,8 +514,7 @@ WRITEINIERR:
         ElseIf Unit = "M" Then
             KSPUnitToNum = 1024 * 1024
         ElseIf Unit = "G" Then
-            ' Gives 1,072,693,248. With LogSize 3 or more, the product overflows an Integer.
-            KSPUnitToNum = 1024 * 1024 * 1023
+            KSPUnitToNum = 1024 * 1024 * 1024
         End If
 
     End Function   '****************************************** End KSPUnitToNum.
