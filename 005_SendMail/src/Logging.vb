@@ -392,6 +392,11 @@ EndFunc:
         KSPLogManagement(2)
 
 EndFunc:
+        If Err.Number <> 0 And FileNum <> 0 Then
+            On Error GoTo -1
+            On Error Resume Next
+            FileClose(FileNum)
+        End If
     End Sub
     '
     '機能：ログファイル容量を超える場合、ログテーブル・ファイルを管理する
