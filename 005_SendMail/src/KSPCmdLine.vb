@@ -1,6 +1,6 @@
 Module KSPCmdLine
     ''' <summary>
-    ''' Holds 11 slots (0 to 10), but only slots 0 to 9 are ever filled; slot 0 is the program path.
+    ''' Holds 11 slots (0 to 10); slot 0 is the program path.
     ''' </summary>
     Public KSD_Cmd(KSDC_MaxCmdCnt) As String
     Public KSD_CmdCnt As Integer
@@ -22,8 +22,8 @@ Module KSPCmdLine
         'コマンドラインを取得(System.Environment.GetCommandLineArgs()関数を使用）
         For Each sArg In System.Environment.GetCommandLineArgs
             iIndex = iIndex + 1
-            ' Arguments past the tenth are counted but not stored, so KSD_CmdCnt can exceed 9.
-            If iIndex >= 0 And iIndex < KSDC_MaxCmdCnt Then
+            ' Arguments past the tenth are counted but not stored, so KSD_CmdCnt can exceed 10.
+            If iIndex >= 0 And iIndex <= KSDC_MaxCmdCnt Then
                 KSD_Cmd(iIndex) = sArg
             End If
         Next sArg
