@@ -145,5 +145,13 @@ Namespace SendMailTests
             Assert.Equal("", Res())
             Assert.Empty(smtp.Take())
         End Sub
+
+        <Fact>
+        Public Sub ABodyFileThatCannotBeRead_OrAThirdArgument_EndSilently()
+            Assert.Equal("", Run($"{C_TOKEN} a@x.example ""S,C:\missing\body.txt"""))
+            Assert.Equal("", Run($"{C_TOKEN} a@x.example S b"))
+            Assert.Equal("", Res())
+            Assert.Empty(smtp.Take())
+        End Sub
     End Class
 End Namespace
