@@ -286,9 +286,8 @@ Public Class FrmTempRead
         Dim intTOYM As Integer
         intFROMYM = LocFR_Y * 100 + LocFR_M
         intTOYM = LocTO_Y * 100 + LocTO_M
-        ' Only year and month are compared, so within one month the From day may be later than the
-        ' To day.
-        If intFROMYM > intTOYM Then                                             'Err(FROM>TO)
+        ' Within one month the days are compared as well.
+        If intFROMYM > intTOYM Or (intFROMYM = intTOYM And LocFR_D > LocTO_D) Then 'Err(FROM>TO)
             DoErrMsg1()
             DateTimePicker1.Focus()
             Return -7
@@ -624,8 +623,7 @@ Public Class FrmTempRead
         If LocFR_Y = LocTO_Y And LocFR_M = LocTO_M Then                 'Same Year&MM
             LocDayCount = KSPDaysInMonth(LocFR_Y, LocFR_M)
             ' Within one month the two subtractions leave To day minus From day plus one, so 5 to
-            ' 20 gives 16. DoGetScreen compares only year and month, so a From day later than the
-            ' To day here gives zero or less, and the day bar then shows full at once.
+            ' 20 gives 16.
             LocDayCount = LocDayCount - (LocFR_D - 1)
             LocDayCount = LocDayCount - (KSPDaysInMonth(LocFR_Y, LocFR_M) - LocTO_D)
         Else                                                            'If Different YYYYMM
