@@ -278,9 +278,13 @@ Public Class FrmEcoRead
                 Loc_TO_Y = Loc_TO_Y - 1
             End If
             Loc_TO_D = KSPRetNumberOfDate(Loc_TO_Y, Loc_TO_M)
+            If Loc_LastDayorMonthAutoRecv = C_NIL Then
+                Loc_Y = Loc_TO_Y
+                Loc_M = Loc_TO_M
+            End If
         End If
         ' Mode 1 reads only yesterday, mode 2 the whole previous month, and mode 3 from the 1st of
-        ' the previous month to yesterday. With no mode set, From is the 1st of this month.
+        ' the previous month to yesterday. With no mode set, From is the 1st of To's month.
         Select Case Loc_LastDayorMonthAutoRecv
             Case 1 '前日データ自動取得
                 Text = Text + C_LASTDAY_AUTOREAD_TITLE '←最後に入れる事！（手動で返還後の文字を入力しておくこと)
