@@ -220,6 +220,34 @@ Namespace GalvoRoDataTests
         End Sub
 
         <Fact>
+        Public Sub Analysis_UsageDoubledSinceTheMonthBefore_ShowsAnIncrease()
+            ' the month before last month: each channel stopped for half of every day (48 x 900 s)
+            Dim tPrev As Date = Loc_Day.AddMonths(-1)
+            For d As Integer = 1 To Date.DaysInMonth(tPrev.Year, tPrev.Month)
+                For ch As Integer = 1 To 3
+                    Dim sEco As New Text.StringBuilder(tPrev.AddDays(d - 1).ToString("yy/MM/dd") & vbCrLf)
+                    For s As Integer = 0 To 47
+                        sEco.Append($"{d:00}{vbTab}{s \ 2:00}:{(s Mod 2) * 30:00}{vbTab}{100 * ch:0000}{vbTab}{10 * ch:0000}{vbTab}0900{vbTab}0900{vbCrLf}")
+                    Next
+                    File.WriteAllText(DoMakeVelmeLinFileFullPathECO4Write(tPrev.Year, tPrev.Month, d, ch), sEco.ToString())
+                Next
+            Next
+            G_HaveLicense = 1   ' the analysis is behind the licence check: the test begins behind it
+            Dim sItems As String() = {}
+            Using frm As New FrmAnalyzeEcoData
+                ShowAnswered(frm, Sub(f)
+                                      If f Is frm AndAlso frm.ListBox1.Items.Contains(G_MSG_ANALY_37) Then
+                                          sItems = frm.ListBox1.Items.Cast(Of Object).Select(Function(x) x.ToString()).ToArray()
+                                          f.Close()
+                                      End If
+                                  End Sub)
+            End Using
+            ' 使用変化(前月比): △ = more than the month before
+            Dim iFrom As Integer = Array.IndexOf(sItems, G_MSG_ANALY_31)
+            Assert.Equal({"CH01" & vbTab & "△", "CH02" & vbTab & "△", "CH03" & vbTab & "△"}, sItems.Skip(iFrom + 1).Take(3))
+        End Sub
+
+        <Fact>
         Public Sub DailyReport_DayFromTheCalendar_PreviewOfItsHalfHours()
             Dim bPreview As Boolean = False, bAsked As Boolean = False
             G_HaveLicense = 1   ' the calendar's day is behind the licence check: the test begins behind it

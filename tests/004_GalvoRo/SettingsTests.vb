@@ -118,6 +118,19 @@ Namespace GalvoRoSettingsTests
         End Sub
 
         <Fact>
+        Public Sub BaseSettings_ALongNumber_IsRefusedWithTheMessage()
+            Dim iKOKI As Integer = G_KOKISUU00
+            Dim fb As New FrmBaseInfSet
+            RunScreen(fb, Sub()
+                              fb.txtNumKOKI.Text = "99999999999"
+                              fb.btnOK.PerformClick()
+                              fb.Close()
+                          End Sub)
+            Assert.Equal({"正しい子機数を入れてください。"}, Loc_Msgs)
+            Assert.Equal(iKOKI, G_KOKISUU00)
+        End Sub
+
+        <Fact>
         Public Sub ComPortLanAndLinkChoice_SavedAndReadAtStart_PingAnswers()
             Dim fc As New FrmCOMMPORTSet
             RunScreen(fc, Sub()
