@@ -64,13 +64,13 @@ Module ModVelmeLinFileECO
     'DMD ファイル読み込み
     Private Loc_DMD_FormerCheckType As Integer = -1
     ''' <summary>
-    ''' Shared by DoReadVelmeLinFileDMD and DoDemandCheckDataFile. Either one skips a month the other
-    ''' has just handled.
+    ''' Shared by DoReadVelmeLinFileDMD and DoDemandCheckDataFile. A read skips the month last read or
+    ''' last checked in full without fault; a check skips only the same month and check type.
     ''' </summary>
     Private Loc_DMD_FormerYYYY As Integer = -1
     Private Loc_DMD_FormerMM As Integer = -1
     ''' <summary>
-    ''' Returns 9999 for the same year and month as the last call, 0 when the file is missing, -2
+    ''' Returns 9999 for the month the cache above holds, 0 when the file is missing, -2
     ''' when it cannot be opened, and otherwise the number of non-comment lines of 8 or more
     ''' characters. An exception while reading ends the loop with the count so far.
     ''' </summary>
@@ -83,6 +83,7 @@ Module ModVelmeLinFileECO
         ' the month changes or DoDemandCheckDataFile is forced.
         Loc_DMD_FormerYYYY = intYear
         Loc_DMD_FormerMM = intMonth
+        Loc_DMD_FormerCheckType = -1
 
 
         Dim r As System.IO.StreamReader
@@ -219,6 +220,7 @@ Module ModVelmeLinFileECO
             DoDemandCheckDataFile = intRet
             Exit Function
         End If
+        Loc_DMD_FormerYYYY = -1
         G_DMD_dblMinDM = 999999
         G_DMD_dblMinYS = 999999
         ' Unlike the declarations, the maximum starts at 0 here, so a line whose two values sum to
@@ -396,6 +398,7 @@ Module ModVelmeLinFileECO
                 Exit Function
             End If
         Next intDay
+        Loc_DMD_FormerYYYY = intYear
         DoDemandCheckDataFile = intResult
     End Function
 
