@@ -44,8 +44,8 @@ Module ModVelmeLinCALC
         If Not G_RoundOff = 1 Then
             RtnD = Math.Floor(wA2) / 100
         Else
-            ' Math.Round rounds halves to even, so 12.5 becomes 12 and 0.125 gives 0.12.
-            RtnD = Math.Round(wA2) / 100
+            ' Halves round away from zero, so 12.5 becomes 13 and 0.125 gives 0.13.
+            RtnD = Math.Round(wA2, MidpointRounding.AwayFromZero) / 100
         End If
         DoCalcRound = RtnD
     End Function
