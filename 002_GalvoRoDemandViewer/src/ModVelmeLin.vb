@@ -2917,7 +2917,7 @@ L1:
         wB = wA * 100
 
         If G_RoundOff = 1 Then
-            DoCalcRound = Math.Round(wB) / 100
+            DoCalcRound = Math.Round(wB, MidpointRounding.AwayFromZero) / 100
         Else
             DoCalcRound = Math.Floor(wB) / 100
         End If
