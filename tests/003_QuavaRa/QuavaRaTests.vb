@@ -416,6 +416,30 @@ Namespace QuavaRaTests
             End Using
         End Sub
 
+        <Fact>
+        Public Sub ControlTimeOffset_LargerThanTheStopTime_EndsTheStopAtZero()
+            ' control 600 s, stop 300 s, usage 900 s: +1200 s moves control up to 1800 - usage
+            G_EcoSeigyoTimeADJUST(2) = 1200
+            Dim iCtl = 600, iStop = 300, iUse = 0
+            DoAdjVal(iCtl, iStop, iUse, 0, 2)
+            G_EcoSeigyoTimeADJUST(2) = 0
+            Assert.Equal("900 0 900", iCtl & " " & iStop & " " & iUse)
+        End Sub
+
+        <Fact>
+        Public Sub TenLocations_ThePickerShowsThem_AndTheTenthStaysCurrent()
+            Setup()
+            MakeFile("FOLDER.INI", "[SYSTEM]" & vbCrLf & "CURRENTFOLDERNO=10" & vbCrLf & "[FOLDER]" & vbCrLf &
+                     String.Concat(Enumerable.Range(1, 10).Select(Function(i) $"IP{i:00}=127.0.0.{i}{vbCrLf}PORT{i:00}=50000{vbCrLf}NAME{i:00}=L{i}{vbCrLf}")))
+            DoDataPath_ReadInf_CurrentGRP()
+            Dim sCurrent = G_CurrentGRPNo & " " & DoMultiGRP_RetLocName(G_CurrentGRPNo)
+            Using f As New FrmSelectGRP
+                f.Show()
+                Assert.Equal("10 L10 10", sCurrent & " " & f.Controls.OfType(Of Button).Count(Function(b) b.Visible))
+            End Using
+            G_CurrentGRPNo = 0 : G_FolderInfNum = 0
+        End Sub
+
         <Theory>
         <InlineData(5000, 0)>
         <InlineData(5004, 0)>
