@@ -1467,6 +1467,7 @@ Partial Public Class ClsGlaphView
                 If iGlaphA < ataiY2(t) Then
                     iGlaphA = ataiY2(t)
                 End If
+                If GraphType = 4 AndAlso iGlaphA < ataiY3(t) Then iGlaphA = ataiY3(t)
                 ' The day view also draws the second half-hour, so those values have to fit on the
                 ' scale.
                 If GraphType = 0 Then '日別データのとき
@@ -1796,7 +1797,7 @@ Partial Public Class ClsGlaphView
                 If iGlaphA < ataiY2(t) Then
                     iGlaphA = ataiY2(t)
                 End If
-                If GraphType = 0 Then
+                If GraphType = 0 Or GraphType = 4 Then
                     If iGlaphA < ataiY3(t) Then
                         iGlaphA = ataiY3(t)
                     End If
