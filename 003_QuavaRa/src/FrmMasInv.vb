@@ -33,12 +33,13 @@ Public Class FrmMasInv
         ' A zero or unreadable voltage or power factor is rejected and the globals stay unchanged.
         If LocV = 0 Or CDbl(LocP) = 0 Then
             MsgBox("数値を入力してください", vbExclamation, Me.Text)
+            Exit Sub
         Else
             G_VoH = LocV
             G_PowerRate = CDbl(LocP)
             DoSetInv()
         End If
-        ' Runs on both branches, so the dialog closes even after the warning.
+        ' Runs only after the values were accepted, so the dialog stays open after the warning.
         Me.Close()
     End Sub
 
