@@ -182,7 +182,7 @@ DoExit:
         Else
             Loc_GroupName(LocGrpNo) = ""
             For Cnt = 1 To 99
-                bufCh(LocGrpNo, Cnt) = 0
+                Loc_GroupCh(LocGrpNo, Cnt) = 0
             Next Cnt
             bufChCnt = 0
             ' Later groups move up one slot, e.g. deleting group 3 of 5 makes groups 4 and 5 into
@@ -193,6 +193,10 @@ DoExit:
                     Loc_GroupCh(Cnt, CntIN) = Loc_GroupCh(Cnt + 1, CntIN)
                 Next CntIN
             Next Cnt
+            Loc_GroupName(99) = ""
+            For CntIN = 1 To 99
+                Loc_GroupCh(99, CntIN) = 0
+            Next CntIN
             ' Recomputes LocNewGrpNo and resets the selection to the new-entry item.
             DoInitList()
             Call DoDispTreeView()
@@ -215,7 +219,7 @@ DoExit:
             Next Cnt
         End If
 
-        If Loc_GroupName(LocGrpNo) <> Mtxt Then
+        If Mtxt <> "" And Loc_GroupName(LocGrpNo) <> Mtxt Then
             Loc_GroupName(LocGrpNo) = Mtxt
         End If
 
