@@ -93,6 +93,10 @@ Public Class FrmLANSet
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
         If DoGetScreenData() <> 0 Then Exit Sub
+        If Loc_PortNo < 1 Or Loc_PortNo > 65535 Then
+            txtPortNo.Focus()
+            Exit Sub
+        End If
 
         G_IP00 = Loc_IP
         G_PORT00 = Loc_PortNo
