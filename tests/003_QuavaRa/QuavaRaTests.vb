@@ -270,6 +270,33 @@ Namespace QuavaRaTests
         End Sub
 
         <Fact>
+        Public Sub InvSettings_AnEmptyVoltage_IsRefusedAndNotSaved()
+            Setup()
+            Dim dVo = G_VoH
+            Using dlg As New DialogDriver, f As New FrmMasInv
+                f.Show() : f.txtVo.Text = "" : f.txtPowRate.Text = "0.9" : f.CmdSubmit.PerformClick()
+                Assert.Equal({"数値を入力してください"}, dlg.Messages)
+            End Using
+            DoInitInv()
+            Assert.Equal(dVo, G_VoH)
+        End Sub
+
+        <Fact>
+        Public Sub GroupMaster_NameBoxLeftEmpty_KeepsTheGroupAndTheLaterOnes()
+            Setup()
+            G_ChName(1) = "A" : G_ChName(2) = "B"
+            G_GroupName(1) = "A棟" : G_GroupCh(1, 1) = 1 : G_GroupName(2) = "B棟" : G_GroupCh(2, 1) = 2
+            DoSetGroupName(1) : DoSetGroupCh(1, 1) : DoSetGroupName(2) : DoSetGroupCh(2, 1)
+            Using f As New FrmMasGroup
+                f.Show() : f.ComboGroup.SelectedIndex = 1 : f.txtGroupName.Text = "" : f.CmdSubmit.PerformClick()
+            End Using
+            Using f As New FrmMasGroup
+                f.Show()
+                Assert.Equal("A棟 3", G_GroupName(1) & " " & f.ComboGroup.Items.Count)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub LinkSettings_AreRead_AndLicenceRegistrationStaysInForce()
             Dim sDir = Setup()
             Using f As New FrmLANSet
