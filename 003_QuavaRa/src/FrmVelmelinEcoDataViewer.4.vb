@@ -441,13 +441,13 @@ Partial Public Class FrmVelmelinEcoDataViewer
     Public Sub DoDispSendRecvText(sMsg1 As String)
         Dim strDisp As String
         Dim i As Long
-        Dim chAscii As Byte
+        Dim chAscii As Integer
         Dim Loc_sMsg As String
 
         strDisp = ""
 
         For i = 1 To sMsg1.Length
-            chAscii = Asc(Mid(sMsg1, i, 1))
+            chAscii = AscW(Mid(sMsg1, i, 1))
             ' Control characters are shown as hex in angle brackets, so a framed "A" displays as
             ' "<2>A<3>".
             If chAscii < 32 Then
