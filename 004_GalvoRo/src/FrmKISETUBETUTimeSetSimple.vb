@@ -42,8 +42,7 @@ Public Class FrmKISETUBETUTimeSetSimple
         'CH数分ループ
         For i = 1 To G_NumKOKI
 
-            ' Unchecked channels are rebuilt too, from whatever the local arrays still hold for
-            ' them.
+            ' Only checked channels are stored below; unchecked ones keep their time bands.
             w_STR = ""
             For w_kido = 1 To 4
 
@@ -62,7 +61,7 @@ Public Class FrmKISETUBETUTimeSetSimple
             ' Each channel gets 4 x 8 x 4 = 128 characters: the same 32-character block of eight
             ' HHMM pairs (slot 1 start, slot 1 end, … slot 4 end) written four times. For example,
             ' slot 1 set to 08:00–17:59 gives a block starting "08001759".
-            G_KISETUJIKANTAI(i) = w_STR
+            If Loc_CHNoCheck(i) > 0 Then G_KISETUJIKANTAI(i) = w_STR
 
         Next
 
