@@ -218,9 +218,11 @@ Public Class FrmOYAKILOGCLEAR
             If G_ProtocolResult.DoIsVelmeLinRecvTimeOut Then
                 txtBlinkMsg.Text = ""
                 txtBlinkMsg.Visible = False
-                ' On a receive timeout during a clear, the write-failure message is shown and the form closes.
+                ' On a receive timeout during a clear, the write-failure message is shown, sending
+                ' resumes and the form closes.
                 If Loc_WritPageNo > 0 Then
                     Loc_WritPageNo = 0
+                    G_SendRoutineEnableFlag = 1
                     MsgBox(Loc_MSG_END02, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, Me.Text)
                     Me.Close()
                     Exit Sub
