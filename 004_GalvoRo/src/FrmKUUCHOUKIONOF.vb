@@ -133,12 +133,11 @@ Public Class FrmKUUCHOUKIONOF
             Loc_lblCHNO(i).Text = "CH" & intChNo.ToString("00")
         Next
 
-        ' The buttons are repainted only when the stored string is exactly 8 characters long.
-        If Loc_KUUCHOUKICTL(Loc_PageNo).Length = C_BUTTON_ONOFF_CNT Then
-            For i = 1 To C_BUTTON_ONOFF_CNT
-                DoDispPageOnOffInf_Sub(i)
-            Next
-        End If
+        ' The buttons are always repainted from Loc_CurrentPageOnOff, which holds all OFF when the
+        ' stored string is shorter than 8 characters.
+        For i = 1 To C_BUTTON_ONOFF_CNT
+            DoDispPageOnOffInf_Sub(i)
+        Next
     End Sub
 
     Private Sub DoDispPageOnOffInf_Sub(intButtonNo As Integer)
