@@ -124,19 +124,12 @@ Public Class FrmKEIHOUCTLOnOF
             Loc_lblCHNO(i).Text = strCHNO
         Next
 
-        Dim strPageCtl As String
-
-        strPageCtl = Loc_KEIHOUCTL(Loc_PageNo)
-        ' Channel labels are always updated, but the buttons are redrawn only when the string is
-        ' exactly 24 characters long. Otherwise they keep their previous look.
-        If strPageCtl.Length <> C_BUTTON_ONOFF_CNT Then
-            Exit Sub    '今の所何もしない
-        Else
-            '各ボタンの表示処理
-            For i = 1 To C_BUTTON_ONOFF_CNT
-                DoDispPageOnOffInf_Sub(i)
-            Next
-        End If
+        ' The buttons are always redrawn from Loc_CurrentPageOnOff, which holds all OFF when the
+        ' string is shorter than 24 characters.
+        '各ボタンの表示処理
+        For i = 1 To C_BUTTON_ONOFF_CNT
+            DoDispPageOnOffInf_Sub(i)
+        Next
     End Sub
 
     Private Sub DoDispPageOnOffInf_Sub(ByVal intButtonNo As Integer)
