@@ -84,11 +84,16 @@ Public Class FrmAlarmOptionSet
         Loc_GENKAIKW = Val(txtGENKAIKW.Text.Trim())
 
         ' Val reads only the leading number, so "12abc" gives 12 (a blank box is refused above).
-        ' CInt then rounds to even, so 2.5 gives 2.
-        Loc_CHUUIEXEMM = CInt(Val(txtCHUUIEXEMM.Text.Trim()))
-        Loc_KEIKAIEXEMM = CInt(Val(txtKEIKAIEXEMM.Text.Trim()))
-        Loc_GENKAISTOPMM = CInt(Val(txtGENKAISTOPMM.Text.Trim()))
-        Loc_KEIHOUENDMM = CInt(Val(txtKEIHOUENDMM.Text.Trim()))
+        ' CInt then rounds to even, so 2.5 gives 2; a value past the Integer range is refused.
+        Try
+            Loc_CHUUIEXEMM = CInt(Val(txtCHUUIEXEMM.Text.Trim()))
+            Loc_KEIKAIEXEMM = CInt(Val(txtKEIKAIEXEMM.Text.Trim()))
+            Loc_GENKAISTOPMM = CInt(Val(txtGENKAISTOPMM.Text.Trim()))
+            Loc_KEIHOUENDMM = CInt(Val(txtKEIHOUENDMM.Text.Trim()))
+        Catch ex As OverflowException
+            Call DoDispErrBox1()
+            Return -1
+        End Try
 
         Return 0
     End Function
