@@ -216,6 +216,30 @@ Namespace GalvoRoControlTests
             Assert.Empty(Loc_Msgs)
         End Sub
 
+        ''' <summary>The simple seasonal screens set the ticked channels only: CH02, unticked, keeps its settings.</summary>
+        <Fact>
+        Public Sub SimpleSeasonalScreens_UntickedChannel_KeepsItsSettings()
+            Connect()
+            G_KISETUBETUCTL(2) = StrDup(64, "5"c)
+            Dim sBands As String = Nothing
+            Using f As New FrmKISETUBETUControlSimple
+                f.Show()
+                PumpUntil(Function() Not f.tmrOneTime.Enabled, 3000)
+                f.CheckedListBox1.SetItemChecked(1, False)
+                f.btnOK.PerformClick()
+            End Using
+            Using f As New FrmKISETUBETUTimeSetSimple
+                f.Show()
+                PumpUntil(Function() Not f.tmrOneTime.Enabled, 3000)
+                sBands = G_KISETUJIKANTAI(2)   ' as read from the settings file
+                f.CheckedListBox1.SetItemChecked(1, False)
+                f.btnOK.PerformClick()
+            End Using
+            Assert.Equal(String.Concat(Enumerable.Repeat("10", 32)), G_KISETUBETUCTL(1))
+            Assert.Equal({StrDup(64, "5"c), sBands}, {G_KISETUBETUCTL(2), G_KISETUJIKANTAI(2)})
+            Assert.Empty(Loc_Msgs)
+        End Sub
+
         <Fact>
         Public Sub WeekdayRunAndData_AlarmConditions_ReadChangeWriteReadBack()
             Connect()
@@ -373,6 +397,31 @@ Namespace GalvoRoControlTests
             End Using
             DoSetQueueVelmeLinCMDREQ_CheckMax(DoMakeCMD_GETRIREKI(1, 1))
             Assert.True(PumpUntil(Function() G_ProtocolResult.intVelmeLinNGFlag = 1, 5000))
+        End Sub
+
+        ''' <summary>A number past the Integer range typed into a setting is refused with the error box.</summary>
+        <Fact>
+        Public Sub NumberPastTheIntegerRange_IsRefusedWithTheErrorBox()
+            Connect()
+            Dim refused = Sub(f As Form, txt As TextBox, btn As Button)
+                              f.Show()
+                              txt.Text = "3000000000"
+                              btn.PerformClick()
+                              Assert.Equal({f.Text}, Loc_Msgs)
+                              Assert.True(f.Visible)
+                              Loc_Msgs.Clear()
+                          End Sub
+            Using f As New FrmOYAKINOKOKISet
+                refused(f, f.txtONDOTUKIKOKI, f.btnOK)
+            End Using
+            Using f As New FrmPULSECONST
+                refused(f, f.txtCYCLETIME, f.btnOK)
+            End Using
+            Using f As New FrmAlarmOptionSet
+                f.Show()
+                Assert.True(Exchange(f.btnGetNewVal, f.tmrWaitTimeOut))   ' the other boxes filled
+                refused(f, f.txtKEIHOUENDMM, f.btnOK)
+            End Using
         End Sub
 
         <Fact>
