@@ -182,7 +182,7 @@ DoExit:
         Else
             Loc_GroupName(LocGrpNo) = ""
             For Cnt = 1 To 99
-                bufCh(LocGrpNo, Cnt) = 0
+                Loc_GroupCh(LocGrpNo, Cnt) = 0
             Next Cnt
             bufChCnt = 0
             ' Later groups move up one slot, e.g. deleting group 3 of 5 makes groups 4 and 5 into
@@ -193,6 +193,10 @@ DoExit:
                     Loc_GroupCh(Cnt, CntIN) = Loc_GroupCh(Cnt + 1, CntIN)
                 Next CntIN
             Next Cnt
+            Loc_GroupName(99) = ""
+            For CntIN = 1 To 99
+                Loc_GroupCh(99, CntIN) = 0
+            Next CntIN
             ' Recomputes LocNewGrpNo and resets the selection to the new-entry item.
             DoInitList()
             Call DoDispTreeView()
@@ -215,7 +219,7 @@ DoExit:
             Next Cnt
         End If
 
-        If Loc_GroupName(LocGrpNo) <> Mtxt Then
+        If Mtxt <> "" And Loc_GroupName(LocGrpNo) <> Mtxt Then
             Loc_GroupName(LocGrpNo) = Mtxt
         End If
 
@@ -311,13 +315,13 @@ DoExit:
 
             GCnt = 1
             Do While (1)
-                ' Group names come from G_GroupName, so unsaved names are not shown, while the
-                ' channels come from Loc_GroupCh.
-                If G_GroupName(GCnt) = "" Then
+                ' Group names come from Loc_GroupName and the channels from Loc_GroupCh, so both
+                ' follow the working copy.
+                If Loc_GroupName(GCnt) = "" Then
                     Exit Do
                 Else
                     strGCH = GCnt.ToString("00") & ":"
-                    strwk = strGCH & G_GroupName(GCnt)
+                    strwk = strGCH & Loc_GroupName(GCnt)
                     RootNode.Nodes.Add(strwk)
                     Dim intCountIn As Integer = GCnt
                     ' Index GCnt - 1 holds because group nodes are added one per GCnt from 1 and

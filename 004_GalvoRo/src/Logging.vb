@@ -119,8 +119,8 @@ Module Logging
     Private Const sLogIni4 As String = "Log1 = MainLog"
     Private Const sLogIni5 As String = "Log2 = ErrLog"
     Private Const sLogIni6 As String = "Log3 = CommLog"
-    Private Const sLogIni7 As String = "Log4 = DebugLog"
-    Private Const sLogIni8 As String = "Log5 = EventLog"
+    Private Const sLogIni7 As String = "Log4 = EventLog"
+    Private Const sLogIni8 As String = "Log5 = DebugLog"
     Private Const sLogIni9 As String = ""
 
     Private Const sLogIni10 As String = "[MainLog]"
@@ -294,11 +294,11 @@ Module Logging
                 '　ログファイルユニット解析から、最大サイズの計算
                 pbytes = GetPrivateProfileString(AdmLogs(cnt).IDName, "LogUnit", "K", _
                                                   KeyValue, CType(KeyValue.Capacity, UInteger), strFullPath)
-                ' Unit letter times LogSize, e.g. "M" and 2 give 2,097,152 bytes. The product must
-                ' fit in an Integer (at most 2,147,483,647).
+                ' Unit letter times LogSize, e.g. "M" and 2 give 2,097,152 bytes. A product past
+                ' Integer.MaxValue (2,147,483,647) is capped there.
                 iClacBase = KSPUnitToNum(KeyValue.ToString)
-                AdmLogs(cnt).Filesize = iClacBase * _
-                        GetPrivateProfileInt(AdmLogs(cnt).IDName, "LogSize", 1, strFullPath)
+                AdmLogs(cnt).Filesize = CInt(Math.Min(CLng(iClacBase) * _
+                        GetPrivateProfileInt(AdmLogs(cnt).IDName, "LogSize", 1, strFullPath), Integer.MaxValue))
 
                 AdmLogs(cnt).FileGeneration = _
                         GetPrivateProfileInt(AdmLogs(cnt).IDName, "LogGeneration", 1, strFullPath)
@@ -371,6 +371,9 @@ Module Logging
 
 
 KSPWRITERR:
+        On Error GoTo -1
+        On Error Resume Next
+        If iFile <> 0 Then FileClose(iFile)
         On Error GoTo 0
     End Sub   '********** End KSPWrite_Logging.
 
@@ -417,6 +420,9 @@ KSPWRITERR:
 
 
 KSPWRITERR:
+        On Error GoTo -1
+        On Error Resume Next
+        If iFile <> 0 Then FileClose(iFile)
         On Error GoTo 0
     End Sub
 
@@ -508,8 +514,7 @@ WRITEINIERR:
         ElseIf Unit = "M" Then
             KSPUnitToNum = 1024 * 1024
         ElseIf Unit = "G" Then
-            ' Gives 1,072,693,248. With LogSize 3 or more, the product overflows an Integer.
-            KSPUnitToNum = 1024 * 1024 * 1023
+            KSPUnitToNum = 1024 * 1024 * 1024
         End If
 
     End Function   '****************************************** End KSPUnitToNum.
@@ -533,9 +538,10 @@ WRITEINIERR:
             Return sReturnFName
         End If
 
-        ' Built as "<dir>\<FileName>-<NowGeneration>.log", with no Loc_MyName prefix.
+        ' Built as "<dir>\<Loc_MyName>_<FileName>-<NowGeneration>.log".
         sReturnFName = _
             My.Application.Info.DirectoryPath & "\" & _
+            Loc_MyName & "_" & _
             AdmLogs(intLogID).FileName & "-" & CStr(AdmLogs(intLogID).NowGeneration) & ".log"
 
         Return sReturnFName

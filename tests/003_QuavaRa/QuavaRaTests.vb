@@ -270,6 +270,33 @@ Namespace QuavaRaTests
         End Sub
 
         <Fact>
+        Public Sub InvSettings_AnEmptyVoltage_IsRefusedAndNotSaved()
+            Setup()
+            Dim dVo = G_VoH
+            Using dlg As New DialogDriver, f As New FrmMasInv
+                f.Show() : f.txtVo.Text = "" : f.txtPowRate.Text = "0.9" : f.CmdSubmit.PerformClick()
+                Assert.Equal({"数値を入力してください"}, dlg.Messages)
+            End Using
+            DoInitInv()
+            Assert.Equal(dVo, G_VoH)
+        End Sub
+
+        <Fact>
+        Public Sub GroupMaster_NameBoxLeftEmpty_KeepsTheGroupAndTheLaterOnes()
+            Setup()
+            G_ChName(1) = "A" : G_ChName(2) = "B"
+            G_GroupName(1) = "A棟" : G_GroupCh(1, 1) = 1 : G_GroupName(2) = "B棟" : G_GroupCh(2, 1) = 2
+            DoSetGroupName(1) : DoSetGroupCh(1, 1) : DoSetGroupName(2) : DoSetGroupCh(2, 1)
+            Using f As New FrmMasGroup
+                f.Show() : f.ComboGroup.SelectedIndex = 1 : f.txtGroupName.Text = "" : f.CmdSubmit.PerformClick()
+            End Using
+            Using f As New FrmMasGroup
+                f.Show()
+                Assert.Equal("A棟 3", G_GroupName(1) & " " & f.ComboGroup.Items.Count)
+            End Using
+        End Sub
+
+        <Fact>
         Public Sub LinkSettings_AreRead_AndLicenceRegistrationStaysInForce()
             Dim sDir = Setup()
             Using f As New FrmLANSet
@@ -414,6 +441,30 @@ Namespace QuavaRaTests
                 Invoke(fr, "BtnDateSelect_Click", Nothing, EventArgs.Empty)
                 Assert.Equal("10:00 8:00 13.38 / 12:00 9:36 16.06", sBefore & " / " & G_EcoSeigyoTime(2, 12, 1, 0, 1) & " " & fr.lblSeigyoTime.Text & " " & fr.lblSeigyoVal.Text)
             End Using
+        End Sub
+
+        <Fact>
+        Public Sub ControlTimeOffset_LargerThanTheStopTime_EndsTheStopAtZero()
+            ' control 600 s, stop 300 s, usage 900 s: +1200 s moves control up to 1800 - usage
+            G_EcoSeigyoTimeADJUST(2) = 1200
+            Dim iCtl = 600, iStop = 300, iUse = 0
+            DoAdjVal(iCtl, iStop, iUse, 0, 2)
+            G_EcoSeigyoTimeADJUST(2) = 0
+            Assert.Equal("900 0 900", iCtl & " " & iStop & " " & iUse)
+        End Sub
+
+        <Fact>
+        Public Sub TenLocations_ThePickerShowsThem_AndTheTenthStaysCurrent()
+            Setup()
+            MakeFile("FOLDER.INI", "[SYSTEM]" & vbCrLf & "CURRENTFOLDERNO=10" & vbCrLf & "[FOLDER]" & vbCrLf &
+                     String.Concat(Enumerable.Range(1, 10).Select(Function(i) $"IP{i:00}=127.0.0.{i}{vbCrLf}PORT{i:00}=50000{vbCrLf}NAME{i:00}=L{i}{vbCrLf}")))
+            DoDataPath_ReadInf_CurrentGRP()
+            Dim sCurrent = G_CurrentGRPNo & " " & DoMultiGRP_RetLocName(G_CurrentGRPNo)
+            Using f As New FrmSelectGRP
+                f.Show()
+                Assert.Equal("10 L10 10", sCurrent & " " & f.Controls.OfType(Of Button).Count(Function(b) b.Visible))
+            End Using
+            G_CurrentGRPNo = 0 : G_FolderInfNum = 0
         End Sub
 
         <Theory>
