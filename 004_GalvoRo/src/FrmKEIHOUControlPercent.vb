@@ -403,10 +403,6 @@ Public Class FrmKEIHOUControlPercent
         tmrWaitTimeOut.Interval = C_WAITRCVORTIMEOUT_1STINTERVAL
         tmrWaitTimeOut.Enabled = True
 
-        ' Controls stay disabled while the write is still running. The timer enables them after
-        ' the last page.
-        Call DoControlOnOff(False)
-
     End Sub
 
     Private Sub btnGetNewVal_Click(sender As Object, e As EventArgs) Handles btnGetNewVal.Click
