@@ -170,7 +170,7 @@ Public Class FrmGetDataParaSet
     Private Sub btnSetBack_Click(sender As System.Object, e As System.EventArgs) Handles btnSetBack.Click
         ' 80 is the stored form of the 8-second default. Retries and maximum skips both default to
         ' 0. Only the boxes change here; the globals change when OK is pressed.
-        txtRcvTimeOut.Text = (80 \ 10).ToString
+        txtRcvTimeOut.Text = "8"
         txtRetryUntilSkip.Text = "0"              'データ受信でのエラー時リトライ回数(スキップまで)
         txtSkipMaxCnt.Text = "0"             '〃の回数のMAXｶｳﾝﾀ
     End Sub
