@@ -309,7 +309,7 @@ Public Class FrmPrintEcoExcel
         Call DoRefreshDISP()
         ' The status refresh timer is stopped only after the final repaint.
         tmrDISP.Enabled = False
-        If SelRadio = 1 OrElse Val(Mid(ListBox1.SelectedItem, 1, 2)) <> 0 Then MsgBox(Loc_EndMsg, MsgBoxStyle.Information, Me.Text)
+        If G_ShiteiNo <> 0 Then MsgBox(Loc_EndMsg, MsgBoxStyle.Information, Me.Text)
 
     End Sub
 
