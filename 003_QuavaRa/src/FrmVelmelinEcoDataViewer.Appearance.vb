@@ -146,11 +146,11 @@ Partial Public Class FrmVelmelinEcoDataViewer
         Using b As New SolidBrush(fc)
             'TabItemの枠の中央に文字を描画する
             Using sf As New StringFormat()
-            sf.Alignment = StringAlignment.Center
-            sf.LineAlignment = StringAlignment.Center
-            ' Centre alignment in both directions against e.Bounds keeps the caption in the middle
-            ' of the tab rectangle.
-            e.Graphics.DrawString(tp.Text, e.Font, b, e.Bounds, sf)
+                sf.Alignment = StringAlignment.Center
+                sf.LineAlignment = StringAlignment.Center
+                ' Centre alignment in both directions against e.Bounds keeps the caption in the middle
+                ' of the tab rectangle.
+                e.Graphics.DrawString(tp.Text, e.Font, b, e.Bounds, sf)
             End Using
         End Using
     End Sub

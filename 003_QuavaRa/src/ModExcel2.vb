@@ -59,61 +59,61 @@ Module ModExcel2
         filePath = G_TemplateDir & G_ExlFileTemperature(ScreenID) & ".xls"
 
         Try
-        app = New Excel.Application()
-        app.Visible = False
-        ' With alerts off, SaveAs does not prompt, so an existing report of the same name is
-        ' overwritten.
-        app.DisplayAlerts = False
-        books = app.Workbooks
-        obook = books.Open(filePath)
-        mySheets = obook.Worksheets
-        sheet = mySheets(1)
-        sheet.Name = "温度一覧"
+            app = New Excel.Application()
+            app.Visible = False
+            ' With alerts off, SaveAs does not prompt, so an existing report of the same name is
+            ' overwritten.
+            app.DisplayAlerts = False
+            books = app.Workbooks
+            obook = books.Open(filePath)
+            mySheets = obook.Worksheets
+            sheet = mySheets(1)
+            sheet.Name = "温度一覧"
 
-        ' For channel 5 the name ends in yyyymmdd & "_CH05.xls".
-        Fname = G_OutputDir & G_ExlFileTemperature(ScreenID) & ( _
-                       yy.ToString("0000") & mm.ToString("00") & dd.ToString("00") & "_CH" & G_ShiteiNo.ToString("00") & ".xls")
+            ' For channel 5 the name ends in yyyymmdd & "_CH05.xls".
+            Fname = G_OutputDir & G_ExlFileTemperature(ScreenID) & ( _
+                           yy.ToString("0000") & mm.ToString("00") & dd.ToString("00") & "_CH" & G_ShiteiNo.ToString("00") & ".xls")
 
-        ' 48 rows by 6 columns, which exactly matches A3:F50 (sheet rows 3 to 50, columns A to F).
-        Dim Data(47, 5) As Object
-        ' The leading apostrophe makes Excel store the date and time as text instead of converting
-        ' them.
-        str2 = "'"
-        Dim tMin As Integer = 0
-        Dim tSec As Integer = 0
-        str1 = Format(yy, "0000") & "/" & Format(mm, "00") & "/" & Format(dd, "00")
-        ' Row j is labelled (j \ 2) & ":" & (00 or 30). For example, j = 3 gives "01:30" and j =
-        ' 47 gives "23:30".
-        For j = 0 To 47
-            s = Format(tMin, "00") & ":" & Format(tSec, "00")
-            If tSec = 0 Then
-                tSec = 30
-            Else
-                tSec = 0
-                tMin += 1
-            End If
-            i = 0
-            Data(j, i) = str2 & str1
-            i += 1
-            Data(j, i) = str2 & s
-            i += 1
-            For xx = 1 To 4
-                Data(j, i) = Format(G_EcoTempData1CH(j, xx), "")
+            ' 48 rows by 6 columns, which exactly matches A3:F50 (sheet rows 3 to 50, columns A to F).
+            Dim Data(47, 5) As Object
+            ' The leading apostrophe makes Excel store the date and time as text instead of converting
+            ' them.
+            str2 = "'"
+            Dim tMin As Integer = 0
+            Dim tSec As Integer = 0
+            str1 = Format(yy, "0000") & "/" & Format(mm, "00") & "/" & Format(dd, "00")
+            ' Row j is labelled (j \ 2) & ":" & (00 or 30). For example, j = 3 gives "01:30" and j =
+            ' 47 gives "23:30".
+            For j = 0 To 47
+                s = Format(tMin, "00") & ":" & Format(tSec, "00")
+                If tSec = 0 Then
+                    tSec = 30
+                Else
+                    tSec = 0
+                    tMin += 1
+                End If
+                i = 0
+                Data(j, i) = str2 & str1
                 i += 1
-            Next
-        Next j
+                Data(j, i) = str2 & s
+                i += 1
+                For xx = 1 To 4
+                    Data(j, i) = Format(G_EcoTempData1CH(j, xx), "")
+                    i += 1
+                Next
+            Next j
 
-        myRange = sheet.Range("A3:F50")
-        myRange.Value = Data
-        ' Each Range is released straight after use so the hidden Excel process holds no extra
-        ' references.
-        MRComObject(myRange)
-        'CH00
-        myRange = sheet.Range("F1")
-        myRange.Value = "CH" & G_ShiteiNo.ToString("00")
-        MRComObject(myRange)
+            myRange = sheet.Range("A3:F50")
+            myRange.Value = Data
+            ' Each Range is released straight after use so the hidden Excel process holds no extra
+            ' references.
+            MRComObject(myRange)
+            'CH00
+            myRange = sheet.Range("F1")
+            myRange.Value = "CH" & G_ShiteiNo.ToString("00")
+            MRComObject(myRange)
 
-        obook.SaveAs(Fname)
+            obook.SaveAs(Fname)
         Catch
             If obook IsNot Nothing Then obook.Close(False)
             If sheet IsNot Nothing Then MRComObject(sheet)

@@ -18,27 +18,27 @@ Module ModPING
         G_PingMsg = ""
         ' pingクラスのインスタンスを作成する
         Using p As New System.Net.NetworkInformation.Ping()
-        ' pingを実行する
-        Dim reply As System.Net.NetworkInformation.PingReply = p.Send(sIP)
-        ' 結果を取得する
-        If reply.Status = System.Net.NetworkInformation.IPStatus.Success Then
-            RetVal = 0  ' 正常end
-            strResult = reply.Address.ToString()
-            ' localhostの場合、結果は'::1'となる
-            If strResult = "::1" Then
-                strResult = sIP
-            End If
-            ' TTLを取得する
-            If Not reply.Options Is Nothing Then
-                strResponse = strResult & " :bytes=" & reply.Buffer.Length.ToString() & " time=" & reply.RoundtripTime.ToString() & "ms " & "TTL=" & reply.Options.Ttl.ToString()
+            ' pingを実行する
+            Dim reply As System.Net.NetworkInformation.PingReply = p.Send(sIP)
+            ' 結果を取得する
+            If reply.Status = System.Net.NetworkInformation.IPStatus.Success Then
+                RetVal = 0  ' 正常end
+                strResult = reply.Address.ToString()
+                ' localhostの場合、結果は'::1'となる
+                If strResult = "::1" Then
+                    strResult = sIP
+                End If
+                ' TTLを取得する
+                If Not reply.Options Is Nothing Then
+                    strResponse = strResult & " :bytes=" & reply.Buffer.Length.ToString() & " time=" & reply.RoundtripTime.ToString() & "ms " & "TTL=" & reply.Options.Ttl.ToString()
+                Else
+                    strResponse = strResult & " :bytes=" & reply.Buffer.Length.ToString() & " time=" & reply.RoundtripTime.ToString() & "ms"
+                End If
+                G_PingMsg = ("Reply from " & strResponse)
             Else
-                strResponse = strResult & " :bytes=" & reply.Buffer.Length.ToString() & " time=" & reply.RoundtripTime.ToString() & "ms"
+                RetVal = -1 ' エラーend
+                G_PingMsg = ("Ping Failure." & reply.Status.ToString())
             End If
-            G_PingMsg = ("Reply from " & strResponse)
-        Else
-            RetVal = -1 ' エラーend
-            G_PingMsg = ("Ping Failure." & reply.Status.ToString())
-        End If
         End Using
         Return RetVal
     End Function

@@ -337,41 +337,41 @@ Public Class FrmSendMailMain
         'SMTPサーバーへ接続して送信
         Using client = New SmtpClient()
 
-        lblMSG.Text = "MailKit:DoSendMailKitTEST (1)........."
+            lblMSG.Text = "MailKit:DoSendMailKitTEST (1)........."
 
-        ' G_SecureNo selects the TLS mode: 0 None, 1 Auto, 2 StartTls, 3 SslOnConnect, 4
-        ' StartTlsWhenAvailable, 99 Auto, and any other value None.
-        Select Case G_SecureNo
-            Case 0
-                lblMSG.Text = "DoSendMailKitTEST (1)-0.." + G_smtpHostName
-                client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.None, Nothing)
-            Case 1
-                client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.Auto, Nothing)
-            Case 2
-                client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.StartTls, Nothing)
-            Case 3
-                client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.SslOnConnect, Nothing)
-            Case 4
-                client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.StartTlsWhenAvailable, Nothing)
-                '**** ローカルのテスト ****
-            Case 99
-                lblMSG.Text = "MailKit:DoSendMailKitTEST (1)-99........." + G_smtpHostName
-                client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.Auto, Nothing)
-            Case Else
-                client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.None, Nothing)
+            ' G_SecureNo selects the TLS mode: 0 None, 1 Auto, 2 StartTls, 3 SslOnConnect, 4
+            ' StartTlsWhenAvailable, 99 Auto, and any other value None.
+            Select Case G_SecureNo
+                Case 0
+                    lblMSG.Text = "DoSendMailKitTEST (1)-0.." + G_smtpHostName
+                    client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.None, Nothing)
+                Case 1
+                    client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.Auto, Nothing)
+                Case 2
+                    client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.StartTls, Nothing)
+                Case 3
+                    client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.SslOnConnect, Nothing)
+                Case 4
+                    client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.StartTlsWhenAvailable, Nothing)
+                    '**** ローカルのテスト ****
+                Case 99
+                    lblMSG.Text = "MailKit:DoSendMailKitTEST (1)-99........." + G_smtpHostName
+                    client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.Auto, Nothing)
+                Case Else
+                    client.Connect(G_smtpHostName, CInt(G_smtpPort), MailKit.Security.SecureSocketOptions.None, Nothing)
 
-        End Select
+            End Select
 
-        ' Authentication is skipped when no user name is set.
-        If G_smtpAuthUser.Length > 0 Then
+            ' Authentication is skipped when no user name is set.
+            If G_smtpAuthUser.Length > 0 Then
 
-            lblMSG.Text = "MailKit:DoSendMailKitTEST (2)........."
-            client.Authenticate(G_smtpAuthUser, G_smtpAuthPassword)
-        End If
+                lblMSG.Text = "MailKit:DoSendMailKitTEST (2)........."
+                client.Authenticate(G_smtpAuthUser, G_smtpAuthPassword)
+            End If
 
-        lblMSG.Text = "MailKit:DoSendMailKitTEST (3)........."
-        client.Send(message)
-        client.Disconnect(True)
+            lblMSG.Text = "MailKit:DoSendMailKitTEST (3)........."
+            client.Send(message)
+            client.Disconnect(True)
         End Using
     End Sub
 

@@ -222,29 +222,29 @@ Module ModMailKit
 
             Using mailer1 As SmtpClient = New MailKit.Net.Smtp.SmtpClient()
 
-            ' Values outside 0 to 4 connect with no encryption, the same as 0.
-            Select Case G_SecureNo
-                Case 0
-                    mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.None)
-                Case 1
-                    mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.Auto)
-                Case 2
-                    mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.StartTls)
-                Case 3
-                    mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.SslOnConnect)
-                Case 4
-                    mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.StartTlsWhenAvailable)
-                Case Else
-                    mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.None)
-            End Select
+                ' Values outside 0 to 4 connect with no encryption, the same as 0.
+                Select Case G_SecureNo
+                    Case 0
+                        mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.None)
+                    Case 1
+                        mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.Auto)
+                    Case 2
+                        mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.StartTls)
+                    Case 3
+                        mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.SslOnConnect)
+                    Case 4
+                        mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.StartTlsWhenAvailable)
+                    Case Else
+                        mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.None)
+                End Select
 
-            ' With no user name the connection sends without logging in.
-            If G_smtpAuthUser.Length > 0 Then
-                mailer1.Authenticate(G_smtpAuthUser, G_smtpAuthPassword)
-            End If
+                ' With no user name the connection sends without logging in.
+                If G_smtpAuthUser.Length > 0 Then
+                    mailer1.Authenticate(G_smtpAuthUser, G_smtpAuthPassword)
+                End If
 
-            mailer1.Send(message1)
-            mailer1.Disconnect(True)
+                mailer1.Send(message1)
+                mailer1.Disconnect(True)
             End Using
 
         Catch ex As Exception
@@ -327,15 +327,15 @@ Module ModMailKit
 
             Using mailer1 As SmtpClient = New MailKit.Net.Smtp.SmtpClient()
 
-            mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.Auto)
+                mailer1.Connect(G_smtpHostName, G_smtpPort, MailKit.Security.SecureSocketOptions.Auto)
 
-            ' Authentication is always attempted here; DoCheckSenderInf has already required a
-            ' non-empty user and password.
-            mailer1.Authenticate(G_smtpAuthUser, G_smtpAuthPassword)
+                ' Authentication is always attempted here; DoCheckSenderInf has already required a
+                ' non-empty user and password.
+                mailer1.Authenticate(G_smtpAuthUser, G_smtpAuthPassword)
 
-            mailer1.Send(message1)
-            ' Disconnect(True) sends QUIT so the server ends the session cleanly.
-            mailer1.Disconnect(True)
+                mailer1.Send(message1)
+                ' Disconnect(True) sends QUIT so the server ends the session cleanly.
+                mailer1.Disconnect(True)
             End Using
 
         Catch ex As Exception
