@@ -990,7 +990,7 @@ Module ModVelmeLin
                         End If
 
                     Case 3 'チャネル分類指定の場合
-                        If wchNo <> G_ChBunrui(G_ShiteiNo) Then 'チャネル分類指定時、ch選択条件が一致しない
+                        If G_ChBunrui(wchNo) <> G_ShiteiNo Then 'チャネル分類指定時、ch選択条件が一致しない
                             GoTo NextCh
                         End If
                     Case 4 'Ch指定の場合
@@ -1062,12 +1062,12 @@ Module ModVelmeLin
                         G_EcoSeigyoTimeKei(wD) = DoGetTimeFormatForSec(wSeigyoJikanSum(wD))
                         G_EcoTeishiTimeKei(wD) = DoGetTimeFormatForSec(wTeishiJikanSum(wD))
 
-                        wShiyouAll += wShiyouSum(wD)
-                        wSeigyoAll += wSeigyoSum(wD)
+                        wShiyouAll += wShiyouSumOnce
+                        wSeigyoAll += wSeigyoSumOnce
 
-                        wShiyoJikanAll += wShiyoJikanSum(wD)
-                        wSeigyoJikanAll += wSeigyoJikanSum(wD)
-                        wTeishiJikanAll += wTeishiJikanSum(wD)
+                        wShiyoJikanAll += wShiyoJikanSumOnce
+                        wSeigyoJikanAll += wSeigyoJikanSumOnce
+                        wTeishiJikanAll += wTeishiJikanSumOnce
 
 NextDay:
                     Next
@@ -2518,6 +2518,11 @@ Exitprc:
 
                         Tdy = Date.Parse(wY & "/" & wM.ToString & "/" & wD.ToString)
 
+                        ' The flags have no year: those of the same day of an earlier year are cleared first.
+                        For wLs = 0 To 23
+                            G_EcoDataExists(wChi, wM, wD, wLs, 1) = 0
+                            G_EcoDataExists(wChi, wM, wD, wLs, 2) = 0
+                        Next
                         DoECReadDateCh(Tdy, wChi)
 
 

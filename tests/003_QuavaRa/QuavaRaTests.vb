@@ -406,7 +406,12 @@ Namespace QuavaRaTests
                     Using f As New FrmOutputCsv2
                         f.Show() : f.txtFileName.Text = Path.Combine(sDir, "ECDAYDAT.csv") : f.BtnMakeCsv.PerformClick()
                     End Using
-                    Assert.Equal({"48件のレコードを書き込みました", "48件のレコードを書き込みました"}, dlg.Messages.Take(2).ToArray())
+                    ' to the December of the next year, which has no day file
+                    Using f As New FrmOutputCsv
+                        f.Show() : f.txtChNo.Text = "01" : f.txtChNoTo.Text = "01" : f.txtYYYYFrom.Text = "2026" : f.txtYYYYTo.Text = "2027" : f.txtMMFrom.Text = "12" : f.txtMMTo.Text = "12"
+                        f.BtnMakeCsv.PerformClick()
+                    End Using
+                    Assert.Equal({"48件のレコードを書き込みました", "48件のレコードを書き込みました", "48件のレコードを書き込みました"}, dlg.Messages.Take(3).ToArray())
                 End Using
                 Assert.Equal("20261201,000000,100,12,01,1301,1101,0.0o10.0o5.0o1200o600o0o0.0o0.0o0.0o0.0,EcoViewer", File.ReadAllLines(Path.Combine(sOut, "Upload_01Ch.csv"))(0))
                 Dim sUpB = File.ReadAllLines(Path.Combine(sOut, "UploadB.csv"))
@@ -441,6 +446,22 @@ Namespace QuavaRaTests
                 Invoke(fr, "BtnDateSelect_Click", Nothing, EventArgs.Empty)
                 Assert.Equal("10:00 8:00 13.38 / 12:00 9:36 16.06", sBefore & " / " & G_EcoSeigyoTime(2, 12, 1, 0, 1) & " " & fr.lblSeigyoTime.Text & " " & fr.lblSeigyoVal.Text)
             End Using
+        End Sub
+
+        <Fact>
+        Public Sub EcoReportTotals_AGroupCountsEachChannelOnce_ACategoryTakesItsChannels()
+            Setup()
+            ' 48 records of 1200 s usage a channel and day
+            DayFile("C:/GRP01/EC1", 1, #12/1/2026#, "0100", "0050", "0600", "0000")
+            DayFile("C:/GRP01/EC1", 2, #12/1/2026#, "0100", "0050", "0600", "0000")
+            G_FromDate = "2026/12/01" : G_ToDate = "2026/12/31"
+            G_GroupCh(1, 1) = 1 : G_GroupCh(1, 2) = 2 : G_GroupChCount(1) = 2 : G_ChBunrui(2) = 3
+            G_ShiteiType = 2 : G_ShiteiNo = 1
+            DoGetEcoData()
+            Dim sGroup = G_EcoShiyouTimeGouKei
+            G_ShiteiType = 3 : G_ShiteiNo = 3
+            DoGetEcoData()
+            Assert.Equal(DoGetTimeFormatForSec(2 * 57600) & " " & DoGetTimeFormatForSec(57600), sGroup & " " & G_EcoShiyouTimeGouKei)
         End Sub
 
         <Fact>
