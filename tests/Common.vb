@@ -52,6 +52,25 @@ Namespace Common
             RunProgram("Device.exe", StartUnit.ToString, 1000, prc)
         End Function
 
+        ''' <summary> A unit on a free port of this machine that refuses every command ("R1"); returns the port.</summary>
+        Public Function StartRefusingUnit() As Integer
+            Dim l As New TcpListener(IPAddress.Loopback, 0)
+            l.Start()
+            Dim t As New Threading.Thread(Sub()
+                                              Try
+                                                  Dim st = l.AcceptTcpClient().GetStream()
+                                                  Do
+                                                      Dim b As Integer = st.ReadByte()
+                                                      If b < 0 Then Exit Do
+                                                      If b = 3 Then st.Write(New Byte() {2, AscW("R"c), AscW("1"c), 3}, 0, 4)
+                                                  Loop
+                                              Catch ex As Exception
+                                              End Try
+                                          End Sub) With {.IsBackground = True}
+            t.Start()
+            Return CType(l.LocalEndpoint, IPEndPoint).Port
+        End Function
+
         ''' <summary> Calls a method of o by name, private ones included (event handlers, steps of a screen).</summary>
         Public Function Invoke(o As Object, sName As String, ParamArray args As Object()) As Object
             Return o.GetType().GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(o, args)

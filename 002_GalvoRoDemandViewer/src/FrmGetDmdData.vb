@@ -120,7 +120,7 @@ Public Class FrmGetDmdData
 
                 ' A result of 0 ends the retries for this day. A result of -1 (timeout) aborts the
                 ' whole month. Any other result sends the same command again, up to three sends
-                ' per day.
+                ' per day; a third such result ends the month with -2.
                 If nWork = 0 Then Exit Do
 
                 If nWork = -1 Then
@@ -131,6 +131,11 @@ Public Class FrmGetDmdData
                 nCurrent = nCurrent + 1
 
             Loop While nCurrent <= 3
+
+            If nWork <> 0 Then
+                nRet = -2
+                GoTo Exit_Function
+            End If
 
         Next i
 

@@ -280,7 +280,7 @@ Public Class FrmGetEcoData
             End If
 
             ' A timeout (-1) aborts the whole month at once; any other nonzero wait result is
-            ' retried up to three times, after which the loop moves on to the next day.
+            ' retried up to three times, after which the month ends with -2.
             For idx = 1 To 3
                 If sGetInit <> "" Then
                     Call FrmVelmelinEcoDataViewer.DoSendBeOneCommandFF(sGetInit)                            'データの取得(1ヶ月分全部)
@@ -303,6 +303,10 @@ Public Class FrmGetEcoData
                 End If
 
             Next
+            If iSaveRet <> 0 Then
+                iRet = -2
+                Return iRet
+            End If
 
             Call KSPDoEvents()
 

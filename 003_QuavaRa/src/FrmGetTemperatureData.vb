@@ -277,8 +277,8 @@ Public Class FrmGetTemperatureData
 
             Dim j As Integer
             ' A command is sent up to three times. Only results other than OK or timeout are
-            ' retried. A timeout aborts the month at once. After three such results, the next day
-            ' is tried with no error.
+            ' retried. A timeout aborts the month at once. After three such results, the month
+            ' ends with C_ERR_ETC.
             For j = 1 To 3
                 ' An empty command ends the month with C_ERR_ETC before anything is sent.
                 If Loc_Command <> "" Then
@@ -297,6 +297,10 @@ Public Class FrmGetTemperatureData
                     GoTo DoGet1MTemperature_Exit
                 End If
             Next
+            If Loc_RtnErr <> C_RTN_OK Then
+                w_Rtn = C_ERR_ETC
+                GoTo DoGet1MTemperature_Exit
+            End If
 
             Call KSPDoEvents()
             Me.txtCh.Text = Format(G_CH, "00")

@@ -98,6 +98,14 @@ Namespace GalvoRoDemandViewerTests
                 G_DataGetFlag = 0
                 main.DoSendBeOneCommand("XYZ")
                 Assert.Equal(-99, DoWaitUntilFlagChange(10))
+
+                ' a unit that refuses the day three times: the month ends as "other error", unsaved
+                main.Dispose()   ' its link stays open: the program's next window links anew
+                main = GalvoRoDemandViewer.My.MyProject.Forms.FrmVelmelinDemandViewer
+                G_TCP_PORTNO = StartRefusingUnit()
+                Invoke(main, "DoCOM_Init")
+                Assert.Equal(-2, Invoke(GalvoRoDemandViewer.My.MyProject.Forms.FrmGetDmdData, "DoGet1M", 2024L, 3L))
+                Assert.False(File.Exists("C:/ECDMLOG/DMD2403.TXT"))
             Finally
                 prc.Kill()
                 main.Close()

@@ -358,6 +358,18 @@ Namespace QuavaRaTests
                     f.Show()
                     Assert.Equal(C_ERR_NO, Invoke(f, "DoGet1MTemperature", 3L, 2026L, 2L))
                 End Using
+                ' a unit that refuses the day three times: the month ends as an error, unsaved
+                MakeFile("PROTOCOL.INI", "[COMSELECT]" & vbCrLf & "COM_TCP=1" & vbCrLf & "[TCPIP]" & vbCrLf & "IPADR=127.0.0.1" & vbCrLf & "PORTNO=" & StartRefusingUnit() & vbCrLf)
+                DoReadCommSelect()
+                Invoke(main, "DoCOM_Init")
+                Using f As New FrmGetEcoData
+                    f.Show()
+                    Assert.Equal(-2, Invoke(f, "DoGet1MEco", 4L, 2026L, 2L))
+                End Using
+                Using f As New FrmGetTemperatureData
+                    f.Show()
+                    Assert.Equal(C_ERR_ETC, Invoke(f, "DoGet1MTemperature", 4L, 2026L, 2L))
+                End Using
             Finally
                 prc.Kill()
                 main.Close()
