@@ -37,9 +37,17 @@ Public Class FrmDataSepalate
         lblMessage.Text += "開始"
         KSPBAS1.KSPDoEvents()
 
-        ' G_Dat must be filled before DoSave1MEco saves it.
-        ReadMonthText(txtFilePath.Text)
-        DoSave1MEco(dataType, YY, MM, Ch)
+        ' G_Dat must be filled before DoSave1MEco saves it. A file that cannot be read or split
+        ' saves nothing: its error is shown and both buttons come back.
+        Try
+            ReadMonthText(txtFilePath.Text)
+            DoSave1MEco(dataType, YY, MM, Ch)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+            BtnStart.Enabled = True
+            BtnFileSelect.Enabled = True
+            Exit Sub
+        End Try
 
         lblMessage.Text = ""
         lblMessage.Text += YY.ToString("0000") + "年"

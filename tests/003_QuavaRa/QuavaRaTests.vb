@@ -403,6 +403,11 @@ Namespace QuavaRaTests
             Using f As New FrmDataSepalate
                 f.Show() : f.txtFilePath.Text = Path.Combine(sDir, "MONTH.TXT") : f.txtCh.Text = "02" : f.txtYYYY.Text = "2026" : f.txtMM.Text = "11" : f.BtnStart.PerformClick()
             End Using
+            ' no file chosen: its error is shown and both buttons come back
+            Using dlg As New DialogDriver, f As New FrmDataSepalate
+                f.Show() : f.txtFilePath.Text = "" : f.BtnStart.PerformClick()
+                Assert.True(f.BtnStart.Enabled AndAlso f.BtnFileSelect.Enabled AndAlso dlg.Messages.Count = 1)
+            End Using
             Assert.Contains(vbTab & "0001" & vbTab & "0002" & vbTab & "0003" & vbTab & "0004", File.ReadAllText("C:/GRP01/EC1/Y2026/DAY/CH02/m11d05.TXT"))
 
             ' upload CSVs: of the day files, and of a backup day file (ECDAYDAT), whose day files are left alone
