@@ -249,7 +249,7 @@ Public Class FrmAlarmOptionSet
         Loc_WaitRcvorTimeoutCNT = Loc_WaitRcvorTimeoutCNT - 1
 
         If G_ProtocolResult.DoGetVelmeLinTimeOut() > 0 Then
-            If Loc_WaitRcvorTimeoutCNT <= 0 Then
+            If Loc_WaitRcvorTimeoutCNT > 0 Then
                 'ReTry Wait Resp
                 Exit Sub
             End If

@@ -326,6 +326,58 @@ Namespace GalvoRoControlTests
             Assert.Equal("350/400/450", sShown)
         End Sub
 
+        ''' <summary>
+        ''' 警報条件 with a unit whose reply to the read comes two seconds after it, inside the receive
+        ''' window: the screen waits for it and shows the unit's limits.
+        ''' </summary>
+        <Fact>
+        Public Sub AlarmConditions_AReplyAfterTheFirstSecond_IsWaitedFor()
+            Dim iUnit = StartUnit(Loc_Unit)
+            Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            l.Start()
+            Dim enc = Text.Encoding.GetEncoding(28591)
+            Dim t As New Threading.Thread(Sub()
+                                              Try
+                                                  Dim app = l.AcceptTcpClient().GetStream()
+                                                  Dim unit = New Net.Sockets.TcpClient("127.0.0.1", iUnit).GetStream()
+                                                  Dim t2 As New Threading.Thread(Sub()
+                                                                                     Try
+                                                                                         unit.CopyTo(app)
+                                                                                     Catch ex As Exception
+                                                                                     End Try
+                                                                                 End Sub) With {.IsBackground = True}
+                                                  t2.Start()
+                                                  Dim sFrame As String = ""
+                                                  Do
+                                                      Dim b As Integer = app.ReadByte()
+                                                      If b < 0 Then Exit Do
+                                                      sFrame &= ChrW(b)
+                                                      If b = 3 Then
+                                                          If sFrame.Contains("MPR") Then Threading.Thread.Sleep(2000)
+                                                          unit.Write(enc.GetBytes(sFrame), 0, sFrame.Length)
+                                                          sFrame = ""
+                                                      End If
+                                                  Loop
+                                              Catch ex As Exception
+                                              End Try
+                                          End Sub) With {.IsBackground = True}
+            t.Start()
+            Connect(CType(l.LocalEndpoint, Net.IPEndPoint).Port)
+            Dim iWindow = G_Recv_EcoDataTimeOut_Cnt
+            G_Recv_EcoDataTimeOut_Cnt = 50
+            Try
+                G_CHUUIKW = 0 : G_KEIKAIKW = 0 : G_GENKAIKW = 0
+                Using f As New FrmAlarmOptionSet
+                    f.Show()
+                    Assert.True(Exchange(f.btnGetNewVal, f.tmrWaitTimeOut))
+                    Assert.Equal("350/400/450", String.Join("/", f.txtCHUUIKW.Text, f.txtKEIKAIKW.Text, f.txtGENKAIKW.Text))
+                End Using
+            Finally
+                G_Recv_EcoDataTimeOut_Cnt = iWindow
+                l.Stop()
+            End Try
+        End Sub
+
         <Fact>
         Public Sub MasterUnit_Clock_SlaveCounts_PulseConstants_SlaveSettings_Reset_LogClear()
             Connect()
