@@ -10,6 +10,9 @@ Public Class FrmDispDataTEMP
     Private Loc_DD As Integer = 1
     Private Loc_CHNO As Integer = 1
     Private Loc_FullPath As String = ""
+    ' The default CSV name of the file in Loc_FullPath, made when it is read: the month and year
+    ' boxes change Loc_MM and Loc_YYYY before any reload.
+    Private Loc_CSVName As String = ""
 
     Private Loc_YYYY2 As Integer = 2017
     Private Loc_MM2 As Integer = 1
@@ -536,8 +539,8 @@ Public Class FrmDispDataTEMP
 
         '
         If G_VelmeLinFileBufCnt > 0 Then
-            ' MAKE DEFAULT NAME
-            sFName = DoMakeDefaultNameTEMPCSV(Loc_YYYY, Loc_MM, Loc_DD, Loc_CHNO)
+            ' DEFAULT NAME OF THE FILE READ
+            sFName = Loc_CSVName
 
             ' Save CSV 
             DoSaveTEMPCSV(sFName)
@@ -691,6 +694,7 @@ Public Class FrmDispDataTEMP
             Case 1
                 '
                 Loc_FullPath = sFullPath
+                Loc_CSVName = DoMakeDefaultNameTEMPCSV(Loc_YYYY, Loc_MM, Loc_DD, Loc_CHNO)
                 DoDispData()
                 lblTitleLeft.Text = sLineBuf
             Case 2
@@ -701,6 +705,7 @@ Public Class FrmDispDataTEMP
             Case Else
                 '
                 Loc_FullPath = sFullPath
+                Loc_CSVName = DoMakeDefaultNameTEMPCSV(Loc_YYYY, Loc_MM, Loc_DD, Loc_CHNO)
                 Loc_FullPath2 = sFullPath
                 '
                 DoDispData()

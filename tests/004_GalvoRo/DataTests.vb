@@ -16,6 +16,7 @@ Namespace GalvoRoDataTests
         Private ReadOnly Loc_Dir As String
         Private ReadOnly Loc_Day As Date = New Date(Today.Year, Today.Month, 1).AddMonths(-1)
         Private ReadOnly Loc_Seen As New List(Of String)
+        Private Loc_SaveName As String = ""   ' the name a save dialog came with
 
         Public Sub New(fx As SmtpStandIn)
             Loc_Smtp = fx
@@ -62,6 +63,7 @@ Namespace GalvoRoDataTests
                                              f.Close()
                                          Case "DialogForm"
                                              f.Tag = "seen"
+                                             Loc_SaveName = f.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text
                                              f.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = sSaveAs
                                              Click(f, If(Btn(f, "Save"), Btn(f, "Open")))
                                          Case Else
@@ -165,6 +167,7 @@ Namespace GalvoRoDataTests
                                       ElseIf TypeOf f Is FrmDispDataTEMP AndAlso nTEMP = 0 AndAlso CType(f, FrmDispDataTEMP).DataGridView1.Rows.Count > 0 Then
                                           nTEMP = CType(f, FrmDispDataTEMP).DataGridView1.Rows.Count
                                           sRow = String.Join(",", CType(f, FrmDispDataTEMP).DataGridView1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))
+                                          CType(f, FrmDispDataTEMP).cmbMM.SelectedIndex = Loc_Day.Month Mod 12   ' the next month, not read
                                           Click(f, CType(f, FrmDispDataTEMP).btnSaveCSV)
                                       ElseIf TypeOf f Is FrmDispDataTEMP AndAlso File.Exists(sCsv) Then
                                           f.Close()
@@ -175,6 +178,7 @@ Namespace GalvoRoDataTests
             Assert.Equal("00:00,22.0,22.5,23.0,23.5", sRow)   ' 時分, +00分 .. +22分
             Dim sLines = File.ReadAllLines(sCsv)
             Assert.Equal(49, sLines.Length)
+            Assert.Contains(Loc_Day.ToString("yyyyMM") & "01CH02", Loc_SaveName)   ' named by the day read
             Assert.Equal("""00:30"",""22.0"",""22.5"",""23.0"",""23.5""", sLines(2))
             Assert.Contains(Loc_Seen, Function(s) s.Contains("の保存が完了しました。"))
         End Sub
