@@ -126,7 +126,7 @@ Module ModSendMail
         ' Final order is -D, the optional -A path, password, recipients, then subject and body,
         ' e.g. -D -AC:\a.csv "PW" "A,B" "subject,".
         sCommand = sDispFLAG & sSPC & sCommand & sSPC & sTextFromTo & sSPC & sFullMailBody      'ARG:OK
-        If sAttachFullPath.Length > 3 Then
+        If sAttachFullPath.Length > 3 AndAlso G_Debug1 > 0 Then
             MsgBox("ARG[" & sCommand & "]")
         End If
         sRet = DoExecProc5MULTIRedirect(sProcess, sCommand)

@@ -215,8 +215,7 @@ Namespace GalvoRoDataTests
                 Assert.True(frm.ListBox1.Items.Count > 20)
             End Using
             G_HaveMailLicense = 0
-            Assert.True(Loc_Seen.Count = 1, String.Join(" / ", Loc_Seen))
-            Assert.Contains(Loc_Seen, Function(s) s.StartsWith("ARG[-D ""-A"))
+            Assert.True(Loc_Seen.Count = 0, String.Join(" / ", Loc_Seen))   ' unattended: no box, no command shown
             Dim msg = Assert.Single(Mails(1))
             Assert.Equal("月次メール", msg.Subject)
             Assert.Contains("デマンドファイルのチェック", msg.TextBody)
